@@ -1,0 +1,54 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SchnelinfoToolTip1 As ToolTip
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents DateiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ÖffnenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SpeichernToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DruckenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents BeendenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents HilfeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InfoÜberKreditorToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents SplitContainer1 As SplitContainer
+    Friend WithEvents Chart2 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents CheckBox1 As CheckBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents RateUpDown1 As NumericUpDown
+    Friend WithEvents TilgungUpDown2 As NumericUpDown
+    Friend WithEvents ZinsUpDown1 As NumericUpDown
+    Friend WithEvents KapitalUpDown1 As NumericUpDown
+    Friend WithEvents DataGridView1 As DataGridView
+    Friend WithEvents GroupBox5 As GroupBox
+    Friend WithEvents LaufzeitRestdarlehenLabel20 As Label
+    Friend WithEvents LaufzeitTrackBar1 As TrackBar
+    Friend WithEvents LaufzeitRateNummerNumericUpDown1 As NumericUpDown
+    Friend WithEvents Label8 As Label
+    Friend WithEvents GroupBox6 As GroupBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents InfoTextBox1 As TextBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents RestdarlehenNumericUpDown1 As NumericUpDown
+    Friend WithEvents AuszahlungDateTimePicker1 As DateTimePicker
+    Friend WithEvents TilgungsbeginnDateTimePicker1 As DateTimePicker
+    Friend WithEvents LaufzeitintervallComboBox As ComboBox
+    Friend WithEvents TilgungsIntervallComboBox1 As ComboBox
+    Friend WithEvents LaufzeitUpDown1 As NumericUpDown
+    Friend WithEvents TilgungsübernahmeButton1 As Button
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents AgiobetragNumericUpDown As NumericUpDown
+    Friend WithEvents DisagiobetragNumericUpDown1 As NumericUpDown
+    Friend WithEvents Disagio_in__NumericUpDown As NumericUpDown
+    Friend WithEvents Darlehen_um_Disagio_erhöhenCheckBox As CheckBox
+    Friend WithEvents Agio_in__NumericUpDown As NumericUpDown
+    Friend WithEvents KreditgebührNumericUpDown As NumericUpDown
+End Class

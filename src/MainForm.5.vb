@@ -1,0 +1,794 @@
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Public Sub Tilgungsplan()
+
+        Dim BetragZinsen As Decimal = 0, BetragBRSTZ As Decimal = 0, Zinsen As Decimal = 0, BetragGesamt As Decimal = 0, BetragTilgungsfrei As Decimal = 0
+        Dim date_temp As Date
+        Dim AuszahlungsBetrag As Decimal = 0
+        Dim letztesDatum As Date
+        Dim Kapital As Decimal, VarDarlehenskapital2 As Decimal, Tageszinsen As Decimal, Ratenzins As Decimal, Restschuld As Decimal
+        Dim Restschuldvers As Decimal, Kreditgebühr As Decimal
+        Dim ZahlungsZahl As Integer, i As Integer, j As Integer, monat As Integer, count As Integer
+        Dim Anzahl_Auszahlungen As Integer, tagegesamt As Integer, monate As Integer, rest As Integer
+        Dim isSchaltjahr As Boolean = False
+        Dim boolZinsVerrechnung As Boolean = False
+        Dim boolBRSTZVerrechnung As Boolean = False
+        Dim Tage As Long, TageDiff As Long
+        Dim Bereitstellungsvorlauf As Integer, AnzahlTagesZinsperioden As Integer
+        Dim Anzahl_VorlaufperiodenNeu As Date, maxDate As Date
+        Dim Datum As Date, DatumTageszinsen As Date
+        Anzahl_Auszahlungen = AuszahlungenDataGridView2.Rows.Count
+
+        'Tilgungsplanung
+
+        Kapital = Darlehenskapital
+        VarDarlehenskapital2 = 0
+        ZinsenbisTilgung = 0
+        BRSZins_Betrag = 0
+        count = 0
+        Dim temp As String = ""
+        Dim temp2 As String = ""
+        Zins_Zuzuschlagen = 0
+        BRSZ_Zuzuschlagen = 0
+        ' Stays True while rows are written and is reset only after the whole plan is built.
+        isLoading = True
+        ' The plan is rebuilt from scratch on every call, so old rows and the accumulator
+        ' fields above are reset first.
+        DataGridView1.Rows.Clear()
+        Dim Ratenanzahl As Integer = Me.Ratenanzahl()
+        ' Interest is added to the loan only when the combo text matches exactly and the loan
+        ' is not a Zinszahlungsdarlehen.
+        If Zinsen_bis_Tilgung_Verrechnung_ComboBox.Text = "Auf Darlehen aufschlagen" And Darlehensart <> "Zinszahlungsdarlehen" Then boolZinsVerrechnung = True
+        If BRST_Zins_Verrechnung_ComboBox.Text = "Auf Darlehen aufschlagen" And Darlehensart <> "Zinszahlungsdarlehen" Then boolBRSTZVerrechnung = True
+        'Time difference between full payout and Tilgungsbeginn
+        Tage = (DateDiff(DateInterval.Month, Datum_Vollauszahlung, Tilgungsbeginn)) * 30
+        'fix day difference
+        If DatePart(DateInterval.Day, Datum_Vollauszahlung) = 31 And Tage > 0 Then Tage = Tage + 1
+        ' 30/360 counting: whole months count 30 days, then the start day is subtracted and
+        ' the end day is added.
+        Tage = Tage - DatePart(DateInterval.Day, Datum_Vollauszahlung)
+        Tage = Tage + DatePart(DateInterval.Day, Tilgungsbeginn)
+        ' Splits the 30/360 day span into whole instalment periods of 360 / Ratenanzahl days
+        ' plus leftover days. Example: payout on the 15th of March, Tilgungsbeginn on the 30th
+        ' of June, Ratenanzahl 12. That gives 3 * 30 - 15 + 30 = 105 days, so monate = 3 and
+        ' rest = 15.
+        monate = CInt(Fix(Tage / (360 / Ratenanzahl)))
+        rest = CInt(Tage - (monate * 360) / Ratenanzahl)
+
+        '160618 Bugfix 
+        'zZ irregular dates at end of month 31st to 1st corrected
+        'zZ 30.11. to 30.05. better -> systematic 30day counting
+        'still 15.02-30.08. -> 180Tage like 16.02.-30.08. is correct in my understanding
+
+        Select Case Ratenanzahl
+            Case 12
+                ' An exact multiple of the period leaves rest = 0. One whole period is moved
+                ' into rest, so the row up to Ratenbeginn covers a full period instead of zero
+                ' days. Example: 60 days at 12 gives monate 1, rest 30.
+                If rest = 0 And monate > 0 Then
+                    rest = 30
+                    monate = monate - 1
+                End If
+            Case 6
+                If rest = 0 And monate > 0 Then
+                    rest = 60
+                    monate = monate - 1
+                End If
+            Case 4
+                If rest = 0 And monate > 0 Then
+                    rest = 90
+                    monate = monate - 1
+                End If
+            Case 2
+                If rest = 0 And monate > 0 Then
+                    rest = 180
+                    monate = monate - 1
+                End If
+            Case 1
+                If rest = 0 And monate > 0 Then
+                    rest = 360
+                    monate = monate - 1
+                End If
+        End Select
+
+        If BRSTZins > 0 And BRSTZ_Zinseszins_CheckBox2.Checked = True And BRST_Zins_Verrechnung_ComboBox.Text = "Auf Darlehen aufschlagen" And BRSTZins_Datum <= CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value) Then
+            ' Days left in the month of BRSTZins_Datum. maxDate becomes that month's last day.
+            ' Example: the 10th of a 30-day month gives 20.
+            tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, BRSTZins_Datum), DatePart(DateInterval.Month, BRSTZins_Datum)) - DatePart(DateInterval.Day, BRSTZins_Datum)
+            maxDate = DateAdd(DateInterval.Day, tagegesamt, BRSTZins_Datum)
+            Bereitstellungsvorlauf = CInt(DateDiff(DateInterval.Month, maxDate, Tilgungsbeginn))
+        Else
+            maxDate = CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value)
+            Bereitstellungsvorlauf = CInt(DateDiff(DateInterval.Month, maxDate, Tilgungsbeginn))
+        End If
+
+        Dim BetragZinseszinsAddZumDarlehen As Boolean
+        ' Compounding of commitment interest needs a positive rate, the checkbox, and
+        ' capitalization all at once.
+        If BRSTZins > 0 And BRSTZ_Zinseszins_CheckBox2.Checked = True And BRST_Zins_Verrechnung_ComboBox.Text = "Auf Darlehen aufschlagen" Then
+            BetragZinseszinsAddZumDarlehen = True
+        Else
+            BetragZinseszinsAddZumDarlehen = False
+        End If
+
+        Dim ZinseszinsZuZu As Boolean
+        If Zins > 0 And Zinseszins_CheckBox3.Checked = True And Zinsen_bis_Tilgung_Verrechnung_ComboBox.Text = "Auf Darlehen aufschlagen" And Darlehensart <> "Zinszahlungsdarlehen" Then
+            ZinseszinsZuZu = True
+        Else
+            ZinseszinsZuZu = False
+        End If
+
+        ' Whole interest periods in the lead-up months. Example: 14 months at Ratenanzahl 4
+        ' gives Fix(4.67) = 4.
+        AnzahlTagesZinsperioden = CInt(Fix(Bereitstellungsvorlauf / 12 * Ratenanzahl))
+
+        tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, Tilgungsbeginn), DatePart(DateInterval.Month, Tilgungsbeginn))
+        Dim booltageszinseszinsen As Boolean
+        ' True when Tilgungsbeginn is the last day of its month. All interest dates derived
+        ' from it are then pushed to the end of their month as well.
+        If tagegesamt - DatePart(DateInterval.Day, Tilgungsbeginn) = 0 Then
+            booltageszinseszinsen = True
+        Else
+            booltageszinseszinsen = False
+        End If
+        ' Start of the interest-date grid: Tilgungsbeginn moved back by the whole periods. 12
+        ' / Ratenanzahl is 1, 2, 3, 6 or 12 months. If the first relevant date lies after this
+        ' start, the grid begins one period later.
+        Anzahl_VorlaufperiodenNeu = DateAdd(DateInterval.Month, -(AnzahlTagesZinsperioden * 12 / Ratenanzahl), Tilgungsbeginn)
+        If maxDate > Anzahl_VorlaufperiodenNeu Then Anzahl_VorlaufperiodenNeu = DateAdd(DateInterval.Month, 12 / Ratenanzahl, Anzahl_VorlaufperiodenNeu)
+        If booltageszinseszinsen = True Then
+            tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, Anzahl_VorlaufperiodenNeu), DatePart(DateInterval.Month, Anzahl_VorlaufperiodenNeu))
+            tagegesamt = tagegesamt - DatePart(DateInterval.Day, Anzahl_VorlaufperiodenNeu)
+            Anzahl_VorlaufperiodenNeu = DateAdd(DateInterval.Day, tagegesamt, Anzahl_VorlaufperiodenNeu)
+        End If
+
+        Dim countdaf As Integer = 0
+        If BRSTZins > 0 Then
+            ' Months of commitment interest before the first payout. This needs row 0 of the
+            ' payout grid to hold a date. It is capped at 60, and a negative value becomes 0,
+            ' so the loop below does not run.
+            countdaf = CInt(DateDiff(DateInterval.Month, BRSTZins_Datum, CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value)))
+
+            '180516
+            If countdaf > 60 Then
+                MsgBox("Bereitstellungszinsdatum ist größer als 5 Jahre vor erster Auszahlung." & vbNewLine & "Bereitstellungsdatum wurde auf Maximalwert geändert" & vbNewLine & "Bitte prüfen Sie das Bereitstellungszinsdatum.", MsgBoxStyle.Information, "Achtung!")
+                countdaf = 60
+                BRSTZinsDateTimePicker.Value = DateAdd(DateInterval.Month, -countdaf, CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value))
+                ' Moves the date back to the first of its month. Example: the 17th minus 16
+                ' days.
+                BRSTZinsDateTimePicker.Value = DateAdd(DateInterval.Day, -DatePart(DateInterval.Day, BRSTZinsDateTimePicker.Value) + 1, BRSTZinsDateTimePicker.Value)
+                BRSTZins_Datum = BRSTZinsDateTimePicker.Value
+            End If
+
+            date_temp = BRSTZins_Datum
+            If countdaf < 0 Then countdaf = 0
+        End If
+
+        Dim BRSTZinsausZahlungsdatum As Date
+        Dim b As Integer = 0
+        Dim c As Integer = 0
+        Dim Rzv2 As Decimal
+        Dim tempdatum As Date
+        Dim intLaufzeit_bis_Tilgung As Integer
+        Dim BetragTilgung_pa As Decimal, BetragTilgung_rest As Decimal
+        If BRSTZins > 0 Then
+            For i = 0 To countdaf - 1
+                BRSTZinsausZahlungsdatum = DateAdd(DateInterval.Month, b * 12 / Ratenanzahl, Anzahl_VorlaufperiodenNeu)
+                If booltageszinseszinsen = True Then
+                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, BRSTZinsausZahlungsdatum), DatePart(DateInterval.Month, BRSTZinsausZahlungsdatum))
+                    tagegesamt = tagegesamt - DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
+                    BRSTZinsausZahlungsdatum = DateAdd(DateInterval.Day, tagegesamt, BRSTZinsausZahlungsdatum)
+                End If
+                If i = 0 Then
+                    ' The first month runs from date_temp to the 30th, so the 10th gives 21
+                    ' days and the 31st gives 1. Later months always count 30 days. date_temp
+                    ' is moved to the end of its month each time, so adding a month from the
+                    ' 28th of February still lands on the 31st of March.
+                    Tage = 30 - (DatePart(DateInterval.Day, date_temp)) + 1
+                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, date_temp), DatePart(DateInterval.Month, date_temp)) - DatePart(DateInterval.Day, date_temp)
+                    If DatePart(DateInterval.Day, date_temp) = 31 Then Tage = Tage + 1
+                    date_temp = DateAdd(DateInterval.Day, tagegesamt, date_temp)
+                Else
+                    Tage = 30
+                    date_temp = DateAdd(DateInterval.Month, 1, date_temp)
+                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, date_temp), DatePart(DateInterval.Month, date_temp)) - DatePart(DateInterval.Day, date_temp)
+                    date_temp = DateAdd(DateInterval.Day, tagegesamt, date_temp)
+                End If
+
+                ' Commitment interest is charged on the whole Darlehenskapital because nothing
+                ' is paid out yet. 36000 is a 360-day year times percent. Example: 10000 at 3
+                ' % for 21 days gives 17.50.
+                BetragBRSTZ = Math.Round(Darlehenskapital * BRSTZins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
+                BRSZins_Betrag += BetragBRSTZ 'Bereitstellungszinsen Gesamt
+                ZinsenbisTilgung += BetragBRSTZ
+                BetragGesamt += BetragBRSTZ
+                If boolBRSTZVerrechnung = True Then
+                    'Neu 170409
+                    BRSZ_Zuzuschlagen += BetragBRSTZ
+                    AuszahlungsBetrag += BetragBRSTZ
+                End If
+                If BetragZinseszinsAddZumDarlehen = True Then
+                    ''Neu 170409
+                    Zinsen += BetragBRSTZ
+                End If
+
+                If BetragBRSTZ > 0 Then
+                    temp = FormatCurrency(BetragBRSTZ) & " BRSTZ für " & CStr(Tage) & " Tage auf " & FormatCurrency(Darlehenskapital) & ". "
+                    If boolBRSTZVerrechnung = True Then
+                        temp = temp & " Werden dem Darlehen zugeschlagen. "
+                    End If
+                Else
+                    temp = "Es fallen keine BRSTZ zu diesem Umsatz an. "
+                End If
+                ' -999 is a placeholder number, rewritten after all rows before Tilgungsbeginn
+                ' exist.
+                DataGridView1.Rows.Insert(count, -999, date_temp, AuszahlungsBetrag, BetragBRSTZ, 0, AuszahlungsBetrag, BetragGesamt, 0, temp)
+                count = count + 1
+
+                'Zinseszinsberechnungen für Zinstermin (Bereitstellungszinsen bis Zinstermin mit Zinsen verzinsen)
+
+                If BetragZinseszinsAddZumDarlehen = True Then
+                    Tage = DateDiff(DateInterval.Month, date_temp, BRSTZinsausZahlungsdatum) * 30
+                    'fix day difference
+                    If DatePart(DateInterval.Day, date_temp) = 31 And Tage > 0 Then Tage = Tage + 1
+                    Tage = Tage - DatePart(DateInterval.Day, date_temp)
+                    Tage = Tage + DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
+                    BetragZinsen = Math.Round(BetragBRSTZ * Zins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
+                    temp2 = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(BetragZinsen) _
+                    & " für " & CStr(Tage) & " Tage auf " & FormatCurrency(BetragBRSTZ)
+                    If boolZinsVerrechnung = True Then
+                        temp2 = temp2 & " werden dem Darlehen am Zinstermin zugeschlagen. "
+                        ''Neu 170409
+                        Zins_Zuzuschlagen += BetragZinsen
+                        AuszahlungsBetrag += BetragZinsen
+                    End If
+                    If ZinseszinsZuZu = True Then Zinsen += BetragZinsen
+                    ''Neu 170409
+                    ZinsenbisTilgung += BetragZinsen
+                    BetragGesamt += BetragZinsen
+                    DataGridView1.Rows.Insert(count, -999, date_temp, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, 0, temp2)
+                    count = count + 1
+                End If
+
+                'Zinseszinsberechnung, falls Datum als Zinstermin (Bereitstellungszinsen bis Zinstermin mit Zinsen verzinsen)
+                If DateAdd(DateInterval.Month, 1, date_temp) >= BRSTZinsausZahlungsdatum And BetragZinseszinsAddZumDarlehen = True Then
+
+                    ' Zins * 12 / Ratenanzahl / 12 / 100 is the rate for one period. The
+                    ' result is added to the interest on the commitment interest computed just
+                    ' above.
+                    BetragZinsen = BetragZinsen + Math.Round(Zinsen * Zins * 12 / Ratenanzahl / 12 / 100, 2, MidpointRounding.AwayFromZero)
+                    temp2 = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(360 / Ratenanzahl) & " Tage auf " & FormatCurrency(Zinsen)
+                    If boolZinsVerrechnung = True Then
+                        ''Neu 170409
+                        Zins_Zuzuschlagen += BetragZinsen
+                        temp2 = temp2 & " werden dem Darlehen zugeschlagen."
+                        AuszahlungsBetrag += BetragZinsen
+                    End If
+                    ''Neu 170409
+                    ZinsenbisTilgung += BetragZinsen
+                    BetragGesamt += BetragZinsen
+                    If ZinseszinsZuZu = True Then Zinsen += BetragZinsen
+                    DataGridView1.Rows.Insert(count, -999, BRSTZinsausZahlungsdatum, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, 0, temp2)
+                    count = count + 1
+                    b = b + 1
+                End If
+                temp2 = ""
+                temp = ""
+            Next i
+
+            ' date_temp ends on a month end. The next day, the first of the following month,
+            ' is where the next commitment span starts.
+            If countdaf > 0 Then date_temp = DateAdd(DateInterval.Day, 1, date_temp)
+        End If
+
+        ' Every payout except the last is handled here. When the loop ends, i equals
+        ' Anzahl_Auszahlungen - 1, and the code after it uses that value for the last payout.
+        ' With a single payout the loop does not run and i stays 0.
+        For i = 0 To Anzahl_Auszahlungen - 2
+            Dim boolAuszahlungTilgbarkeit As Boolean = False
+            Dim boolAuszahlungTilgbarkeit2 As Boolean = False
+            ' Runs over interest dates, skipping the b + c dates already booked.
+            For j = (b + c) To AnzahlTagesZinsperioden
+                BRSTZinsausZahlungsdatum = DateAdd(DateInterval.Month, j * 12 / Ratenanzahl, Anzahl_VorlaufperiodenNeu)
+                If booltageszinseszinsen = True Then
+                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, BRSTZinsausZahlungsdatum), DatePart(DateInterval.Month, BRSTZinsausZahlungsdatum))
+                    tagegesamt = tagegesamt - DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
+                    BRSTZinsausZahlungsdatum = DateAdd(DateInterval.Day, tagegesamt, BRSTZinsausZahlungsdatum)
+                End If
+
+                ' The first interest date after the last payout is still processed. The second
+                ' one ends the loop.
+                If BRSTZinsausZahlungsdatum > CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, Anzahl_Auszahlungen - 1).Value) Then
+                    If boolAuszahlungTilgbarkeit2 = True Then Exit For
+                    boolAuszahlungTilgbarkeit2 = True
+                End If
+
+                ' boolAuszahlungTilgbarkeit limits the payout row to one: the first interest
+                ' date on or after the payout date.
+                If CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) <= BRSTZinsausZahlungsdatum And boolAuszahlungTilgbarkeit = False Then
+
+                    temp = ""
+                    If BRSTZins > 0 Then
+                        BetragBRSTZ = 0
+                        Tage = 0
+                        ' Commitment interest for the part of the month up to this payout,
+                        ' counted as payout day minus the day of date_temp. Example: from the
+                        ' 1st to the 15th gives 14 days.
+                        If DateDiff(DateInterval.Day, BRSTZins_Datum, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) > 0 Then
+                            If DatePart(DateInterval.Day, date_temp) = 31 And Tage > 0 Then Tage = Tage + 1
+                            Tage = Tage - DatePart(DateInterval.Day, date_temp)
+                            Tage = Tage + DatePart(DateInterval.Day, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value)
+                        End If
+                        ' The base is the capital not yet paid out. It is computed before this
+                        ' payout is added to VarDarlehenskapital2, so later spans use a
+                        ' smaller base.
+                        BetragBRSTZ = Math.Round((Darlehenskapital - VarDarlehenskapital2) * BRSTZins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
+                        'bis zum nächsten Tilgungstermin
+                        BRSZins_Betrag = BRSZins_Betrag + BetragBRSTZ
+                        If boolBRSTZVerrechnung = True Then
+                            ''Neu 170409
+                            BRSZ_Zuzuschlagen += BetragBRSTZ
+                            AuszahlungsBetrag += BetragBRSTZ
+                        End If
+                        If DateDiff(DateInterval.Day, BRSTZins_Datum, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) > 0 Then
+                            date_temp = AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value
+                            If BetragBRSTZ > 0 Then
+                                temp = FormatCurrency(BetragBRSTZ) & " BRSTZ für " & CStr(Tage) & " Tage auf " & FormatCurrency(Darlehenskapital - VarDarlehenskapital2) & ". "
+                                If boolBRSTZVerrechnung = True Then
+                                    temp = temp & " Werden dem Darlehen zugeschlagen. "
+                                End If
+                            Else
+                                temp = "Es fallen keine BRSTZ zu diesem Umsatz an. "
+                            End If
+
+                        End If
+                        VarDarlehenskapital2 = VarDarlehenskapital2 + AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
+                    End If
+
+                    ' Interest dates never go past Tilgungsbeginn.
+                    If BRSTZinsausZahlungsdatum >= Tilgungsbeginn Then BRSTZinsausZahlungsdatum = Tilgungsbeginn
+
+                    ' A payout that falls on an interest date other than Tilgungsbeginn uses
+                    ' the following interest date, so its span is not zero days.
+                    If BRSTZinsausZahlungsdatum = CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) And CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) <> Tilgungsbeginn Then
+                        BRSTZinsausZahlungsdatum = DateAdd(DateInterval.Month, (j + 1) * 12 / Ratenanzahl, Anzahl_VorlaufperiodenNeu)
+
+                        If booltageszinseszinsen = True Then
+                            tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, BRSTZinsausZahlungsdatum), DatePart(DateInterval.Month, BRSTZinsausZahlungsdatum))
+                            tagegesamt = tagegesamt - DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
+                            BRSTZinsausZahlungsdatum = DateAdd(DateInterval.Day, tagegesamt, BRSTZinsausZahlungsdatum)
+                        End If
+                    End If
+
+                    Tage = DateDiff(DateInterval.Month, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value, BRSTZinsausZahlungsdatum) * 30
+                    If DatePart(DateInterval.Day, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) = 31 And Tage > 0 Then Tage = Tage + 1
+                    Tage = Tage - DatePart(DateInterval.Day, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value)
+                    Tage = Tage + DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
+
+                    AuszahlungsBetrag += AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
+
+                    ' Rzv2 is the base for the interest from this payout to the interest date:
+                    ' the payout amount, plus its commitment interest when that interest is
+                    ' compounded into the loan.
+                    Rzv2 = AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
+
+                    ' Zinsen is the base for later period interest. It is everything added to
+                    ' the loan so far, minus capitalized commitment interest and capitalized
+                    ' interest unless each is compounded.
+                    If BetragZinseszinsAddZumDarlehen = True Then
+                        Zinsen = AuszahlungsBetrag
+                        Rzv2 = Rzv2 + BetragBRSTZ
+                    Else
+                        Zinsen = AuszahlungsBetrag - BRSZ_Zuzuschlagen
+                    End If
+
+                    If ZinseszinsZuZu = False Then
+                        'Neu 170409
+                        Zinsen = Zinsen - Zins_Zuzuschlagen
+                    End If
+
+                    BetragZinsen = Math.Round((Rzv2 * Zins * Tage / 36000), 2, MidpointRounding.AwayFromZero)
+
+                    temp2 = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(Tage) & " Tage auf " & FormatCurrency(Rzv2)
+                    If boolZinsVerrechnung = True Then
+                        ''Neu 170409
+                        Zins_Zuzuschlagen += BetragZinsen
+                        temp2 = temp2 & " wurden dem Darlehen zugeschlagen."
+                        AuszahlungsBetrag += BetragZinsen
+                    End If
+                    If ZinseszinsZuZu = True Then Zinsen = Zinsen + BetragZinsen
+                    ''Neu 170409
+                    ZinsenbisTilgung += BetragZinsen + BetragBRSTZ
+                    BetragGesamt += BetragZinsen + BetragBRSTZ
+                    If i = 0 Then
+                        BetragGesamt += Kreditgebührbetrag + Restschuldvers_Betrag
+                    End If
+                    Kreditgebühr = Math.Round(AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value * Disagio_in__NumericUpDown.Value / 100, 2, MidpointRounding.AwayFromZero)
+                    ' Agio is taken as a share of a gross amount, while Disagio is a plain
+                    ' percentage. Example: 1000 with Agio 5 gives 47.62, and with Disagio 2
+                    ' gives 20.00.
+                    Restschuldvers = Math.Round(AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value * Agio_in__NumericUpDown.Value / (100 + Agio_in__NumericUpDown.Value), 2, MidpointRounding.AwayFromZero)
+                    BetragGesamt += Restschuldvers + Kreditgebühr
+                    DataGridView1.Rows.Insert(count, -999, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value, AuszahlungsBetrag, BetragZinsen + BetragBRSTZ, 0, AuszahlungsBetrag, BetragGesamt, 0, temp & temp2)
+                    boolAuszahlungTilgbarkeit = True
+                    count = count + 1
+                End If
+
+                ' Runs only when the next payout falls in a different month. Payouts in the
+                ' same month get no separate commitment rows.
+                If DateDiff(DateInterval.Month, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value) <> 0 Then
+                    '^^^NEU 160529 Filter added
+                    temp = ""
+
+                    If BRSTZins > 0 Then
+                        BetragBRSTZ = 0
+                        Tage = 0
+                        ' When the next payout is on or after the interest date, commitment
+                        ' interest is counted only up to the first of the interest date's
+                        ' month. Example: the 30th minus 29 days.
+                        If CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value) >= BRSTZinsausZahlungsdatum Then
+                            Tage = DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
+                            tempdatum = DateAdd(DateInterval.Day, -Tage + 1, BRSTZinsausZahlungsdatum)
+                        Else
+                            tempdatum = AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value
+                        End If
+                        If DateDiff(DateInterval.Day, BRSTZins_Datum, tempdatum) > 0 Then
+                            ' TageDiff holds months, not days. One commitment row is written
+                            ' per month.
+                            TageDiff = DateDiff(DateInterval.Month, date_temp, tempdatum)
+                            For monat = 0 To TageDiff - 1
+                                If monat = 0 Then
+                                    Tage = 30 - (DatePart(DateInterval.Day, date_temp)) + 1
+                                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, date_temp), DatePart(DateInterval.Month, date_temp)) - DatePart(DateInterval.Day, date_temp)
+                                    If DatePart(DateInterval.Day, date_temp) = 31 Then Tage = Tage + 1
+                                    date_temp = DateAdd(DateInterval.Day, tagegesamt, date_temp)
+                                Else
+                                    Tage = 30
+                                    date_temp = DateAdd(DateInterval.Month, 1, date_temp)
+                                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, date_temp), DatePart(DateInterval.Month, date_temp)) - DatePart(DateInterval.Day, date_temp)
+                                    date_temp = DateAdd(DateInterval.Day, tagegesamt, date_temp)
+                                End If
+
+                                BetragBRSTZ = Math.Round((Darlehenskapital - VarDarlehenskapital2) * BRSTZins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
+
+                                BRSZins_Betrag = BRSZins_Betrag + BetragBRSTZ
+                                If boolBRSTZVerrechnung = True Then
+                                    ''Neu 170409
+                                    BRSZ_Zuzuschlagen += BetragBRSTZ
+                                    AuszahlungsBetrag += BetragBRSTZ
+                                End If
+
+                                If BetragZinseszinsAddZumDarlehen = True Then
+                                    Zinsen = AuszahlungsBetrag
+                                Else
+                                    Zinsen = AuszahlungsBetrag - BRSZ_Zuzuschlagen
+                                End If
+
+                                If ZinseszinsZuZu = False Then
+                                    '170409
+                                    Zinsen = Zinsen - Zins_Zuzuschlagen
+                                End If
+
+                                ''Neu 170409
+                                ZinsenbisTilgung = ZinsenbisTilgung + BetragBRSTZ
+                                BetragGesamt += BetragBRSTZ
+
+                                If BetragBRSTZ > 0 Then
+                                    temp = FormatCurrency(BetragBRSTZ) & " BRSTZ für " & CStr(Tage) & " Tage auf " & FormatCurrency(Darlehenskapital - VarDarlehenskapital2) & ". "
+                                    If boolBRSTZVerrechnung = True Then
+                                        temp = temp & " Werden dem Darlehen zugeschlagen. "
+                                    End If
+                                Else
+                                    temp = "Es fallen keine BRSTZ zu diesem Umsatz an. "
+                                End If
+
+                                DataGridView1.Rows.Insert(count, -999, date_temp, AuszahlungsBetrag, BetragBRSTZ, 0, AuszahlungsBetrag, BetragGesamt, 0, temp)
+                                count = count + 1
+
+                                'Zinseszinsberechnungen für Neueinstieg nach bereits erfolgten Auszahlungen - wenn Zinseszinsberechnung auf Darlehen aufgeschlagen ist
+                                If BetragZinseszinsAddZumDarlehen = True Then
+                                    Tage = DateDiff(DateInterval.Month, date_temp, BRSTZinsausZahlungsdatum) * 30
+                                    'fix day difference
+                                    If DatePart(DateInterval.Day, date_temp) = 31 And Tage > 0 Then Tage = Tage + 1
+                                    Tage = Tage - DatePart(DateInterval.Day, date_temp)
+                                    Tage = Tage + DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
+
+                                    BetragZinsen = Math.Round(BetragBRSTZ * Zins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
+                                    temp2 = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(BetragZinsen) _
+                                    & " für " & CStr(Tage) & " Tage auf " & FormatCurrency(BetragBRSTZ)
+                                    If boolZinsVerrechnung = True Then
+                                        temp2 = temp2 & " werden dem Darlehen am Zinstermin zugeschlagen. "
+                                        ''Neu 170409
+                                        Zins_Zuzuschlagen += BetragZinsen
+                                        AuszahlungsBetrag += BetragZinsen
+                                    End If
+                                    If ZinseszinsZuZu = True Then Zinsen += BetragZinsen
+                                    ''170409
+                                    ZinsenbisTilgung = ZinsenbisTilgung + BetragZinsen
+                                    BetragGesamt += BetragZinsen
+                                    DataGridView1.Rows.Insert(count, -999, date_temp, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, 0, temp2)
+                                    count = count + 1
+                                End If
+                            Next monat
+                            If TageDiff > 0 Then date_temp = DateAdd(DateInterval.Day, 1, date_temp)
+                        End If
+                    End If
+                End If
+
+                'TilgungsfreieZinsen
+                If CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) < BRSTZinsausZahlungsdatum And CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value) >= BRSTZinsausZahlungsdatum And BRSTZinsausZahlungsdatum < Tilgungsbeginn AndAlso (BRSTZinsausZahlungsdatum > letztesDatum And BRSTZinsausZahlungsdatum > CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value)) Then
+                    ' One period's interest. Example: 10000 at 4 % with Ratenanzahl 4 gives
+                    ' 100.00.
+                    BetragZinsen = Math.Round((Zinsen * Zins / Ratenanzahl / 100), 2, MidpointRounding.AwayFromZero)
+                    temp2 = "Zinsen am Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(360 / Ratenanzahl) & " Tage auf " & FormatCurrency(Zinsen) & "."
+                    If boolZinsVerrechnung = True Then
+                        ''Neu 170409
+                        Zins_Zuzuschlagen = Zins_Zuzuschlagen + BetragZinsen
+                        AuszahlungsBetrag += BetragZinsen
+                        temp2 = temp2 + " Wurden dem Darlehen zugeschlagen."
+                    End If
+                    If ZinseszinsZuZu = True Then
+                        Zinsen = Zinsen + BetragZinsen
+                    End If
+                    ''Neu 170409
+                    ZinsenbisTilgung = ZinsenbisTilgung + (BetragZinsen + BetragBRSTZ)
+                    BetragGesamt = BetragGesamt + BetragZinsen
+                    DataGridView1.Rows.Insert(count, -999, BRSTZinsausZahlungsdatum, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, 0, temp2)
+                    count = count + 1
+                    letztesDatum = BRSTZinsausZahlungsdatum
+                    c = c + 1
+                End If
+
+            Next j
+
+        Next i
+
+        temp = ""
+        BetragBRSTZ = 0
+        Tage = 0
+        ' i here is the index of the last payout, left over from the loop above.
+        If BRSTZins > 0 AndAlso DateDiff(DateInterval.Day, BRSTZins_Datum, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) > 0 Then
+            Tage = Tage - DatePart(DateInterval.Day, date_temp)
+            Tage = Tage + DatePart(DateInterval.Day, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value)
+
+            BetragBRSTZ = Math.Round((Darlehenskapital - VarDarlehenskapital2) * BRSTZins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
+            BRSZins_Betrag = BRSZins_Betrag + BetragBRSTZ
+            If boolBRSTZVerrechnung = True Then
+                ''Neu 170409
+                BRSZ_Zuzuschlagen += BetragBRSTZ
+                AuszahlungsBetrag += BetragBRSTZ
+            End If
+            If BetragBRSTZ > 0 Then
+                temp = FormatCurrency(BetragBRSTZ) & " BRSTZ für " & CStr(Tage) & " Tage auf " & FormatCurrency(Darlehenskapital - VarDarlehenskapital2) & ". "
+                If boolBRSTZVerrechnung = True Then
+                    temp = temp & " Werden dem Darlehen zugeschlagen. "
+                End If
+            Else
+                temp = "Es fallen keine BRSTZ zu diesem Umsatz an. "
+            End If
+        End If
+
+        ' i is 0 only when there is a single payout. With more payouts, the flat fees were
+        ' already added at i = 0 inside the loop, so they are counted once either way.
+        If i = 0 Then
+            BetragGesamt = BetragGesamt + (Kreditgebührbetrag + Restschuldvers_Betrag)
+        End If
+
+        AuszahlungsBetrag = AuszahlungsBetrag + AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
+        Rzv2 = AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
+
+        If BetragZinseszinsAddZumDarlehen = True Then
+            Zinsen = AuszahlungsBetrag
+            Rzv2 = Rzv2 + BetragBRSTZ
+        Else
+            Zinsen = AuszahlungsBetrag - BRSZ_Zuzuschlagen
+        End If
+
+        If ZinseszinsZuZu = False Then
+            Zinsen = Zinsen - Zins_Zuzuschlagen
+        End If
+
+        ' Interest on the last payout for the leftover days from the period split above, up to
+        ' Ratenbeginn.
+        BetragZinsen = Math.Round((Rzv2 * Zins * rest / 36000), 2, MidpointRounding.AwayFromZero)
+        temp2 = "Zinsen bis Ratenbeginn " & FormatCurrency(BetragZinsen) & " für " & CStr(rest) & " Tage auf " & FormatCurrency(Rzv2)
+        If boolZinsVerrechnung = True Then
+            Zins_Zuzuschlagen = Zins_Zuzuschlagen + BetragZinsen
+            temp2 = temp2 & " wurden dem Darlehen zugeschlagen. "
+            AuszahlungsBetrag += BetragZinsen
+        End If
+        If ZinseszinsZuZu = True Then
+            Zinsen += BetragZinsen
+        End If
+        ''NEU 170409 BRTZ
+        ZinsenbisTilgung += BetragZinsen + BetragBRSTZ
+
+        Kreditgebühr = Math.Round(AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value * Disagio_in__NumericUpDown.Value / 100, 2, MidpointRounding.AwayFromZero)
+        Restschuldvers = Math.Round(AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value * Agio_in__NumericUpDown.Value / (100 + Agio_in__NumericUpDown.Value), 2, MidpointRounding.AwayFromZero)
+
+        BetragGesamt += BetragZinsen + BetragBRSTZ + Restschuldvers + Kreditgebühr
+
+        DataGridView1.Rows.Insert(count, -999, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value, AuszahlungsBetrag, BetragZinsen + BetragBRSTZ, 0, AuszahlungsBetrag, BetragGesamt, 0, temp & temp2)
+        count = count + 1
+        TilgungsplanOffset = count
+
+        'Tilgungsfreie Monate
+        Datum = DateAdd(DateInterval.Month, ((monate * 12 / Ratenanzahl) * (-1)), Tilgungsbeginn)
+
+        ' This is the rate per instalment period, not per day. Example: 6 % at Ratenanzahl 12
+        ' gives 0.005.
+        Tageszinsen = Zins / Ratenanzahl / 100
+        ' Adds room for the interest-only periods before Tilgungsbeginn. The grid is grown,
+        ' and those rows are filled by index rather than inserted.
+        TilgungsplanOffset += monate
+        ' Must happen before SetValues below, which writes by row index.
+        DataGridView1.RowCount = TilgungsplanOffset
+        For j = 0 To monate - 1
+            BetragZinsen = Math.Round((Zinsen * Tageszinsen), 2, MidpointRounding.AwayFromZero)
+            temp2 = "Zinszahlung für " & CStr(12 / Ratenanzahl * 30) & " Tage auf " & FormatCurrency(Zinsen)
+            If boolZinsVerrechnung = True Then temp2 = temp2 & " wurden dem Darlehen zugeschlagen. "
+            DatumTageszinsen = DateAdd(DateInterval.Month, 12 / Ratenanzahl * (j), Datum)
+            BetragGesamt += BetragZinsen
+            ZinsenbisTilgung = ZinsenbisTilgung + BetragZinsen
+            If boolZinsVerrechnung = True Then
+                Zins_Zuzuschlagen += BetragZinsen
+                AuszahlungsBetrag += BetragZinsen
+            End If
+            If ZinseszinsZuZu = True Then
+                Zinsen += BetragZinsen
+            End If
+
+            DataGridView1.Rows(j + TilgungsplanOffset - monate).SetValues(-999, DatumTageszinsen, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, BetragTilgungsfrei, temp2)
+        Next j
+
+        ' Replaces the -999 placeholders with running numbers ending at 0. Example: 5 rows
+        ' become -4 to 0. Instalments then start at 1.
+        For i = 0 To TilgungsplanOffset - 1
+            DataGridView1(DGV0_lfdNr.Index, i).Value = -TilgungsplanOffset + i + 1
+        Next
+        ' Instalments run on everything added to the loan before Tilgungsbeginn, not only the
+        ' paid-out capital.
+        Kapital = AuszahlungsBetrag
+        Laufzeit_bis_Tilgung = Raten_bis_Tilgung(Kapital, Zins, Tilgung, Restdarlehen)
+        ' Rounds the period count up. Example: 47.3 becomes 48 rows.
+        intLaufzeit_bis_Tilgung = CInt(Math.Round(Laufzeit_bis_Tilgung, 4, MidpointRounding.AwayFromZero) + 0.5)
+
+        ' TilgungsplanOffset rows before Tilgungsbeginn come first, then one row per
+        ' instalment.
+        DataGridView1.RowCount = intLaufzeit_bis_Tilgung + TilgungsplanOffset
+
+        ZahlungsZahl = DataGridView1.RowCount
+        setzeSlider(intLaufzeit_bis_Tilgung)
+        ' Same month-end test as booltageszinseszinsen. When it is set, each instalment date
+        ' is pushed to the last day of its month.
+        If DateTime.DaysInMonth(Year(Tilgungsbeginn), Month(Tilgungsbeginn)) = Tilgungsbeginn.Day Then isSchaltjahr = True
+
+        Dim txt As String
+        Dim txt2 As String = ""
+        If Darlehensart = "Tilgungsdarlehen" Then
+            ' Tilgungsdarlehen: the principal part is fixed as the rate minus the first
+            ' period's interest. Example: rate 500 on 100000 at 0.0025 gives 250 interest and
+            ' 250 principal.
+            Ratenzins = Math.Round(RateUpDown1.Value, 2, MidpointRounding.AwayFromZero) - Math.Round(Kapital * Tageszinsen, 2, MidpointRounding.AwayFromZero)
+            For i = TilgungsplanOffset To ZahlungsZahl - 1
+
+                If i < ZahlungsZahl - 1 Then
+
+                    BetragZinsen = Math.Round(Kapital * Tageszinsen, 2, MidpointRounding.AwayFromZero)
+                    BetragGesamt += BetragZinsen
+                    Restschuld = Kapital - Ratenzins
+                    BetragTilgungsfrei = BetragTilgungsfrei + Ratenzins
+                Else
+
+                    BetragZinsen = Math.Round(Kapital * Tageszinsen, 2, MidpointRounding.AwayFromZero)
+                    BetragGesamt += BetragZinsen
+                    ' The last instalment repays everything down to Restdarlehen.
+                    Ratenzins = Kapital - Restdarlehen
+                    BetragTilgungsfrei = BetragTilgungsfrei + Ratenzins
+                    Restschuld = Kapital - Ratenzins
+                    If Restdarlehen > 0 Then txt2 = "Das restliche Darlehen von " & FormatCurrency(Restdarlehen) & " ist zum nächsten Tilgungs-/Zinstermin zurückzuzahlen. "
+                End If
+                ' Instalment dates step from Tilgungsbeginn by 12 / Ratenanzahl months.
+                DatumTageszinsen = DateAdd(DateInterval.Month, (i - TilgungsplanOffset) * 12 / Ratenanzahl, Tilgungsbeginn)
+                If isSchaltjahr = True Then
+                    tagegesamt = DateTime.DaysInMonth(Year(DatumTageszinsen), Month(DatumTageszinsen))
+                    tagegesamt = tagegesamt - DatumTageszinsen.Day
+                    DatumTageszinsen = DateAdd(DateInterval.Day, tagegesamt, DatumTageszinsen)
+                End If
+                ' Example: Tilgung 250 at Ratenanzahl 12 on 100000 gives 3 % a year.
+                BetragTilgung_pa = (Tilgung * Ratenanzahl) / Darlehenskapital
+                BetragTilgung_rest = Tilgung / Kapital
+                txt = "Tilgung ist bei " & Format(BetragTilgung_pa, "0.000000%") & " p.a. des Darlehenskapitals und " & Format(BetragTilgung_rest, "0.000000%") & "  der Restschuld"
+                DataGridView1.Rows.Item(i).SetValues(i - TilgungsplanOffset + 1, DatumTageszinsen, Kapital, BetragZinsen, Ratenzins, Restschuld, BetragGesamt, BetragTilgungsfrei, txt2 & txt)
+                Kapital = Restschuld
+            Next i
+
+        Else
+            'Zinszahlungsdarlehen und Annuitätsdarlehen
+            txt = ""
+            Restschuld = Kapital
+            For i = TilgungsplanOffset To ZahlungsZahl - 1
+
+                If i < ZahlungsZahl - 1 Then
+
+                    BetragZinsen = Math.Round(Kapital * Tageszinsen, 2, MidpointRounding.AwayFromZero)
+                    BetragGesamt += BetragZinsen
+                    Ratenzins = Math.Round(Rate, 2, MidpointRounding.AwayFromZero) - BetragZinsen
+                    ' Principal never exceeds the remaining debt, so Restschuld does not go
+                    ' below zero.
+                    If Ratenzins > Restschuld Then Ratenzins = Restschuld
+                    Restschuld = Kapital - Ratenzins
+                    BetragTilgung_pa = (Ratenzins * Ratenanzahl) / Darlehenskapital
+                    ' Guards the division once the debt is fully repaid.
+                    If Kapital > 0 Then
+                        BetragTilgung_rest = Ratenzins / Kapital
+                    Else
+                        BetragTilgung_rest = 0
+                    End If
+
+                    If Darlehensart <> "Zinszahlungsdarlehen" Then txt = "Tilgung ist bei " & Format(BetragTilgung_pa, "0.000000%") & " p.a. des Darlehenskapitals und " & Format(BetragTilgung_rest, "0.000000%") & "  der Restschuld"
+                    BetragTilgungsfrei = BetragTilgungsfrei + Ratenzins
+                Else
+
+                    BetragZinsen = Math.Round(Kapital * Tageszinsen, 2, MidpointRounding.AwayFromZero)
+                    BetragGesamt += BetragZinsen
+
+                    '160810
+                    If Darlehensart = "Zinszahlungsdarlehen" Then
+                        Ratenzins = 0
+                        txt2 = "Das Darlehen von " & FormatCurrency(Restschuld) & " ist zum nächsten Tigungs-/Zinstermin zurückzuzahlen. "
+
+                    Else
+                        ' For the other kinds, the last row repays the whole remaining
+                        ' Kapital.
+                        Restschuld = 0
+                        Ratenzins = Kapital
+                        If Restdarlehen > 0 Then
+                            txt2 = "Rückzahlung des Restdarlehens von " & FormatCurrency(Restdarlehen) & " enthalten. "
+                        Else
+                            txt2 = "Das restliche Darlehen von " & FormatCurrency(Kapital) & " ist zum nächsten Tilgungs-/Zinstermin zurückzuzahlen. "
+                        End If
+
+                    End If
+
+                    BetragTilgung_pa = (Ratenzins * Ratenanzahl) / Darlehenskapital
+                    If Kapital > 0 Then
+                        BetragTilgung_rest = Ratenzins / Kapital
+                    Else
+                        BetragTilgung_rest = 0
+                    End If
+
+                    If Darlehensart <> "Zinszahlungsdarlehen" Then txt = "Tilgung ist bei " & Format(BetragTilgung_pa, "0.000000%") & " p.a. des Darlehenskapitals und " & Format(BetragTilgung_rest, "0.000000%") & "  der Restschuld"
+
+                    BetragTilgungsfrei = BetragTilgungsfrei + Ratenzins
+                    Restschuld = Kapital - Ratenzins
+                End If
+                DatumTageszinsen = DateAdd(DateInterval.Month, (i - TilgungsplanOffset) * 12 / Ratenanzahl, Tilgungsbeginn)
+                If isSchaltjahr = True Then
+                    tagegesamt = DateTime.DaysInMonth(Year(DatumTageszinsen), Month(DatumTageszinsen))
+                    tagegesamt = tagegesamt - DatumTageszinsen.Day
+                    DatumTageszinsen = DateAdd(DateInterval.Day, tagegesamt, DatumTageszinsen)
+                End If
+                DataGridView1.Rows.Item(i).SetValues(i - TilgungsplanOffset + 1, DatumTageszinsen, Kapital, BetragZinsen, Ratenzins, Restschuld, BetragGesamt, BetragTilgungsfrei, txt2 & txt)
+                Kapital = Restschuld
+            Next i
+
+        End If
+
+        isLoading = False
+
+        MakeChart()
+        MakeInfoText()
+
+        ToolStripStatusLabel1.Image = My.Resources.info
+        ToolStripStatusLabel1.Text = "Tilgungsplan wurde neu berechnet."
+        Timer1.Start()
+
+        ' Selects the instalment matching the slider. Instalment rows start at
+        ' TilgungsplanOffset, so a slider value of 1 is the first instalment.
+        DataGridView1.Rows.Item(LaufzeitTrackBar1.Value + TilgungsplanOffset - 1).Selected = True
+        DataGridView1.FirstDisplayedScrollingRowIndex = LaufzeitTrackBar1.Value + TilgungsplanOffset - 1
+
+    End Sub
+End Class

@@ -4,10 +4,6 @@ Imports System.Math
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    'Schlüssel-IDs für den Update-Dienst (eigene Werte eintragen)
-    Public Const m_lKeyID As UInteger = 0UI
-    Public Const m_lKeyIDEx1 As UInteger = 0UI
-
     Public isLoading As Boolean = True
     Public isKapitalchange As Boolean = True
     Public isFinBausteine_dirty As Boolean = False

@@ -1,0 +1,37 @@
+''' <summary>
+''' Opens the program's main window on the test thread as the program does, and answers the
+''' message boxes and dialogs that a job shows while it runs.
+''' </summary>
+Module Hilfen
+
+    Function Hauptfenster() As KrEditor_Mini_1_9_5.MainForm
+        Dim f = KrEditor_Mini_1_9_5.My.MyProject.Forms.MainForm
+        If Not f.Visible Then
+            f.Show()
+            Application.DoEvents()
+        End If
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Closes the next windows that open over the main window with the given answers, in turn;
+    ''' a window that was set up by Vorbereiten gets that done first (values typed in).
+    ''' </summary>
+    Sub Antworte(ParamArray Antworten As Object())
+        Dim Rest As New Queue(Of Object)(Antworten)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               If Rest.Count = 0 Then t.Stop() : Return
+                               Dim Oben As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
+                               If Oben Is Nothing Then Return
+                               Dim a As Object = Rest.Dequeue()
+                               If TypeOf a Is Action(Of Form) Then
+                                   CType(a, Action(Of Form))(Oben)
+                               Else
+                                   Oben.DialogResult = CType(a, DialogResult)
+                               End If
+                           End Sub
+        t.Start()
+    End Sub
+
+End Module

@@ -396,4 +396,265 @@ Partial Class MainForm
         TilgungVerrechnungSofort = Tilgung_sofort_CheckBox2.Checked
     End Sub
 
+    '*** Auszahlungen ***
+
+    ''' <summary>
+    ''' Writes the payouts into the grid in date order; the last one stays last, as it is the full
+    ''' payout that holds the rest of the loan.
+    ''' </summary>
+    Private Sub Auszahlungen_setzen(Auszahlungen As List(Of Auszahlungen_Datas))
+        Dim Vollauszahlung As Auszahlungen_Datas = Auszahlungen.Last()
+        AuszahlungenDataGridView2.Rows.Clear()
+        For Each a As Auszahlungen_Datas In Auszahlungen.Take(Auszahlungen.Count - 1).OrderBy(Function(x) x.Auszahlungstag).Concat({Vollauszahlung})
+            AuszahlungenDataGridView2.Rows.Add(a.Auszahlungstag, a.Auszahlungstext, a.Auszahlungsbetrag)
+        Next
+        Auszahlungen_berechnen()
+        Tilgungsplan()
+    End Sub
+
+    Private Sub Neue_Auszahlung_Button1_Click(sender As Object, e As EventArgs) Handles Neue_Auszahlung_Button1.Click
+        If Neue_Auszahlung_Dialog1.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+        Dim Auszahlungen As List(Of Auszahlungen_Datas) = Auszahlungen_lesen().ToList()
+        Auszahlungen.Insert(Auszahlungen.Count - 1, New Auszahlungen_Datas With {.Auszahlungstag = nA_Datum.Date, .Auszahlungstext = nA_Text, .Auszahlungsbetrag = nA_Betrag})
+        Auszahlungen_setzen(Auszahlungen)
+    End Sub
+
+    Private Sub Ändern_Auszahlung_Button2_Click(sender As Object, e As EventArgs) Handles Ändern_Auszahlung_Button2.Click
+        If AuszahlungenDataGridView2.CurrentRow Is Nothing Then Exit Sub
+        Dim Zeile As Integer = AuszahlungenDataGridView2.CurrentRow.Index
+        If AuszÄndernForm.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+        Dim Auszahlungen As List(Of Auszahlungen_Datas) = Auszahlungen_lesen().ToList()
+        Auszahlungen(Zeile).Auszahlungstag = AuszÄndernForm.ÄnderunDatum.Date
+        Auszahlungen(Zeile).Auszahlungstext = AuszÄndernForm.ÄnderungText
+        Auszahlungen(Zeile).Auszahlungsbetrag = AuszÄndernForm.ÄnderungBetrag
+        Auszahlungen_setzen(Auszahlungen)
+    End Sub
+
+    Private Sub Auszahlung_löschen_Button3_Click(sender As Object, e As EventArgs) Handles Auszahlung_löschen_Button3.Click
+        If AuszahlungenDataGridView2.CurrentRow Is Nothing OrElse AuszahlungenDataGridView2.CurrentRow.Index = AuszahlungenDataGridView2.Rows.Count - 1 Then Exit Sub
+        Dim Auszahlungen As List(Of Auszahlungen_Datas) = Auszahlungen_lesen().ToList()
+        Auszahlungen.RemoveAt(AuszahlungenDataGridView2.CurrentRow.Index)
+        Auszahlungen_setzen(Auszahlungen)
+    End Sub
+
+    '*** Datei ***
+
+    ''' <summary>
+    ''' A project file holds one loan and its payouts as XML.
+    ''' </summary>
+    Private Shared ReadOnly Projektformat As New Xml.Serialization.XmlSerializer(GetType(Object()), {GetType(Darlehen_Datas), GetType(Auszahlungen_Datas())})
+
+    Private Sub ÖffnenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ÖffnenToolStripMenuItem1.Click, ÖffnenToolStripMenuItem.Click
+        OpenFileDialog1.InitialDirectory = My.Settings.my_Datei_Speicherpfad
+        If OpenFileDialog1.ShowDialog(Me) = DialogResult.OK Then Projekt_laden(OpenFileDialog1.FileName)
+    End Sub
+
+    Private Sub SpeichernToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SpeichernToolStripMenuItem1.Click, SpeichernToolStripMenuItem.Click
+        SaveFileDialog1.InitialDirectory = My.Settings.my_Datei_Speicherpfad
+        If SaveFileDialog1.ShowDialog(Me) = DialogResult.OK Then Projekt_speichern(SaveFileDialog1.FileName)
+    End Sub
+
+    Public Sub Projekt_speichern(Datei As String)
+        Using Datenstrom As New IO.FileStream(Datei, IO.FileMode.Create)
+            Projektformat.Serialize(Datenstrom, New Object() {Darlehen_lesen(), Auszahlungen_lesen()})
+        End Using
+        Zuletzt_verwendet(Datei)
+    End Sub
+
+    Public Sub Projekt_laden(Datei As String)
+        Dim Projekt As Object()
+        Using Datenstrom As New IO.FileStream(Datei, IO.FileMode.Open)
+            Projekt = CType(Projektformat.Deserialize(Datenstrom), Object())
+        End Using
+        Darlehen_laden(CType(Projekt(0), Darlehen_Datas), CType(Projekt(1), Auszahlungen_Datas()))
+        Tilgungsplan()
+        Zuletzt_verwendet(Datei)
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the folder of the file and the five files used last in My.Settings.
+    ''' </summary>
+    Private Sub Zuletzt_verwendet(Datei As String)
+        Dim s = My.Settings
+        s.my_Datei_Speicherpfad = IO.Path.GetDirectoryName(Datei)
+        If Datei <> s.my_zuletzt_verwendet1 Then
+            s.my_zuletzt_verwendet5 = s.my_zuletzt_verwendet4 : s.my_zuletzt_verwendet4 = s.my_zuletzt_verwendet3
+            s.my_zuletzt_verwendet3 = s.my_zuletzt_verwendet2 : s.my_zuletzt_verwendet2 = s.my_zuletzt_verwendet1
+            s.my_zuletzt_verwendet1 = Datei
+        End If
+    End Sub
+
+    Private Sub BeendenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles BeendenToolStripMenuItem1.Click, BeendenToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    '*** Finanzierungsplan ***
+
+    Private FB_bearb_Nummer As Integer
+
+    Private Sub Darlehen_übernehmen_Button_Click(sender As Object, e As EventArgs) Handles Darlehen_übernehmen_Button.Click
+        Dim Nummer As Integer = Finanzierungsbausteine_DataGridView2.Rows.Count
+        If FB_bearb Then
+            Nummer = FB_bearb_Nummer
+            For i As Integer = FinPlanAuszahlungenDataGridView.Rows.Count - 1 To 0 Step -1
+                If FinPlanAuszahlungenDataGridView(DGV3_DarlNummer.Index, i).Value = Nummer Then FinPlanAuszahlungenDataGridView.Rows.RemoveAt(i)
+            Next
+        Else
+            Finanzierungsbausteine_DataGridView2.Rows.Add()
+            Finanzierungsbausteine_DataGridView2(DGV2_Kontobezeichnung.Index, Nummer).Value = "Darlehen " & (Nummer + 1)
+        End If
+        Dim d As Darlehen_Datas = Darlehen_lesen()
+        Dim Name As String = Finanzierungsbausteine_DataGridView2(DGV2_Kontobezeichnung.Index, Nummer).Value
+        ' Rates are kept as fractions of 1, as the percent formats of the columns show them.
+        Finanzierungsbausteine_DataGridView2.Rows(Nummer).SetValues(Nummer, Name, d.Darlehensart, d.Darlehenskapital, d.Zins / 100, d.Tilgung / 100, d.TilgungVerrechnungSofort,
+            d.Tilgungsintervall, d.Datum_Vollauszahlung, d.Tilgungsbeginn, d.gewünschte_Laufzeit, d.Laufzeitintervall, d.Restdarlehen, d.Disagio / 100, d.Disagio_finanziert,
+            d.Disagiobetrag, d.Agio / 100, d.Agiobetrag, d.Kreditgebühr_Prozent / 100, d.Kreditgebührbetrag, d.Kreditgebühr_Auswahl, d.Restschuldvers_Prozent / 100,
+            d.Restschuldvers_Betrag, d.Restschuldvers_Auswahl, Auszahlungen_Anzahl, d.BRSTZins / 100, d.BRSTZins_Datum, d.BRSTZins_Zahlung, d.Erste_Rate_Zahlung,
+            d.ZinsenbisTilgung_Zahlung, d.BRSZ_verzinsen, d.Zinseszins_berechnen)
+        For Each r As DataGridViewRow In AuszahlungenDataGridView2.Rows
+            FinPlanAuszahlungenDataGridView.Rows.Add(Nummer, Name, r.Cells(DGV1_Auszahlungstag.Index).Value, r.Cells(DGV1_Auszahlungstext.Index).Value, r.Cells(DGV1_Auszahlungsbetrag.Index).Value,
+                r.Cells(DGV1_NettoAuszahlung.Index).Value, r.Cells(DGV1_Auszahlung_in_Prozent.Index).Value, r.Cells(DGV1_Auszahlung_gesamt.Index).Value, r.Cells(DGV1_Number.Index).Value)
+        Next
+        If FB_bearb Then
+            FB_bearb = False
+            Darlehen_laden(Darlehen_BackUp, Ausz_Backup)
+            Tilgungsplan()
+        End If
+        isFinBausteine_dirty = True
+        Finanzplan_berechnen()
+    End Sub
+
+    ''' <summary>
+    ''' Loads the selected Baustein and its payouts into the main data for editing; the loan that
+    ''' was there waits in Darlehen_BackUp and Ausz_Backup until "Darlehen übernehmen".
+    ''' </summary>
+    Private Sub FBaustein_bearbeiten_Click(sender As Object, e As EventArgs) Handles FBaustein_bearbeiten.Click
+        If Finanzierungsbausteine_DataGridView2.CurrentRow Is Nothing Then Exit Sub
+        If Not FB_bearb Then
+            Darlehen_BackUp = Darlehen_lesen()
+            Ausz_Backup = Auszahlungen_lesen()
+        End If
+        FB_bearb = True
+        FB_bearb_Nummer = Finanzierungsbausteine_DataGridView2.CurrentRow.Index
+        Dim z As DataGridViewCellCollection = Finanzierungsbausteine_DataGridView2.CurrentRow.Cells
+        Dim d As New Darlehen_Datas With {
+            .Darlehensart = z(DGV2_Darlehensart.Index).Value, .Darlehenskapital = z(DGV2_Darlehenshöhe.Index).Value, .Zins = z(DGV2_Zinssatz.Index).Value * 100,
+            .Tilgung = z(DGV2_Tilgung.Index).Value * 100, .TilgungVerrechnungSofort = z(DGV2_TilgungSofort.Index).Value, .Tilgungsintervall = z(DGV2_Tilgungsintervall.Index).Value,
+            .Datum_Vollauszahlung = z(DGV2_Auszahlungstag.Index).Value, .Tilgungsbeginn = z(DGV2_Tilgungsbeginn.Index).Value, .gewünschte_Laufzeit = z(DGV2_Laufzeit.Index).Value,
+            .Laufzeitintervall = z(DGV2_Laufzeitintervall.Index).Value, .Restdarlehen = z(DGV2_Restdarlehen.Index).Value, .Disagio = z(DGV2_Disagio_Proz.Index).Value * 100,
+            .Disagio_finanziert = z(DGV2_DisagioFinanziert.Index).Value, .Disagiobetrag = z(DGV2_Disagiobetrag.Index).Value, .Agio = z(DGV2_AgioProz.Index).Value * 100,
+            .Agiobetrag = z(DGV2_Agiobetrag.Index).Value, .Kreditgebühr_Prozent = z(DGV2_KreditgebührProz.Index).Value * 100, .Kreditgebührbetrag = z(DGV2_Kreditgebührbetrag.Index).Value,
+            .Kreditgebühr_Auswahl = z(DGV2_KreditgebVerrechnung.Index).Value, .Restschuldvers_Prozent = z(DGV2_RestschuldversProz.Index).Value * 100,
+            .Restschuldvers_Betrag = z(DGV2_RestschuldversicherungBetrag.Index).Value, .Restschuldvers_Auswahl = z(DGV2_Restschuldversicherungsverrechnung.Index).Value,
+            .BRSTZins = z(DGV2_BRST_Zinssatz.Index).Value * 100, .BRSTZins_Datum = z(DGV2_BRSTZInsen_Datum.Index).Value, .BRSTZins_Zahlung = z(DGV2_BRSTZins_Verrechnung.Index).Value,
+            .Erste_Rate_Zahlung = z(DGV2_Höhe_erste_Rate.Index).Value, .ZinsenbisTilgung_Zahlung = z(DGV2_Zinsen_bis_Tilgung.Index).Value,
+            .BRSZ_verzinsen = z(DGV2_BRSTZ_verzinsen.Index).Value, .Zinseszins_berechnen = z(DGV2_Zinseszins_berechnen.Index).Value}
+        Dim Auszahlungen = From r As DataGridViewRow In FinPlanAuszahlungenDataGridView.Rows Where r.Cells(DGV3_DarlNummer.Index).Value = FB_bearb_Nummer
+                           Select New Auszahlungen_Datas With {.Auszahlungstag = r.Cells(DGV3_Auszahlungstag.Index).Value, .Auszahlungstext = r.Cells(DGV3_Auszahlugstext.Index).Value,
+                                                               .Auszahlungsbetrag = r.Cells(DGV3_Auszahlungsbeträge.Index).Value}
+        Darlehen_laden(d, Auszahlungen.ToArray())
+        Tilgungsplan()
+        TabControl1.SelectedTab = TabPage1
+    End Sub
+
+    ''' <summary>
+    ''' Builds the total plan and its chart anew from every Baustein.
+    ''' </summary>
+    Private Sub Finanzplan_berechnen()
+        Bausteinanzahl = CUInt(Finanzierungsbausteine_DataGridView2.Rows.Count)
+        GesamtPlanDataGridView3.Rows.Clear()
+        For i As Integer = 0 To CInt(Bausteinanzahl) - 1
+            AddBaustein(i)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A financing plan file holds the cells of the Bausteine grid and of their payouts grid as
+    ''' XML.
+    ''' </summary>
+    Private Shared ReadOnly Planformat As New Xml.Serialization.XmlSerializer(GetType(Object()()()))
+
+    Private Shared Function Zeilen(Tabelle As DataGridView) As Object()()
+        Return (From r As DataGridViewRow In Tabelle.Rows Select (From c As DataGridViewCell In r.Cells Select c.Value).ToArray()).ToArray()
+    End Function
+
+    Private Sub FPlan_speichern_Button_Click(sender As Object, e As EventArgs) Handles FPlan_speichern_Button.Click
+        Dim Filter As String = SaveFileDialog1.Filter
+        SaveFileDialog1.Filter = "KrEditor-Mini-Finanzierungsplan |*.krmf"
+        If SaveFileDialog1.ShowDialog(Me) = DialogResult.OK Then FPlan_speichern(SaveFileDialog1.FileName)
+        SaveFileDialog1.Filter = Filter
+    End Sub
+
+    Private Sub FPlan_Laden_Button_Click(sender As Object, e As EventArgs) Handles FPlan_Laden_Button.Click
+        Dim Filter As String = OpenFileDialog1.Filter
+        OpenFileDialog1.Filter = "KrEditor-Mini-Finanzierungsplan |*.krmf"
+        If OpenFileDialog1.ShowDialog(Me) = DialogResult.OK Then FPlan_laden(OpenFileDialog1.FileName)
+        OpenFileDialog1.Filter = Filter
+    End Sub
+
+    Public Sub FPlan_speichern(Datei As String)
+        Using Datenstrom As New IO.FileStream(Datei, IO.FileMode.Create)
+            Planformat.Serialize(Datenstrom, New Object()()() {Zeilen(Finanzierungsbausteine_DataGridView2), Zeilen(FinPlanAuszahlungenDataGridView)})
+        End Using
+        isFinBausteine_dirty = False
+    End Sub
+
+    ''' <summary>
+    ''' Reads a financing plan. Where Bausteine are there already, DialogBox2 asks: OK adds the
+    ''' loaded ones behind them, Yes replaces them, No loads nothing.
+    ''' </summary>
+    Public Sub FPlan_laden(Datei As String)
+        Dim Plan As Object()()()
+        Using Datenstrom As New IO.FileStream(Datei, IO.FileMode.Open)
+            Plan = CType(Planformat.Deserialize(Datenstrom), Object()()())
+        End Using
+        If Finanzierungsbausteine_DataGridView2.Rows.Count > 0 Then
+            Select Case DialogBox2.ShowDialog(Me)
+                Case DialogResult.Yes
+                    Finanzierungsbausteine_DataGridView2.Rows.Clear()
+                    FinPlanAuszahlungenDataGridView.Rows.Clear()
+                Case Is <> DialogResult.OK
+                    Exit Sub
+            End Select
+        End If
+        Dim Versatz As Integer = Finanzierungsbausteine_DataGridView2.Rows.Count
+        For Each Zeile As Object() In Plan(0)
+            Zeile(0) += Versatz
+            Finanzierungsbausteine_DataGridView2.Rows.Add(Zeile)
+        Next
+        For Each Zeile As Object() In Plan(1)
+            Zeile(0) += Versatz
+            FinPlanAuszahlungenDataGridView.Rows.Add(Zeile)
+        Next
+        Finanzplan_berechnen()
+    End Sub
+
+    '*** Drucken ***
+
+    Private Sub DruckenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles DruckenToolStripMenuItem1.Click, DruckenToolStripMenuItem.Click
+        AusdruckFormular.Show()
+    End Sub
+
+    Private Sub FinanzplanDrucken_Click(sender As Object, e As EventArgs) Handles FinanzplanDrucken.Click
+        FinanzplanAusdruck.Show()
+    End Sub
+
+    '*** Hilfe ***
+
+    Private Sub InfoÜberKreditorToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles InfoÜberKreditorToolStripMenuItem1.Click, InfoÜberKreditorToolStripMenuItem.Click
+        With My.Application.Info
+            MessageBox.Show(Me, .Title & vbCrLf & "Version " & .Version.ToString() & vbCrLf & .Copyright & vbCrLf & vbCrLf & .Description, "Info über " & .Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End With
+    End Sub
+
+    Private Sub HilfeÖffnenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HilfeÖffnenToolStripMenuItem.Click, HilfedateiToolStripMenuItem.Click
+        Help.ShowHelp(Me, IO.Path.Combine(Application.StartupPath, HelpProvider1.HelpNamespace.Replace("\"c, IO.Path.DirectorySeparatorChar)))
+    End Sub
+
+    Private Sub NachUpdateSuchenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NachUpdateSuchenToolStripMenuItem.Click
+        If Not Uc.OpenUpdateSrv(UpdateResProc) Then
+            MessageBox.Show(Me, Uc.ErrStr, "Nach Update suchen", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
+    End Sub
+
 End Class

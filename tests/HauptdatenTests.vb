@@ -19,4 +19,76 @@ Public Class HauptdatenTests
         Assert.Equal("Tilgungsplan wurde neu berechnet.", f.ToolStripStatusLabel1.Text)
     End Sub
 
+    <Fact>
+    Sub Neues_Kapital_gibt_Rate_und_Plan_nach_Formel()
+        Dim f = Hauptfenster()
+        f.ZinsUpDown1.Value = 6
+        f.TilgungUpDown2.Value = 6
+        f.KapitalUpDown1.Value = 50000
+        Application.DoEvents()
+        f.KapitalUpDown1.Value = 100000
+        Assert.Equal(1000D, f.RateUpDown1.Value)
+        Dim letzte As Integer = f.DataGridView1.Rows.Count - 1
+        Assert.Equal(100000D, CDec(Zelle(f.DataGridView1, f.DGV0_Gesamttilgung, letzte)))
+        ' 6 % + 6 % monthly: q = 1.005, n = ln 2 / ln 1.005 = 138.98, so 139 rates.
+        Assert.Equal(139, CInt(Zelle(f.DataGridView1, f.DGV0_lfdNr, letzte)))
+        Assert.Equal(500D, CDec(Zelle(f.DataGridView1, f.DGV0_Zinsen, f.TilgungsplanOffset)))
+    End Sub
+
+    <Fact>
+    Sub Neue_Rate_ändert_Kapital_oder_mit_Haken_die_Tilgung()
+        Dim f = Hauptfenster()
+        f.ZinsUpDown1.Value = 6
+        f.TilgungUpDown2.Value = 6
+        f.RateUpDown1.Value = 1500
+        Assert.Equal(150000D, f.KapitalUpDown1.Value)
+        Assert.Equal(150000D, f.Darlehenskapital)
+        Assert.Equal(6D, f.TilgungUpDown2.Value)
+
+        f.CheckBox1.Checked = True
+        f.RateUpDown1.Value = 2250
+        Assert.Equal(150000D, f.KapitalUpDown1.Value)
+        ' 2250 * 12 * 100 / 150000 - 6 = 12.
+        Assert.Equal(12D, f.TilgungUpDown2.Value)
+        Assert.Equal(2250D, CDec(Zelle(f.DataGridView1, f.DGV0_Zinsen, f.TilgungsplanOffset)) + CDec(Zelle(f.DataGridView1, f.DGV0_Tilgung, f.TilgungsplanOffset)))
+        f.CheckBox1.Checked = False
+    End Sub
+
+    <Fact>
+    Sub Laufzeit_wird_umgerechnet_und_auf_das_Tilgungsintervall_begrenzt()
+        Dim f = Hauptfenster()
+        f.LaufzeitintervallComboBox.SelectedItem = "Monate"
+        Assert.Equal(120D, f.LaufzeitUpDown1.Value)
+        f.TilgungsIntervallComboBox1.SelectedItem = "jährlich"
+        Assert.Equal(CDec(Math.Round(100000 * 9 / 100, 2)), f.RateUpDown1.Value)
+        Antworte(DialogResult.OK)
+        f.LaufzeitUpDown1.Value = 6
+        Assert.Equal(12D, f.LaufzeitUpDown1.Value)
+        Assert.Equal(12D, f.gewünschte_Laufzeit)
+    End Sub
+
+    <Fact>
+    Sub Tilgung_anpassen_trifft_die_gewünschte_Laufzeit()
+        Dim f = Hauptfenster()
+        f.TilgungsübernahmeButton1.PerformClick()
+        ' 10 years of monthly rates.
+        Assert.Equal(120, CInt(Zelle(f.DataGridView1, f.DGV0_lfdNr, f.DataGridView1.Rows.Count - 1)))
+        Assert.InRange(f.TilgungUpDown2.Value, 7.7D, 7.8D)
+    End Sub
+
+    <Fact>
+    Sub Schieber_und_Ratennummer_zeigen_den_Rest_nach_n_Raten()
+        Dim f = Hauptfenster()
+        f.LaufzeitRateNummerNumericUpDown1.Value = 12
+        Assert.Equal(12, f.LaufzeitTrackBar1.Value)
+        Dim Zeile As Integer = 12 + f.TilgungsplanOffset - 1
+        Assert.True(f.DataGridView1.Rows(Zeile).Selected)
+        Dim Rest As Decimal = Zelle(f.DataGridView1, f.DGV0_RestDarl, Zeile)
+        Assert.StartsWith(FormatCurrency(Rest), f.LaufzeitRestdarlehenLabel20.Text)
+        Assert.Contains("nach 12 Tilgungen", f.LaufzeitRestdarlehenLabel20.Text)
+        f.LaufzeitTrackBar1.Value = 0
+        Assert.Equal(0D, f.LaufzeitRateNummerNumericUpDown1.Value)
+        Assert.StartsWith("Auszahlungsphase", f.LaufzeitRestdarlehenLabel20.Text)
+    End Sub
+
 End Class

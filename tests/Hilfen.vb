@@ -4,18 +4,27 @@
 ''' </summary>
 Module Hilfen
 
+    ''' <summary>
+    ''' The main window with the standard loan, as after the start.
+    ''' </summary>
     Function Hauptfenster() As KrEditor_Mini_1_9_5.MainForm
         Dim f = KrEditor_Mini_1_9_5.My.MyProject.Forms.MainForm
         If Not f.Visible Then
             f.Show()
             Application.DoEvents()
+        Else
+            f.StandartDarlehenÖffnenToolStripMenuItem.PerformClick()
         End If
         Return f
     End Function
 
+    Function Zelle(Tabelle As DataGridView, Spalte As DataGridViewColumn, Zeile As Integer) As Object
+        Return Tabelle(Spalte.Index, Zeile).Value
+    End Function
+
     ''' <summary>
-    ''' Closes the next windows that open over the main window with the given answers, in turn;
-    ''' a window that was set up by Vorbereiten gets that done first (values typed in).
+    ''' Closes the next modal windows that open, in turn, with the given answers: a DialogResult,
+    ''' or an Action(Of Form) that fills in the window and closes it itself.
     ''' </summary>
     Sub Antworte(ParamArray Antworten As Object())
         Dim Rest As New Queue(Of Object)(Antworten)

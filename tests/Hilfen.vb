@@ -15,6 +15,8 @@ Module Hilfen
         Else
             f.StandartDarlehenÖffnenToolStripMenuItem.PerformClick()
         End If
+        f.TabControl1.SelectedTab = f.TabPage1
+        Application.DoEvents()
         Return f
     End Function
 
@@ -24,7 +26,7 @@ Module Hilfen
 
     ''' <summary>
     ''' Closes the next modal windows that open, in turn, with the given answers: a DialogResult,
-    ''' or an Action(Of Form) that fills in the window and closes it itself.
+    ''' or a Sub(Form) that fills in the window and closes it itself.
     ''' </summary>
     Sub Antworte(ParamArray Antworten As Object())
         Dim Rest As New Queue(Of Object)(Antworten)
@@ -34,10 +36,10 @@ Module Hilfen
                                Dim Oben As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
                                If Oben Is Nothing Then Return
                                Dim a As Object = Rest.Dequeue()
-                               If TypeOf a Is Action(Of Form) Then
-                                   CType(a, Action(Of Form))(Oben)
-                               Else
+                               If TypeOf a Is DialogResult Then
                                    Oben.DialogResult = CType(a, DialogResult)
+                               Else
+                                   CType(a, [Delegate]).DynamicInvoke(Oben)
                                End If
                            End Sub
         t.Start()

@@ -413,7 +413,7 @@ Partial Class MainForm
     End Sub
 
     Private Sub Neue_Auszahlung_Button1_Click(sender As Object, e As EventArgs) Handles Neue_Auszahlung_Button1.Click
-        If Neue_Auszahlung_Dialog1.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+        If Neue_Auszahlung_Dialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim Auszahlungen As List(Of Auszahlungen_Datas) = Auszahlungen_lesen().ToList()
         Auszahlungen.Insert(Auszahlungen.Count - 1, New Auszahlungen_Datas With {.Auszahlungstag = nA_Datum.Date, .Auszahlungstext = nA_Text, .Auszahlungsbetrag = nA_Betrag})
         Auszahlungen_setzen(Auszahlungen)
@@ -422,7 +422,7 @@ Partial Class MainForm
     Private Sub Ändern_Auszahlung_Button2_Click(sender As Object, e As EventArgs) Handles Ändern_Auszahlung_Button2.Click
         If AuszahlungenDataGridView2.CurrentRow Is Nothing Then Exit Sub
         Dim Zeile As Integer = AuszahlungenDataGridView2.CurrentRow.Index
-        If AuszÄndernForm.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+        If AuszÄndernForm.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim Auszahlungen As List(Of Auszahlungen_Datas) = Auszahlungen_lesen().ToList()
         Auszahlungen(Zeile).Auszahlungstag = AuszÄndernForm.ÄnderunDatum.Date
         Auszahlungen(Zeile).Auszahlungstext = AuszÄndernForm.ÄnderungText
@@ -446,12 +446,12 @@ Partial Class MainForm
 
     Private Sub ÖffnenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ÖffnenToolStripMenuItem1.Click, ÖffnenToolStripMenuItem.Click
         OpenFileDialog1.InitialDirectory = My.Settings.my_Datei_Speicherpfad
-        If OpenFileDialog1.ShowDialog(Me) = DialogResult.OK Then Projekt_laden(OpenFileDialog1.FileName)
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then Projekt_laden(OpenFileDialog1.FileName)
     End Sub
 
     Private Sub SpeichernToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SpeichernToolStripMenuItem1.Click, SpeichernToolStripMenuItem.Click
         SaveFileDialog1.InitialDirectory = My.Settings.my_Datei_Speicherpfad
-        If SaveFileDialog1.ShowDialog(Me) = DialogResult.OK Then Projekt_speichern(SaveFileDialog1.FileName)
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK Then Projekt_speichern(SaveFileDialog1.FileName)
     End Sub
 
     Public Sub Projekt_speichern(Datei As String)
@@ -581,14 +581,14 @@ Partial Class MainForm
     Private Sub FPlan_speichern_Button_Click(sender As Object, e As EventArgs) Handles FPlan_speichern_Button.Click
         Dim Filter As String = SaveFileDialog1.Filter
         SaveFileDialog1.Filter = "KrEditor-Mini-Finanzierungsplan |*.krmf"
-        If SaveFileDialog1.ShowDialog(Me) = DialogResult.OK Then FPlan_speichern(SaveFileDialog1.FileName)
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK Then FPlan_speichern(SaveFileDialog1.FileName)
         SaveFileDialog1.Filter = Filter
     End Sub
 
     Private Sub FPlan_Laden_Button_Click(sender As Object, e As EventArgs) Handles FPlan_Laden_Button.Click
         Dim Filter As String = OpenFileDialog1.Filter
         OpenFileDialog1.Filter = "KrEditor-Mini-Finanzierungsplan |*.krmf"
-        If OpenFileDialog1.ShowDialog(Me) = DialogResult.OK Then FPlan_laden(OpenFileDialog1.FileName)
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then FPlan_laden(OpenFileDialog1.FileName)
         OpenFileDialog1.Filter = Filter
     End Sub
 
@@ -609,7 +609,7 @@ Partial Class MainForm
             Plan = CType(Planformat.Deserialize(Datenstrom), Object()()())
         End Using
         If Finanzierungsbausteine_DataGridView2.Rows.Count > 0 Then
-            Select Case DialogBox2.ShowDialog(Me)
+            Select Case DialogBox2.ShowDialog()
                 Case DialogResult.Yes
                     Finanzierungsbausteine_DataGridView2.Rows.Clear()
                     FinPlanAuszahlungenDataGridView.Rows.Clear()
@@ -643,7 +643,7 @@ Partial Class MainForm
 
     Private Sub InfoÜberKreditorToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles InfoÜberKreditorToolStripMenuItem1.Click, InfoÜberKreditorToolStripMenuItem.Click
         With My.Application.Info
-            MessageBox.Show(Me, .Title & vbCrLf & "Version " & .Version.ToString() & vbCrLf & .Copyright & vbCrLf & vbCrLf & .Description, "Info über " & .Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(.Title & vbCrLf & "Version " & .Version.ToString() & vbCrLf & .Copyright & vbCrLf & vbCrLf & .Description, "Info über " & .Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End With
     End Sub
 
@@ -653,7 +653,7 @@ Partial Class MainForm
 
     Private Sub NachUpdateSuchenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NachUpdateSuchenToolStripMenuItem.Click
         If Not Uc.OpenUpdateSrv(UpdateResProc) Then
-            MessageBox.Show(Me, Uc.ErrStr, "Nach Update suchen", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(Uc.ErrStr, "Nach Update suchen", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
     End Sub
 

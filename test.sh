@@ -6,7 +6,7 @@ cd "$(dirname "$0")"
 dotnet build tests -nologo -v q -clp:ErrorsOnly
 runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 run=(mono "$runner" tests/bin/Debug/net48/KrEditorMini195.Tests.dll -parallel none -noappdomain)
-if [ -z "${DISPLAY:-}" ]; then run=(xvfb-run -a -s "-screen 0 1280x1024x24" "${run[@]}"); fi
+if [ -z "${DISPLAY:-}" ]; then run=(xvfb-run -a -s "-screen 0 1600x1200x24" "${run[@]}"); fi
 set +e
 "${run[@]}" 2>&1 | tee /tmp/kreditor-tests.log
 status=${PIPESTATUS[0]}

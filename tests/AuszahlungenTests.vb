@@ -1,6 +1,11 @@
 Imports KrEditor_Mini_1_9_5
 
 Public Class AuszahlungenTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dialoge_schließen()
+    End Sub
 
     Private Shared Function Eingabe(Datum As Date, Betrag As Decimal) As Action(Of Form)
         Return Sub(d As Form)

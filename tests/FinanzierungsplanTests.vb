@@ -1,4 +1,9 @@
 Public Class FinanzierungsplanTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dialoge_schließen()
+    End Sub
 
     ''' <summary>
     ''' Takes the standard loan and one of 50 000 paid out two months later over as Bausteine.

@@ -17,6 +17,14 @@ Public Class HauptdatenTests
         Assert.Equal(2, f.Chart2.Series(0).Points.Count)
         Assert.Contains("Rate:", f.InfoTextBox1.Text)
         Assert.Equal("Tilgungsplan wurde neu berechnet.", f.ToolStripStatusLabel1.Text)
+        ' Timer1 clears the status text and stops.
+        f.Timer1.Interval = 50
+        Dim Ende As Date = Now.AddSeconds(5)
+        While f.Timer1.Enabled AndAlso Now < Ende
+            Application.DoEvents()
+        End While
+        Assert.Equal("", f.ToolStripStatusLabel1.Text)
+        Assert.False(f.Timer1.Enabled)
     End Sub
 
     <Fact>

@@ -20,6 +20,18 @@ Module Hilfen
         Return f
     End Function
 
+    ''' <summary>
+    ''' Disposes the dialogs that a test showed while the main window that owns them is still
+    ''' there; left to the finalizer at the end, Mono fails on the owner.
+    ''' </summary>
+    Sub Dialoge_schließen()
+        With KrEditor_Mini_1_9_5.My.MyProject.Forms
+            .Neue_Auszahlung_Dialog1 = Nothing
+            .AuszÄndernForm = Nothing
+            .DialogBox2 = Nothing
+        End With
+    End Sub
+
     Function Zelle(Tabelle As DataGridView, Spalte As DataGridViewColumn, Zeile As Integer) As Object
         Return Tabelle(Spalte.Index, Zeile).Value
     End Function

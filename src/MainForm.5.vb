@@ -652,7 +652,7 @@ Partial Public Class MainForm
         Kapital = AuszahlungsBetrag
         Laufzeit_bis_Tilgung = Raten_bis_Tilgung(Kapital, Zins, Tilgung, Restdarlehen)
         ' Rounds the period count up. Example: 47.3 becomes 48 rows.
-        intLaufzeit_bis_Tilgung = CInt(Math.Round(Laufzeit_bis_Tilgung, 4, MidpointRounding.AwayFromZero) + 0.5)
+        intLaufzeit_bis_Tilgung = CInt(Math.Ceiling(Math.Round(Laufzeit_bis_Tilgung, 4, MidpointRounding.AwayFromZero)))
 
         ' TilgungsplanOffset rows before Tilgungsbeginn come first, then one row per
         ' instalment.
@@ -696,9 +696,9 @@ Partial Public Class MainForm
                     tagegesamt = tagegesamt - DatumTageszinsen.Day
                     DatumTageszinsen = DateAdd(DateInterval.Day, tagegesamt, DatumTageszinsen)
                 End If
-                ' Example: Tilgung 250 at Ratenanzahl 12 on 100000 gives 3 % a year.
-                BetragTilgung_pa = (Tilgung * Ratenanzahl) / Darlehenskapital
-                BetragTilgung_rest = Tilgung / Kapital
+                ' Example: a repayment of 250 at Ratenanzahl 12 on 100000 gives 3 % a year.
+                BetragTilgung_pa = (Ratenzins * Ratenanzahl) / Darlehenskapital
+                BetragTilgung_rest = Ratenzins / Kapital
                 txt = "Tilgung ist bei " & Format(BetragTilgung_pa, "0.000000%") & " p.a. des Darlehenskapitals und " & Format(BetragTilgung_rest, "0.000000%") & "  der Restschuld"
                 DataGridView1.Rows.Item(i).SetValues(i - TilgungsplanOffset + 1, DatumTageszinsen, Kapital, BetragZinsen, Ratenzins, Restschuld, BetragGesamt, BetragTilgungsfrei, txt2 & txt)
                 Kapital = Restschuld

@@ -99,4 +99,26 @@ Public Class HauptdatenTests
         Assert.StartsWith("Auszahlungsphase", f.LaufzeitRestdarlehenLabel20.Text)
     End Sub
 
+    <Fact>
+    Sub Genau_ungerade_Ratenzahl_gibt_so_viele_Zeilen()
+        Dim f = Hauptfenster()
+        ' Tilgungsdarlehen, 48 %: 4 000 a month repays 100 000 in exactly 25 rates.
+        f.Darlehensart_ComboBox.SelectedItem = "Tilgungsdarlehen"
+        f.TilgungUpDown2.Value = 48
+        Dim letzte As Integer = f.DataGridView1.Rows.Count - 1
+        Assert.Equal(25, CInt(Zelle(f.DataGridView1, f.DGV0_lfdNr, letzte)))
+        Assert.Equal(f.DataGridView1.Rows.Count, f.Chart1.Series(0).Points.Count)
+        Assert.Contains(FormatCurrency(f.RateUpDown1.Value), f.InfoTextBox1.Text)
+        Assert.StartsWith("Tilgung ist bei " & Format(0.48D, "0.000000%") & " p.a.", CStr(Zelle(f.DataGridView1, f.DGV0_InfoText, f.TilgungsplanOffset)))
+        f.ZinsUpDown1.Value = 6
+        Assert.Equal(4500D, f.RateUpDown1.Value)
+        ' Interest only, yearly, 5 years: 5 interest payments.
+        f = Hauptfenster()
+        f.Darlehensart_ComboBox.SelectedItem = "Zinszahlungsdarlehen"
+        f.TilgungUpDown2.Value = 0
+        f.TilgungsIntervallComboBox1.SelectedItem = "jährlich"
+        f.LaufzeitUpDown1.Value = 5
+        Assert.Equal(5, CInt(Zelle(f.DataGridView1, f.DGV0_lfdNr, f.DataGridView1.Rows.Count - 1)))
+    End Sub
+
 End Class

@@ -613,6 +613,11 @@ Partial Class MainForm
                 Case DialogResult.Yes
                     Finanzierungsbausteine_DataGridView2.Rows.Clear()
                     FinPlanAuszahlungenDataGridView.Rows.Clear()
+                    If FB_bearb Then
+                        FB_bearb = False
+                        Darlehen_laden(Darlehen_BackUp, Ausz_Backup)
+                        Tilgungsplan()
+                    End If
                 Case Is <> DialogResult.OK
                     Exit Sub
             End Select

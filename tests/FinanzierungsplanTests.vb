@@ -82,4 +82,31 @@ Public Class FinanzierungsplanTests
         IO.File.Delete(Datei)
     End Sub
 
+    <Fact>
+    Sub Laden_mit_Löschen_beendet_das_Bearbeiten()
+        Dim f = Hauptfenster()
+        f.Finanzierungsbausteine_DataGridView2.Rows.Clear()
+        f.FinPlanAuszahlungenDataGridView.Rows.Clear()
+        f.TabControl1.SelectedTab = f.TabPage3
+        f.Darlehen_übernehmen_Button.PerformClick()
+        Dim Datei As String = IO.Path.GetTempFileName()
+        f.FPlan_speichern(Datei)
+        f.KapitalUpDown1.Value = 50000
+        f.Darlehen_übernehmen_Button.PerformClick()
+        f.KapitalUpDown1.Value = 70000
+        f.Finanzierungsbausteine_DataGridView2.CurrentCell = f.Finanzierungsbausteine_DataGridView2(1, 1)
+        f.FBaustein_bearbeiten.PerformClick()
+        Assert.Equal(50000D, f.KapitalUpDown1.Value)
+
+        Antworte(DialogResult.Yes)
+        f.FPlan_laden(Datei)
+        IO.File.Delete(Datei)
+        Assert.Equal(1, f.Finanzierungsbausteine_DataGridView2.Rows.Count)
+        Assert.Equal(70000D, f.KapitalUpDown1.Value)
+        f.TabControl1.SelectedTab = f.TabPage3
+        f.Darlehen_übernehmen_Button.PerformClick()
+        Assert.Equal(2, f.Finanzierungsbausteine_DataGridView2.Rows.Count)
+        Assert.Equal(70000D, CDec(Zelle(f.Finanzierungsbausteine_DataGridView2, f.DGV2_Darlehenshöhe, 1)))
+    End Sub
+
 End Class

@@ -515,13 +515,19 @@ Partial Class MainForm
             FinPlanAuszahlungenDataGridView.Rows.Add(Nummer, Name, r.Cells(DGV1_Auszahlungstag.Index).Value, r.Cells(DGV1_Auszahlungstext.Index).Value, r.Cells(DGV1_Auszahlungsbetrag.Index).Value,
                 r.Cells(DGV1_NettoAuszahlung.Index).Value, r.Cells(DGV1_Auszahlung_in_Prozent.Index).Value, r.Cells(DGV1_Auszahlung_gesamt.Index).Value, r.Cells(DGV1_Number.Index).Value)
         Next
-        If FB_bearb Then
-            FB_bearb = False
-            Darlehen_laden(Darlehen_BackUp, Ausz_Backup)
-            Tilgungsplan()
-        End If
+        Bearbeiten_beenden()
         isFinBausteine_dirty = True
         Finanzplan_berechnen()
+    End Sub
+
+    ''' <summary>
+    ''' Ends a Baustein edit: the loan that was on the main data before it comes back.
+    ''' </summary>
+    Private Sub Bearbeiten_beenden()
+        If Not FB_bearb Then Exit Sub
+        FB_bearb = False
+        Darlehen_laden(Darlehen_BackUp, Ausz_Backup)
+        Tilgungsplan()
     End Sub
 
     ''' <summary>
@@ -613,11 +619,7 @@ Partial Class MainForm
                 Case DialogResult.Yes
                     Finanzierungsbausteine_DataGridView2.Rows.Clear()
                     FinPlanAuszahlungenDataGridView.Rows.Clear()
-                    If FB_bearb Then
-                        FB_bearb = False
-                        Darlehen_laden(Darlehen_BackUp, Ausz_Backup)
-                        Tilgungsplan()
-                    End If
+                    Bearbeiten_beenden()
                 Case Is <> DialogResult.OK
                     Exit Sub
             End Select

@@ -176,10 +176,7 @@ Partial Public Class MainForm
             Tilgung = TilgungUpDown2.Maximum
         End If
 
-        If Tilgung > 0 Then
-            TilgungUpDown2.Value = Tilgung
-
-        End If
+        TilgungUpDown2.Value = Tilgung
     End Sub
 
 

@@ -59,6 +59,11 @@ Public Class HauptdatenTests
         ' 2250 * 12 * 100 / 150000 - 6 = 12.
         Assert.Equal(12D, f.TilgungUpDown2.Value)
         Assert.Equal(2250D, CDec(Zelle(f.DataGridView1, f.DGV0_Zinsen, f.TilgungsplanOffset)) + CDec(Zelle(f.DataGridView1, f.DGV0_Tilgung, f.TilgungsplanOffset)))
+        ' A rate below the interest gives no repayment, and the box shows it.
+        f.Darlehensart_ComboBox.SelectedItem = "Zinszahlungsdarlehen"
+        f.RateUpDown1.Value = 500
+        Assert.Equal(0D, f.Tilgung)
+        Assert.Equal(0D, f.TilgungUpDown2.Value)
         f.CheckBox1.Checked = False
     End Sub
 

@@ -255,9 +255,8 @@ Partial Public Class MainForm
                 If DateAdd(DateInterval.Month, 1, date_temp) >= BRSTZinsausZahlungsdatum And BetragZinseszinsAddZumDarlehen = True Then
 
                     ' Zins * 12 / Ratenanzahl / 12 / 100 is the rate for one period. The
-                    ' result is added to the interest on the commitment interest computed just
-                    ' above.
-                    BetragZinsen = BetragZinsen + Math.Round(Zinsen * Zins * 12 / Ratenanzahl / 12 / 100, 2, MidpointRounding.AwayFromZero)
+                    ' interest on the commitment interest computed just above has its own row.
+                    BetragZinsen = Math.Round(Zinsen * Zins * 12 / Ratenanzahl / 12 / 100, 2, MidpointRounding.AwayFromZero)
                     temp2 = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(360 / Ratenanzahl) & " Tage auf " & FormatCurrency(Zinsen)
                     If boolZinsVerrechnung = True Then
                         ''Neu 170409
@@ -532,7 +531,7 @@ Partial Public Class MainForm
                         Zinsen = Zinsen + BetragZinsen
                     End If
                     ''Neu 170409
-                    ZinsenbisTilgung = ZinsenbisTilgung + (BetragZinsen + BetragBRSTZ)
+                    ZinsenbisTilgung = ZinsenbisTilgung + BetragZinsen
                     BetragGesamt = BetragGesamt + BetragZinsen
                     DataGridView1.Rows.Insert(count, -999, BRSTZinsausZahlungsdatum, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, 0, temp2)
                     count = count + 1

@@ -348,11 +348,10 @@ Partial Public Class MainForm
                     Next Schleifenzähler
                 End If
                 ' When the next month reaches the interest date, the regular period interest on
-                ' the base is added to the interest on commitment interest and booked on the
-                ' interest date. Zinstermin_Zähler then advances so the payout loop starts after
-                ' this date.
+                ' the base is booked on the interest date. Zinstermin_Zähler then advances so the
+                ' payout loop starts after this date.
                 If DateAdd(DateInterval.Month, 1, BRSTZ_Datum) >= Zinstermin And BRSTZ_verzinsen_Bool Then
-                    Zinsen = Zinsen + Math.Round(Zinsbasis * Zinssatz * 12 / Zinsenanzahl_pa / 12, 2, MidpointRounding.AwayFromZero)
+                    Zinsen = Math.Round(Zinsbasis * Zinssatz * 12 / Zinsenanzahl_pa / 12, 2, MidpointRounding.AwayFromZero)
                     ZinText = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & 360 / Zinsenanzahl_pa & " Tage auf " & FormatCurrency(Zinsbasis, -1)
                     If AuszahlungsdarlehenBool Then
                         Zinsen_zugeschlagen = Zinsen
@@ -768,6 +767,12 @@ Partial Public Class MainForm
         If Zinseszins_Bool Then
             Zinsbasis = Zinsbasis + Zinsen
         End If
+        ' With a single payout the fees were not booked in the loop above.
+        If Gebühren_offen Then
+            Gebühren = Kreditgebühr + Restschuldversicherung
+            If Finanzierungsbausteine_DataGridView2.Item(DGV2_Restschuldversicherungsverrechnung.Index, BausteinIndex).Value = "Zusätzlich zahlen" Then Gebühren_zusätzlich += Restschuldversicherung Else Gebühren_verrechnet += Restschuldversicherung
+            If Finanzierungsbausteine_DataGridView2.Item(DGV2_KreditgebVerrechnung.Index, BausteinIndex).Value = "Zusätzlich zahlen" Then Gebühren_zusätzlich += Kreditgebühr Else Gebühren_verrechnet += Kreditgebühr
+        End If
         Disagio_Betrag_current = Math.Round(FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value * Disagio_Prozent_distinct, 2, MidpointRounding.AwayFromZero)
         Gebühren = Gebühren + Disagio_Betrag_current
         Agio_Betrag_current = Math.Round(FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value * Agio_Prozent_distinct / (1 + Agio_Prozent_distinct), 2, MidpointRounding.AwayFromZero)
@@ -822,13 +827,14 @@ Partial Public Class MainForm
                         If DatePart(DateInterval.Month, Zinsdatum) = DatePart(DateInterval.Month, CDate(GesamtPlanDataGridView3.Item(DGV4_lfdDatum.Index, ZeileNummer).Value)) And GesamtPlanDataGridView3.Item(DGV4_Auszahlungsbetrag.Index, ZeileNummer).Value = 0 Then
                             GesamtPlanDataGridView3.Item(DGV4_Zahlunggesamt.Index, ZeileNummer).Value -= Zinsen_zugeschlagen
                             GesamtPlanDataGridView3.Item(DGV4_Zinszahlungen.Index, ZeileNummer).Value += Zinsen
+                            GesamtPlanDataGridView3.Item(DGV4_Restdarlehen.Index, ZeileNummer).Value += Zinsen_zugeschlagen
                             Exit For
                         End If
                         ' A row in the same month with a payout gets a separate interest-only row
                         ' ahead of it when its date is not before the interest date. Otherwise the
                         ' search moves on to the next row.
                         If DatePart(DateInterval.Month, Zinsdatum) = DatePart(DateInterval.Month, CDate(GesamtPlanDataGridView3.Item(DGV4_lfdDatum.Index, ZeileNummer).Value)) And GesamtPlanDataGridView3.Item(DGV4_Auszahlungsbetrag.Index, ZeileNummer).Value > 0 AndAlso CDate(GesamtPlanDataGridView3.Item(DGV4_lfdDatum.Index, ZeileNummer).Value) >= Zinsdatum Then
-                            GesamtPlanDataGridView3.Rows.Insert(ZeileNummer, Zinsdatum, 0, 0, 0, Zinsen, 0, 0, 0, 0)
+                            GesamtPlanDataGridView3.Rows.Insert(ZeileNummer, Zinsdatum, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0)
                             Exit For
                         End If
                     End If

@@ -68,4 +68,21 @@ Public Class AuszahlungenTests
         Assert.Equal(2, f.AuszahlungenDataGridView2.Rows.Count)
     End Sub
 
+    <Fact>
+    Sub Bereitstellungszinsen_zwischen_Auszahlungen_zählen_einmal_bis_Tilgungsbeginn()
+        Dim f = Hauptfenster()
+        f.AuszahlungDateTimePicker1.Value = New Date(2026, 6, 15)
+        f.TilgungsbeginnDateTimePicker1.Value = New Date(2026, 7, 15)
+        f.TabControl1.SelectedTab = f.TabPage4
+        Antworte(Eingabe(New Date(2026, 3, 15), 30000))
+        f.Neue_Auszahlung_Button1.PerformClick()
+        f.BRSTZinsDateTimePicker.Value = New Date(2026, 2, 15)
+        f.BRST_ZinsUpDown4.Value = 3
+        ' Interest dates lie between the two payouts; what counts until Tilgungsbeginn is the
+        ' interest of the rows before it.
+        Dim Zinsen As Decimal = f.DataGridView1.Rows.Cast(Of DataGridViewRow).Take(f.TilgungsplanOffset).Sum(Function(r) CDec(r.Cells(f.DGV0_Zinsen.Index).Value))
+        Assert.Equal(Zinsen, f.ZinsenbisTilgung)
+        Assert.Equal(Zinsen, CDec(Zelle(f.DataGridView1, f.DGV0_GesamtZins, f.TilgungsplanOffset - 1)))
+    End Sub
+
 End Class

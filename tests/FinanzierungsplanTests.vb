@@ -38,6 +38,42 @@ Public Class FinanzierungsplanTests
     End Sub
 
     <Fact>
+    Sub Baustein_mit_einer_Auszahlung_bucht_die_Gebühren()
+        Dim f = Hauptfenster()
+        f.Finanzierungsbausteine_DataGridView2.Rows.Clear()
+        f.FinPlanAuszahlungenDataGridView.Rows.Clear()
+        f.KreditgebührNumericUpDown.Value = 1500
+        f.TabControl1.SelectedTab = f.TabPage3
+        f.Darlehen_übernehmen_Button.PerformClick()
+        ' As on the payouts tab, the fee comes off the one payout.
+        Assert.Equal(98500D, CDec(Zelle(f.GesamtPlanDataGridView3, f.DGV4_Netto_Auszahlung, 0)))
+        Assert.Equal(1500D + CDec(Zelle(f.GesamtPlanDataGridView3, f.DGV4_Zinszahlungen, 0)), CDec(Zelle(f.GesamtPlanDataGridView3, f.DGV4_GesamtZinsenGebühren, 0)))
+    End Sub
+
+    <Fact>
+    Sub Aufgeschlagene_Zinsen_vor_Tilgungsbeginn_bleiben_im_Restdarlehen()
+        Dim f = Hauptfenster()
+        f.Finanzierungsbausteine_DataGridView2.Rows.Clear()
+        f.FinPlanAuszahlungenDataGridView.Rows.Clear()
+        f.KapitalUpDown1.Value = 50000
+        f.AuszahlungDateTimePicker1.Value = New Date(2026, 6, 20)
+        f.TilgungsbeginnDateTimePicker1.Value = New Date(2026, 7, 15)
+        f.TabControl1.SelectedTab = f.TabPage3
+        f.Darlehen_übernehmen_Button.PerformClick()
+        ' The second loan's interest dates before its Tilgungsbeginn fall on 15 Jun, in the month
+        ' of the first loan's payout, and on 15 Jul and 15 Aug, on its rates.
+        f.KapitalUpDown1.Value = 100000
+        f.AuszahlungDateTimePicker1.Value = New Date(2026, 3, 15)
+        f.TilgungsbeginnDateTimePicker1.Value = New Date(2026, 9, 15)
+        f.Zinsen_bis_Tilgung_Verrechnung_ComboBox.SelectedItem = "Auf Darlehen aufschlagen"
+        f.Darlehen_übernehmen_Button.PerformClick()
+        Dim g = f.GesamtPlanDataGridView3
+        Dim Juni = g.Rows.Cast(Of DataGridViewRow).Single(Function(r) CDate(r.Cells(f.DGV4_lfdDatum.Index).Value) = New Date(2026, 6, 15))
+        Assert.Equal(0D, CDec(Juni.Cells(f.DGV4_Zahlunggesamt.Index).Value))
+        Assert.Equal(0D, CDec(Zelle(g, f.DGV4_Restdarlehen, g.Rows.Count - 1)))
+    End Sub
+
+    <Fact>
     Sub Baustein_bearbeiten_ändert_nur_diesen_und_bringt_das_Darlehen_zurück()
         Dim f = Zwei_Bausteine()
         f.KapitalUpDown1.Value = 70000

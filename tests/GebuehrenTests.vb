@@ -41,6 +41,27 @@ Public Class GebuehrenTests
     End Sub
 
     <Fact>
+    Sub Zinsen_auf_Bereitstellungszinsen_am_Zinstermin_zählen_einmal()
+        Dim f = Hauptfenster()
+        f.AuszahlungDateTimePicker1.Value = New Date(2026, 12, 15)
+        f.TilgungsbeginnDateTimePicker1.Value = New Date(2027, 1, 15)
+        f.BRSTZinsDateTimePicker.Value = New Date(2026, 9, 15)
+        f.BRST_Zins_Verrechnung_ComboBox.SelectedItem = "Auf Darlehen aufschlagen"
+        f.BRSTZ_Zinseszins_CheckBox2.Checked = True
+        f.BRST_ZinsUpDown4.Value = 3
+        ' 133.33 BRSTZ (16 days at 3 % on 100 000) earn 5 % for one month on 15 Oct: 0.56. The
+        ' 0.28 they earn until then have a row of their own.
+        Dim Zinstermin = Function(t As DataGridView, Datum As DataGridViewColumn, Zinsen As DataGridViewColumn) t.Rows.Cast(Of DataGridViewRow).
+            Single(Function(r) CDate(r.Cells(Datum.Index).Value) = New Date(2026, 10, 15)).Cells(Zinsen.Index).Value
+        Assert.Equal(0.56D, CDec(Zinstermin(f.DataGridView1, f.DGV0_Datum, f.DGV0_Zinsen)))
+        f.Finanzierungsbausteine_DataGridView2.Rows.Clear()
+        f.FinPlanAuszahlungenDataGridView.Rows.Clear()
+        f.TabControl1.SelectedTab = f.TabPage3
+        f.Darlehen_übernehmen_Button.PerformClick()
+        Assert.Equal(0.56D, CDec(Zinstermin(f.GesamtPlanDataGridView3, f.DGV4_lfdDatum, f.DGV4_Zinszahlungen)))
+    End Sub
+
+    <Fact>
     Sub Zinsen_bis_Tilgungsbeginn_werden_aufgeschlagen_oder_zusätzlich_gezahlt()
         Dim f = Hauptfenster()
         f.TilgungsbeginnDateTimePicker1.Value = DateAdd(DateInterval.Month, 3, f.Datum_Vollauszahlung)

@@ -304,7 +304,6 @@ Public Class AusdruckFormular
             rowAuszahlung.Cells(1).TextAlignment = TextAlignment.Right
         End If
 
-        flowDoc.Blocks.Add(tableAudszahlung)
 
 
         'Tabelle für den Tilgunsplan erstellen
@@ -375,7 +374,6 @@ Public Class AusdruckFormular
         Next
 
 
-        flowDoc.Blocks.Add(Tabelle)
 
         'Chart aufzeichenn
         Dim sizeChart As New Drawing.Rectangle
@@ -427,10 +425,10 @@ Public Class AusdruckFormular
             Dim fileName As String = OpenFileDialog1.FileName
             If File.Exists(fileName) Then
                 Dim textRange As Documents.TextRange = New Documents.TextRange(FlowDocViewerUserControl11.FlowDocumentScrollViewer1.Document.ContentStart, FlowDocViewerUserControl11.FlowDocumentScrollViewer1.Document.ContentEnd)
-                Dim fStream As FileStream = New FileStream(fileName, FileMode.OpenOrCreate)
-                ' The file must be in XAML package format, the same format Save writes.
-                textRange.Load(fStream, DataFormats.XamlPackage)
-                fStream.Close()
+                Using fStream As FileStream = New FileStream(fileName, FileMode.OpenOrCreate)
+                    ' The file must be in XAML package format, the same format Save writes.
+                    textRange.Load(fStream, DataFormats.XamlPackage)
+                End Using
 
             End If
         End If
@@ -446,9 +444,9 @@ Public Class AusdruckFormular
             Dim fileName As String = SaveFileDialog1.FileName
 
             Dim textRange As Documents.TextRange = New Documents.TextRange(FlowDocViewerUserControl11.FlowDocumentScrollViewer1.Document.ContentStart, FlowDocViewerUserControl11.FlowDocumentScrollViewer1.Document.ContentEnd)
-            Dim fStream As FileStream = New FileStream(fileName, FileMode.Create)
-            textRange.Save(fStream, DataFormats.XamlPackage)
-            fStream.Close()
+            Using fStream As FileStream = New FileStream(fileName, FileMode.Create)
+                textRange.Save(fStream, DataFormats.XamlPackage)
+            End Using
 
         End If
 

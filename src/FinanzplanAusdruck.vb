@@ -140,7 +140,6 @@ Public Class FinanzplanAusdruck
 
         Next
 
-        doc.Blocks.Add(table0)
 
         '*******************************************************************************
 
@@ -223,7 +222,6 @@ Public Class FinanzplanAusdruck
 
         Next
 
-        doc.Blocks.Add(table1)
 
         '*******************************************************************************
 
@@ -300,7 +298,6 @@ Public Class FinanzplanAusdruck
 
         Next
 
-        doc.Blocks.Add(table2)
         '*******************************************************************************
 
         Dim rectangle As System.Drawing.Rectangle
@@ -361,13 +358,13 @@ Public Class FinanzplanAusdruck
                 Dim LoadTextRange As TextRange = New TextRange(FlowDocViewerUserControl11.FlowDocumentScrollViewer1.Document.ContentStart, FlowDocViewerUserControl11.FlowDocumentScrollViewer1.Document.ContentEnd)
 
                 ' The file was checked to exist just above, so OpenOrCreate opens it here.
-                Dim fStream As System.IO.FileStream = New System.IO.FileStream(chosenFile, FileMode.OpenOrCreate)
+                Using fStream As System.IO.FileStream = New System.IO.FileStream(chosenFile, FileMode.OpenOrCreate)
 
-                ' XamlPackage is a packaged binary format, not plain XAML text. Only files written
-                ' in that format, such as those from the save handler, can be loaded.
-                LoadTextRange.Load(fStream, System.Windows.DataFormats.XamlPackage)
+                    ' XamlPackage is a packaged binary format, not plain XAML text. Only files written
+                    ' in that format, such as those from the save handler, can be loaded.
+                    LoadTextRange.Load(fStream, System.Windows.DataFormats.XamlPackage)
 
-                fStream.Close()
+                End Using
             End If
 
         End If
@@ -392,10 +389,11 @@ Public Class FinanzplanAusdruck
             ' FileMode.Create truncates an existing file. SaveFileDialog's default overwrite
             ' prompt is the only confirmation.
             fStream = New System.IO.FileStream(chosenFile, FileMode.Create)
+            Using fStream
 
-            SaveTextRange.Save(fStream, System.Windows.DataFormats.XamlPackage)
+                SaveTextRange.Save(fStream, System.Windows.DataFormats.XamlPackage)
 
-            fStream.Close()
+            End Using
 
         End If
     End Sub

@@ -252,6 +252,11 @@ Partial Public Class MainForm
                     Darlehensrest = Darlehenskapital
                 ElseIf ZinsUpDown1.Value = 0 Then
                     Darlehensrest = Darlehenskapital + Zins_Zuzuschlagen + BRSZ_Zuzuschlagen - (Round(Rate, 2, MidpointRounding.AwayFromZero) * Raten_dauer)
+                    If Darlehensrest < 0 Then
+                        Darlehensrest = 0
+                    ElseIf Darlehensrest < Me.Restdarlehen Then
+                        Darlehensrest = Me.Restdarlehen
+                    End If
                 ElseIf Darlehensart = "Tilgungsdarlehen" Then
                     ' Repayment per instalment is the rate minus the interest on capital plus
                     ' surcharges, both rounded to cents. A negative balance becomes 0; otherwise

@@ -105,8 +105,8 @@ Public Class UpdateCheck
     Private m_strStatusFile As String 'Statusdatei
     Private m_strSettingsFile As String 'Settings-Datei
     ''' <summary>
-    ''' Holds the handler from the first registration so a later SetBackgroundCheck can remove it
-    ''' from OnResult.
+    ''' Holds the handler registered last so a later SetBackgroundCheck can remove it from
+    ''' OnResult.
     ''' </summary>
     Private LastResultProc As evResultProc
 
@@ -340,6 +340,7 @@ Public Class UpdateCheck
                     '一度OpenUpdateSrvを実行している場合
                     '現在のEventProcを一旦削除する
                     RemoveHandler OnResult, LastResultProc
+                    LastResultProc = EventProc
                 End If
                 'RaiseEventにEventProcを追加する
                 AddHandler OnResult, EventProc

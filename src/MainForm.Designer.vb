@@ -2713,7 +2713,7 @@ Partial Class MainForm
         '
         'InfoÜberKreditorToolStripMenuItem1
         '
-        Me.InfoÜberKreditorToolStripMenuItem1.Image = My.Resources.Resources.get_info
+        Me.InfoÜberKreditorToolStripMenuItem1.Image = My.Resources.Resources.info
         Me.InfoÜberKreditorToolStripMenuItem1.Name = "InfoÜberKreditorToolStripMenuItem1"
         Me.InfoÜberKreditorToolStripMenuItem1.Size = New System.Drawing.Size(194, 22)
         Me.InfoÜberKreditorToolStripMenuItem1.Text = "&Info über KrEditor Mini"
@@ -2729,7 +2729,7 @@ Partial Class MainForm
         '
         'NachUpdateSuchenToolStripMenuItem
         '
-        Me.NachUpdateSuchenToolStripMenuItem.Image = My.Resources.Resources.get_info
+        Me.NachUpdateSuchenToolStripMenuItem.Image = My.Resources.Resources.info
         Me.NachUpdateSuchenToolStripMenuItem.Name = "NachUpdateSuchenToolStripMenuItem"
         Me.NachUpdateSuchenToolStripMenuItem.Size = New System.Drawing.Size(194, 22)
         Me.NachUpdateSuchenToolStripMenuItem.Text = "Nach Update suchen"

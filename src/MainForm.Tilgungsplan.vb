@@ -780,7 +780,7 @@ Partial Public Class MainForm
         MakeChart()
         MakeInfoText()
 
-        ToolStripStatusLabel1.Image = My.Resources.get_info
+        ToolStripStatusLabel1.Image = My.Resources.info
         ToolStripStatusLabel1.Text = "Tilgungsplan wurde neu berechnet."
         Timer1.Start()
 

@@ -81,9 +81,9 @@ Namespace My.Resources
             End Get
         End Property
         
-        Public ReadOnly Property get_info() As System.Drawing.Bitmap
+        Public ReadOnly Property info() As System.Drawing.Bitmap
             Get
-                Dim obj As Object = ResourceManager.GetObject("get_info", resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject("info", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property

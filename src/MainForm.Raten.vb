@@ -14,7 +14,7 @@ Partial Public Class MainForm
     Private FB_bearb As Boolean = False
 
     Public Sub New()
-        Uc = New UpdateCheck(m_lKeyID, 0, m_lKeyIDEx1, "")
+        Uc = New UpdateCheck(m_lKeyID, m_nProgramID, m_lKeyIDEx1, "")
         UpdateResProc = New UpdateCheck.evResultProc(AddressOf UpdateResultProc)
         InitializeComponent()
     End Sub
@@ -22,22 +22,22 @@ Partial Public Class MainForm
     Private Sub UpdateResultProc(nType As Integer, nMode As Integer, strUpdateFolder As String)
 
         Select Case nMode
-            Case 1 'Current Version Is UpToDate
+            Case UpdateCheck.MODE_UP_TO_DATE
                 MessageBox.Show(Uc.Title & " V " & Uc.VersionStr & " ist aktuell.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Case 2 'An Update Is Available
+            Case UpdateCheck.MODE_READY_TO_DOWNLOAD
                 ' DownloadSize is divided by 1024 · 1024 and shown unrounded, e.g. 5242880 gives
                 ' 5.
                 If MessageBox.Show(Uc.Title & " V " & Uc.VersionStr & " neue Version verfügbar (Größe: " & (Uc.DownloadSize / (1024.0 * 1024.0)).ToString & " Veröffentlicht am: " & Uc.ReleaseDateStr & "). Wollen Sie den Download starten?", "Bestätigen", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
-                    Uc.SetAction(2) 'Download Update
+                    Uc.SetAction(UpdateCheck.ACTION_DOWNLOAD_UPDATE_FILE)
                 End If
-            Case 3 'A Download has just been completed
+            Case UpdateCheck.MODE_READY_TO_INSTALL
                 If MessageBox.Show(Uc.Title & " V " & Uc.VersionStr & " kann installiert werden. Das Programm wird vorher geschlossen. ", "Bitte bestätigen", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.OK Then
-                    ' Close returns control to this method, so SetAction(3) still runs after the
+                    ' Close returns control to this method, so SetAction still runs after the
                     ' form has closed.
                     Me.Close()
-                    Uc.SetAction(3) 'Open the location of the new update, close this application and run setup
+                    Uc.SetAction(UpdateCheck.ACTION_EXECUTE_UPDATE_FILE)
                 End If
-            Case 6
+            Case UpdateCheck.MODE_FORCE_TO_TERMINATE
                 Me.Close()
         End Select
     End Sub

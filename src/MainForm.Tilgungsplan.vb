@@ -3,21 +3,21 @@ Partial Public Class MainForm
 
     Public Sub Tilgungsplan()
 
-        Dim BetragZinsen As Decimal = 0, BetragBRSTZ As Decimal = 0, Zinsen As Decimal = 0, BetragGesamt As Decimal = 0, BetragTilgungsfrei As Decimal = 0
+        Dim BetragZinsen As Decimal = 0, BetragBRSTZ As Decimal = 0, Zinsen As Decimal = 0, BetragGesamt As Decimal = 0, Gesamttilgung As Decimal = 0
         Dim date_temp As Date
         Dim AuszahlungsBetrag As Decimal = 0
         Dim letztesDatum As Date
-        Dim Kapital As Decimal, VarDarlehenskapital2 As Decimal, Tageszinsen As Decimal, Ratenzins As Decimal, Restschuld As Decimal
-        Dim Restschuldvers As Decimal, Kreditgebühr As Decimal
+        Dim Kapital As Decimal, VarDarlehenskapital2 As Decimal, Zinssatz_Intervall As Decimal, Tilgungsanteil As Decimal, Restschuld As Decimal
+        Dim Agio_Betrag As Decimal, Disagio_Betrag As Decimal
         Dim ZahlungsZahl As Integer, i As Integer, j As Integer, monat As Integer, count As Integer
-        Dim Anzahl_Auszahlungen As Integer, tagegesamt As Integer, monate As Integer, rest As Integer
-        Dim isSchaltjahr As Boolean = False
+        Dim Anzahl_Auszahlungen As Integer, tagegesamt As Integer, Zinsperioden As Integer, Zinstage_Rest As Integer
+        Dim Raten_am_Monatsende As Boolean = False
         Dim boolZinsVerrechnung As Boolean = False
         Dim boolBRSTZVerrechnung As Boolean = False
-        Dim Tage As Long, TageDiff As Long
-        Dim Bereitstellungsvorlauf As Integer, AnzahlTagesZinsperioden As Integer
-        Dim Anzahl_VorlaufperiodenNeu As Date, maxDate As Date
-        Dim Datum As Date, DatumTageszinsen As Date
+        Dim Tage As Long, Monate_bis_Zahlung As Long
+        Dim Bereitstellungsvorlauf As Integer, Zinstermine_bis_Tilgung As Integer
+        Dim Erster_Zinstermin As Date, Startdatum As Date
+        Dim Datum As Date, Zinsdatum As Date
         Anzahl_Auszahlungen = AuszahlungenDataGridView2.Rows.Count
 
         'Tilgungsplanung
@@ -51,10 +51,10 @@ Partial Public Class MainForm
         Tage = Tage + DatePart(DateInterval.Day, Tilgungsbeginn)
         ' Splits the 30/360 day span into whole instalment periods of 360 / Ratenanzahl days
         ' plus leftover days. Example: payout on the 15th of March, Tilgungsbeginn on the 30th
-        ' of June, Ratenanzahl 12. That gives 3 * 30 - 15 + 30 = 105 days, so monate = 3 and
-        ' rest = 15.
-        monate = CInt(Fix(Tage / (360 / Ratenanzahl)))
-        rest = CInt(Tage - (monate * 360) / Ratenanzahl)
+        ' of June, Ratenanzahl 12. That gives 3 * 30 - 15 + 30 = 105 days, so Zinsperioden = 3 and
+        ' Zinstage_Rest = 15.
+        Zinsperioden = CInt(Fix(Tage / (360 / Ratenanzahl)))
+        Zinstage_Rest = CInt(Tage - (Zinsperioden * 360) / Ratenanzahl)
 
         '160618 Bugfix 
         'zZ irregular dates at end of month 31st to 1st corrected
@@ -63,44 +63,44 @@ Partial Public Class MainForm
 
         Select Case Ratenanzahl
             Case 12
-                ' An exact multiple of the period leaves rest = 0. One whole period is moved
-                ' into rest, so the row up to Ratenbeginn covers a full period instead of zero
-                ' days. Example: 60 days at 12 gives monate 1, rest 30.
-                If rest = 0 And monate > 0 Then
-                    rest = 30
-                    monate = monate - 1
+                ' An exact multiple of the period leaves Zinstage_Rest = 0. One whole period is moved
+                ' into Zinstage_Rest, so the row up to Ratenbeginn covers a full period instead of zero
+                ' days. Example: 60 days at 12 gives Zinsperioden 1, Zinstage_Rest 30.
+                If Zinstage_Rest = 0 And Zinsperioden > 0 Then
+                    Zinstage_Rest = 30
+                    Zinsperioden = Zinsperioden - 1
                 End If
             Case 6
-                If rest = 0 And monate > 0 Then
-                    rest = 60
-                    monate = monate - 1
+                If Zinstage_Rest = 0 And Zinsperioden > 0 Then
+                    Zinstage_Rest = 60
+                    Zinsperioden = Zinsperioden - 1
                 End If
             Case 4
-                If rest = 0 And monate > 0 Then
-                    rest = 90
-                    monate = monate - 1
+                If Zinstage_Rest = 0 And Zinsperioden > 0 Then
+                    Zinstage_Rest = 90
+                    Zinsperioden = Zinsperioden - 1
                 End If
             Case 2
-                If rest = 0 And monate > 0 Then
-                    rest = 180
-                    monate = monate - 1
+                If Zinstage_Rest = 0 And Zinsperioden > 0 Then
+                    Zinstage_Rest = 180
+                    Zinsperioden = Zinsperioden - 1
                 End If
             Case 1
-                If rest = 0 And monate > 0 Then
-                    rest = 360
-                    monate = monate - 1
+                If Zinstage_Rest = 0 And Zinsperioden > 0 Then
+                    Zinstage_Rest = 360
+                    Zinsperioden = Zinsperioden - 1
                 End If
         End Select
 
         If BRSTZins > 0 And BRSTZ_Zinseszins_CheckBox2.Checked = True And BRST_Zins_Verrechnung_ComboBox.Text = "Auf Darlehen aufschlagen" And BRSTZins_Datum <= CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value) Then
-            ' Days left in the month of BRSTZins_Datum. maxDate becomes that month's last day.
+            ' Days left in the month of BRSTZins_Datum. Startdatum becomes that month's last day.
             ' Example: the 10th of a 30-day month gives 20.
             tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, BRSTZins_Datum), DatePart(DateInterval.Month, BRSTZins_Datum)) - DatePart(DateInterval.Day, BRSTZins_Datum)
-            maxDate = DateAdd(DateInterval.Day, tagegesamt, BRSTZins_Datum)
-            Bereitstellungsvorlauf = CInt(DateDiff(DateInterval.Month, maxDate, Tilgungsbeginn))
+            Startdatum = DateAdd(DateInterval.Day, tagegesamt, BRSTZins_Datum)
+            Bereitstellungsvorlauf = CInt(DateDiff(DateInterval.Month, Startdatum, Tilgungsbeginn))
         Else
-            maxDate = CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value)
-            Bereitstellungsvorlauf = CInt(DateDiff(DateInterval.Month, maxDate, Tilgungsbeginn))
+            Startdatum = CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value)
+            Bereitstellungsvorlauf = CInt(DateDiff(DateInterval.Month, Startdatum, Tilgungsbeginn))
         End If
 
         Dim BetragZinseszinsAddZumDarlehen As Boolean
@@ -121,26 +121,26 @@ Partial Public Class MainForm
 
         ' Whole interest periods in the lead-up months. Example: 14 months at Ratenanzahl 4
         ' gives Fix(4.67) = 4.
-        AnzahlTagesZinsperioden = CInt(Fix(Bereitstellungsvorlauf / 12 * Ratenanzahl))
+        Zinstermine_bis_Tilgung = CInt(Fix(Bereitstellungsvorlauf / 12 * Ratenanzahl))
 
         tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, Tilgungsbeginn), DatePart(DateInterval.Month, Tilgungsbeginn))
-        Dim booltageszinseszinsen As Boolean
+        Dim Zinstermine_am_Monatsende As Boolean
         ' True when Tilgungsbeginn is the last day of its month. All interest dates derived
         ' from it are then pushed to the end of their month as well.
         If tagegesamt - DatePart(DateInterval.Day, Tilgungsbeginn) = 0 Then
-            booltageszinseszinsen = True
+            Zinstermine_am_Monatsende = True
         Else
-            booltageszinseszinsen = False
+            Zinstermine_am_Monatsende = False
         End If
         ' Start of the interest-date grid: Tilgungsbeginn moved back by the whole periods. 12
         ' / Ratenanzahl is 1, 2, 3, 6 or 12 months. If the first relevant date lies after this
         ' start, the grid begins one period later.
-        Anzahl_VorlaufperiodenNeu = DateAdd(DateInterval.Month, -(AnzahlTagesZinsperioden * 12 / Ratenanzahl), Tilgungsbeginn)
-        If maxDate > Anzahl_VorlaufperiodenNeu Then Anzahl_VorlaufperiodenNeu = DateAdd(DateInterval.Month, 12 / Ratenanzahl, Anzahl_VorlaufperiodenNeu)
-        If booltageszinseszinsen = True Then
-            tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, Anzahl_VorlaufperiodenNeu), DatePart(DateInterval.Month, Anzahl_VorlaufperiodenNeu))
-            tagegesamt = tagegesamt - DatePart(DateInterval.Day, Anzahl_VorlaufperiodenNeu)
-            Anzahl_VorlaufperiodenNeu = DateAdd(DateInterval.Day, tagegesamt, Anzahl_VorlaufperiodenNeu)
+        Erster_Zinstermin = DateAdd(DateInterval.Month, -(Zinstermine_bis_Tilgung * 12 / Ratenanzahl), Tilgungsbeginn)
+        If Startdatum > Erster_Zinstermin Then Erster_Zinstermin = DateAdd(DateInterval.Month, 12 / Ratenanzahl, Erster_Zinstermin)
+        If Zinstermine_am_Monatsende = True Then
+            tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, Erster_Zinstermin), DatePart(DateInterval.Month, Erster_Zinstermin))
+            tagegesamt = tagegesamt - DatePart(DateInterval.Day, Erster_Zinstermin)
+            Erster_Zinstermin = DateAdd(DateInterval.Day, tagegesamt, Erster_Zinstermin)
         End If
 
         Dim countdaf As Integer = 0
@@ -165,7 +165,7 @@ Partial Public Class MainForm
             If countdaf < 0 Then countdaf = 0
         End If
 
-        Dim BRSTZinsausZahlungsdatum As Date
+        Dim Zinstermin As Date
         Dim b As Integer = 0
         Dim c As Integer = 0
         Dim Rzv2 As Decimal
@@ -174,11 +174,11 @@ Partial Public Class MainForm
         Dim BetragTilgung_pa As Decimal, BetragTilgung_rest As Decimal
         If BRSTZins > 0 Then
             For i = 0 To countdaf - 1
-                BRSTZinsausZahlungsdatum = DateAdd(DateInterval.Month, b * 12 / Ratenanzahl, Anzahl_VorlaufperiodenNeu)
-                If booltageszinseszinsen = True Then
-                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, BRSTZinsausZahlungsdatum), DatePart(DateInterval.Month, BRSTZinsausZahlungsdatum))
-                    tagegesamt = tagegesamt - DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
-                    BRSTZinsausZahlungsdatum = DateAdd(DateInterval.Day, tagegesamt, BRSTZinsausZahlungsdatum)
+                Zinstermin = DateAdd(DateInterval.Month, b * 12 / Ratenanzahl, Erster_Zinstermin)
+                If Zinstermine_am_Monatsende = True Then
+                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, Zinstermin), DatePart(DateInterval.Month, Zinstermin))
+                    tagegesamt = tagegesamt - DatePart(DateInterval.Day, Zinstermin)
+                    Zinstermin = DateAdd(DateInterval.Day, tagegesamt, Zinstermin)
                 End If
                 If i = 0 Then
                     ' The first month runs from date_temp to the 30th, so the 10th gives 21
@@ -229,11 +229,11 @@ Partial Public Class MainForm
                 'Zinseszinsberechnungen für Zinstermin (Bereitstellungszinsen bis Zinstermin mit Zinsen verzinsen)
 
                 If BetragZinseszinsAddZumDarlehen = True Then
-                    Tage = DateDiff(DateInterval.Month, date_temp, BRSTZinsausZahlungsdatum) * 30
+                    Tage = DateDiff(DateInterval.Month, date_temp, Zinstermin) * 30
                     'fix day difference
                     If DatePart(DateInterval.Day, date_temp) = 31 And Tage > 0 Then Tage = Tage + 1
                     Tage = Tage - DatePart(DateInterval.Day, date_temp)
-                    Tage = Tage + DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
+                    Tage = Tage + DatePart(DateInterval.Day, Zinstermin)
                     BetragZinsen = Math.Round(BetragBRSTZ * Zins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
                     temp2 = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(BetragZinsen) _
                     & " für " & CStr(Tage) & " Tage auf " & FormatCurrency(BetragBRSTZ)
@@ -252,7 +252,7 @@ Partial Public Class MainForm
                 End If
 
                 'Zinseszinsberechnung, falls Datum als Zinstermin (Bereitstellungszinsen bis Zinstermin mit Zinsen verzinsen)
-                If DateAdd(DateInterval.Month, 1, date_temp) >= BRSTZinsausZahlungsdatum And BetragZinseszinsAddZumDarlehen = True Then
+                If DateAdd(DateInterval.Month, 1, date_temp) >= Zinstermin And BetragZinseszinsAddZumDarlehen = True Then
 
                     ' Zins * 12 / Ratenanzahl / 12 / 100 is the rate for one period. The
                     ' interest on the commitment interest computed just above has its own row.
@@ -268,7 +268,7 @@ Partial Public Class MainForm
                     ZinsenbisTilgung += BetragZinsen
                     BetragGesamt += BetragZinsen
                     If ZinseszinsZuZu = True Then Zinsen += BetragZinsen
-                    DataGridView1.Rows.Insert(count, -999, BRSTZinsausZahlungsdatum, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, 0, temp2)
+                    DataGridView1.Rows.Insert(count, -999, Zinstermin, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, 0, temp2)
                     count = count + 1
                     b = b + 1
                 End If
@@ -288,24 +288,24 @@ Partial Public Class MainForm
             Dim boolAuszahlungTilgbarkeit As Boolean = False
             Dim boolAuszahlungTilgbarkeit2 As Boolean = False
             ' Runs over interest dates, skipping the b + c dates already booked.
-            For j = (b + c) To AnzahlTagesZinsperioden
-                BRSTZinsausZahlungsdatum = DateAdd(DateInterval.Month, j * 12 / Ratenanzahl, Anzahl_VorlaufperiodenNeu)
-                If booltageszinseszinsen = True Then
-                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, BRSTZinsausZahlungsdatum), DatePart(DateInterval.Month, BRSTZinsausZahlungsdatum))
-                    tagegesamt = tagegesamt - DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
-                    BRSTZinsausZahlungsdatum = DateAdd(DateInterval.Day, tagegesamt, BRSTZinsausZahlungsdatum)
+            For j = (b + c) To Zinstermine_bis_Tilgung
+                Zinstermin = DateAdd(DateInterval.Month, j * 12 / Ratenanzahl, Erster_Zinstermin)
+                If Zinstermine_am_Monatsende = True Then
+                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, Zinstermin), DatePart(DateInterval.Month, Zinstermin))
+                    tagegesamt = tagegesamt - DatePart(DateInterval.Day, Zinstermin)
+                    Zinstermin = DateAdd(DateInterval.Day, tagegesamt, Zinstermin)
                 End If
 
                 ' The first interest date after the last payout is still processed. The second
                 ' one ends the loop.
-                If BRSTZinsausZahlungsdatum > CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, Anzahl_Auszahlungen - 1).Value) Then
+                If Zinstermin > CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, Anzahl_Auszahlungen - 1).Value) Then
                     If boolAuszahlungTilgbarkeit2 = True Then Exit For
                     boolAuszahlungTilgbarkeit2 = True
                 End If
 
                 ' boolAuszahlungTilgbarkeit limits the payout row to one: the first interest
                 ' date on or after the payout date.
-                If CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) <= BRSTZinsausZahlungsdatum And boolAuszahlungTilgbarkeit = False Then
+                If CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) <= Zinstermin And boolAuszahlungTilgbarkeit = False Then
 
                     temp = ""
                     If BRSTZins > 0 Then
@@ -346,24 +346,24 @@ Partial Public Class MainForm
                     End If
 
                     ' Interest dates never go past Tilgungsbeginn.
-                    If BRSTZinsausZahlungsdatum >= Tilgungsbeginn Then BRSTZinsausZahlungsdatum = Tilgungsbeginn
+                    If Zinstermin >= Tilgungsbeginn Then Zinstermin = Tilgungsbeginn
 
                     ' A payout that falls on an interest date other than Tilgungsbeginn uses
                     ' the following interest date, so its span is not zero days.
-                    If BRSTZinsausZahlungsdatum = CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) And CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) <> Tilgungsbeginn Then
-                        BRSTZinsausZahlungsdatum = DateAdd(DateInterval.Month, (j + 1) * 12 / Ratenanzahl, Anzahl_VorlaufperiodenNeu)
+                    If Zinstermin = CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) And CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) <> Tilgungsbeginn Then
+                        Zinstermin = DateAdd(DateInterval.Month, (j + 1) * 12 / Ratenanzahl, Erster_Zinstermin)
 
-                        If booltageszinseszinsen = True Then
-                            tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, BRSTZinsausZahlungsdatum), DatePart(DateInterval.Month, BRSTZinsausZahlungsdatum))
-                            tagegesamt = tagegesamt - DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
-                            BRSTZinsausZahlungsdatum = DateAdd(DateInterval.Day, tagegesamt, BRSTZinsausZahlungsdatum)
+                        If Zinstermine_am_Monatsende = True Then
+                            tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, Zinstermin), DatePart(DateInterval.Month, Zinstermin))
+                            tagegesamt = tagegesamt - DatePart(DateInterval.Day, Zinstermin)
+                            Zinstermin = DateAdd(DateInterval.Day, tagegesamt, Zinstermin)
                         End If
                     End If
 
-                    Tage = DateDiff(DateInterval.Month, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value, BRSTZinsausZahlungsdatum) * 30
+                    Tage = DateDiff(DateInterval.Month, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value, Zinstermin) * 30
                     If DatePart(DateInterval.Day, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) = 31 And Tage > 0 Then Tage = Tage + 1
                     Tage = Tage - DatePart(DateInterval.Day, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value)
-                    Tage = Tage + DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
+                    Tage = Tage + DatePart(DateInterval.Day, Zinstermin)
 
                     AuszahlungsBetrag += AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
 
@@ -403,12 +403,12 @@ Partial Public Class MainForm
                     If i = 0 Then
                         BetragGesamt += Kreditgebührbetrag + Restschuldvers_Betrag
                     End If
-                    Kreditgebühr = Math.Round(AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value * Disagio_in__NumericUpDown.Value / 100, 2, MidpointRounding.AwayFromZero)
+                    Disagio_Betrag = Math.Round(AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value * Disagio_in__NumericUpDown.Value / 100, 2, MidpointRounding.AwayFromZero)
                     ' Agio is taken as a share of a gross amount, while Disagio is a plain
                     ' percentage. Example: 1000 with Agio 5 gives 47.62, and with Disagio 2
                     ' gives 20.00.
-                    Restschuldvers = Math.Round(AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value * Agio_in__NumericUpDown.Value / (100 + Agio_in__NumericUpDown.Value), 2, MidpointRounding.AwayFromZero)
-                    BetragGesamt += Restschuldvers + Kreditgebühr
+                    Agio_Betrag = Math.Round(AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value * Agio_in__NumericUpDown.Value / (100 + Agio_in__NumericUpDown.Value), 2, MidpointRounding.AwayFromZero)
+                    BetragGesamt += Agio_Betrag + Disagio_Betrag
                     DataGridView1.Rows.Insert(count, -999, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value, AuszahlungsBetrag, BetragZinsen + BetragBRSTZ, 0, AuszahlungsBetrag, BetragGesamt, 0, temp & temp2)
                     boolAuszahlungTilgbarkeit = True
                     count = count + 1
@@ -426,17 +426,16 @@ Partial Public Class MainForm
                         ' When the next payout is on or after the interest date, commitment
                         ' interest is counted only up to the first of the interest date's
                         ' month. Example: the 30th minus 29 days.
-                        If CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value) >= BRSTZinsausZahlungsdatum Then
-                            Tage = DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
-                            tempdatum = DateAdd(DateInterval.Day, -Tage + 1, BRSTZinsausZahlungsdatum)
+                        If CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value) >= Zinstermin Then
+                            Tage = DatePart(DateInterval.Day, Zinstermin)
+                            tempdatum = DateAdd(DateInterval.Day, -Tage + 1, Zinstermin)
                         Else
                             tempdatum = AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value
                         End If
                         If DateDiff(DateInterval.Day, BRSTZins_Datum, tempdatum) > 0 Then
-                            ' TageDiff holds months, not days. One commitment row is written
-                            ' per month.
-                            TageDiff = DateDiff(DateInterval.Month, date_temp, tempdatum)
-                            For monat = 0 To TageDiff - 1
+                            ' One commitment row is written per month.
+                            Monate_bis_Zahlung = DateDiff(DateInterval.Month, date_temp, tempdatum)
+                            For monat = 0 To Monate_bis_Zahlung - 1
                                 If monat = 0 Then
                                     Tage = 30 - (DatePart(DateInterval.Day, date_temp)) + 1
                                     tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, date_temp), DatePart(DateInterval.Month, date_temp)) - DatePart(DateInterval.Day, date_temp)
@@ -487,11 +486,11 @@ Partial Public Class MainForm
 
                                 'Zinseszinsberechnungen für Neueinstieg nach bereits erfolgten Auszahlungen - wenn Zinseszinsberechnung auf Darlehen aufgeschlagen ist
                                 If BetragZinseszinsAddZumDarlehen = True Then
-                                    Tage = DateDiff(DateInterval.Month, date_temp, BRSTZinsausZahlungsdatum) * 30
+                                    Tage = DateDiff(DateInterval.Month, date_temp, Zinstermin) * 30
                                     'fix day difference
                                     If DatePart(DateInterval.Day, date_temp) = 31 And Tage > 0 Then Tage = Tage + 1
                                     Tage = Tage - DatePart(DateInterval.Day, date_temp)
-                                    Tage = Tage + DatePart(DateInterval.Day, BRSTZinsausZahlungsdatum)
+                                    Tage = Tage + DatePart(DateInterval.Day, Zinstermin)
 
                                     BetragZinsen = Math.Round(BetragBRSTZ * Zins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
                                     temp2 = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(BetragZinsen) _
@@ -510,13 +509,13 @@ Partial Public Class MainForm
                                     count = count + 1
                                 End If
                             Next monat
-                            If TageDiff > 0 Then date_temp = DateAdd(DateInterval.Day, 1, date_temp)
+                            If Monate_bis_Zahlung > 0 Then date_temp = DateAdd(DateInterval.Day, 1, date_temp)
                         End If
                     End If
                 End If
 
                 'TilgungsfreieZinsen
-                If CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) < BRSTZinsausZahlungsdatum And CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value) >= BRSTZinsausZahlungsdatum And BRSTZinsausZahlungsdatum < Tilgungsbeginn AndAlso (BRSTZinsausZahlungsdatum > letztesDatum And BRSTZinsausZahlungsdatum > CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value)) Then
+                If CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) < Zinstermin And CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value) >= Zinstermin And Zinstermin < Tilgungsbeginn AndAlso (Zinstermin > letztesDatum And Zinstermin > CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value)) Then
                     ' One period's interest. Example: 10000 at 4 % with Ratenanzahl 4 gives
                     ' 100.00.
                     BetragZinsen = Math.Round((Zinsen * Zins / Ratenanzahl / 100), 2, MidpointRounding.AwayFromZero)
@@ -533,9 +532,9 @@ Partial Public Class MainForm
                     ''Neu 170409
                     ZinsenbisTilgung = ZinsenbisTilgung + BetragZinsen
                     BetragGesamt = BetragGesamt + BetragZinsen
-                    DataGridView1.Rows.Insert(count, -999, BRSTZinsausZahlungsdatum, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, 0, temp2)
+                    DataGridView1.Rows.Insert(count, -999, Zinstermin, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, 0, temp2)
                     count = count + 1
-                    letztesDatum = BRSTZinsausZahlungsdatum
+                    letztesDatum = Zinstermin
                     c = c + 1
                 End If
 
@@ -590,8 +589,8 @@ Partial Public Class MainForm
 
         ' Interest on the last payout for the leftover days from the period split above, up to
         ' Ratenbeginn.
-        BetragZinsen = Math.Round((Rzv2 * Zins * rest / 36000), 2, MidpointRounding.AwayFromZero)
-        temp2 = "Zinsen bis Ratenbeginn " & FormatCurrency(BetragZinsen) & " für " & CStr(rest) & " Tage auf " & FormatCurrency(Rzv2)
+        BetragZinsen = Math.Round((Rzv2 * Zins * Zinstage_Rest / 36000), 2, MidpointRounding.AwayFromZero)
+        temp2 = "Zinsen bis Ratenbeginn " & FormatCurrency(BetragZinsen) & " für " & CStr(Zinstage_Rest) & " Tage auf " & FormatCurrency(Rzv2)
         If boolZinsVerrechnung = True Then
             Zins_Zuzuschlagen = Zins_Zuzuschlagen + BetragZinsen
             temp2 = temp2 & " wurden dem Darlehen zugeschlagen. "
@@ -603,31 +602,30 @@ Partial Public Class MainForm
         ''NEU 170409 BRTZ
         ZinsenbisTilgung += BetragZinsen + BetragBRSTZ
 
-        Kreditgebühr = Math.Round(AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value * Disagio_in__NumericUpDown.Value / 100, 2, MidpointRounding.AwayFromZero)
-        Restschuldvers = Math.Round(AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value * Agio_in__NumericUpDown.Value / (100 + Agio_in__NumericUpDown.Value), 2, MidpointRounding.AwayFromZero)
+        Disagio_Betrag = Math.Round(AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value * Disagio_in__NumericUpDown.Value / 100, 2, MidpointRounding.AwayFromZero)
+        Agio_Betrag = Math.Round(AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value * Agio_in__NumericUpDown.Value / (100 + Agio_in__NumericUpDown.Value), 2, MidpointRounding.AwayFromZero)
 
-        BetragGesamt += BetragZinsen + BetragBRSTZ + Restschuldvers + Kreditgebühr
+        BetragGesamt += BetragZinsen + BetragBRSTZ + Agio_Betrag + Disagio_Betrag
 
         DataGridView1.Rows.Insert(count, -999, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value, AuszahlungsBetrag, BetragZinsen + BetragBRSTZ, 0, AuszahlungsBetrag, BetragGesamt, 0, temp & temp2)
         count = count + 1
         TilgungsplanOffset = count
 
         'Tilgungsfreie Monate
-        Datum = DateAdd(DateInterval.Month, ((monate * 12 / Ratenanzahl) * (-1)), Tilgungsbeginn)
+        Datum = DateAdd(DateInterval.Month, ((Zinsperioden * 12 / Ratenanzahl) * (-1)), Tilgungsbeginn)
 
-        ' This is the rate per instalment period, not per day. Example: 6 % at Ratenanzahl 12
-        ' gives 0.005.
-        Tageszinsen = Zins / Ratenanzahl / 100
+        ' Example: 6 % at Ratenanzahl 12 gives 0.005.
+        Zinssatz_Intervall = Zins / Ratenanzahl / 100
         ' Adds room for the interest-only periods before Tilgungsbeginn. The grid is grown,
         ' and those rows are filled by index rather than inserted.
-        TilgungsplanOffset += monate
+        TilgungsplanOffset += Zinsperioden
         ' Must happen before SetValues below, which writes by row index.
         DataGridView1.RowCount = TilgungsplanOffset
-        For j = 0 To monate - 1
-            BetragZinsen = Math.Round((Zinsen * Tageszinsen), 2, MidpointRounding.AwayFromZero)
+        For j = 0 To Zinsperioden - 1
+            BetragZinsen = Math.Round((Zinsen * Zinssatz_Intervall), 2, MidpointRounding.AwayFromZero)
             temp2 = "Zinszahlung für " & CStr(12 / Ratenanzahl * 30) & " Tage auf " & FormatCurrency(Zinsen)
             If boolZinsVerrechnung = True Then temp2 = temp2 & " wurden dem Darlehen zugeschlagen. "
-            DatumTageszinsen = DateAdd(DateInterval.Month, 12 / Ratenanzahl * (j), Datum)
+            Zinsdatum = DateAdd(DateInterval.Month, 12 / Ratenanzahl * (j), Datum)
             BetragGesamt += BetragZinsen
             ZinsenbisTilgung = ZinsenbisTilgung + BetragZinsen
             If boolZinsVerrechnung = True Then
@@ -638,7 +636,7 @@ Partial Public Class MainForm
                 Zinsen += BetragZinsen
             End If
 
-            DataGridView1.Rows(j + TilgungsplanOffset - monate).SetValues(-999, DatumTageszinsen, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, BetragTilgungsfrei, temp2)
+            DataGridView1.Rows(j + TilgungsplanOffset - Zinsperioden).SetValues(-999, Zinsdatum, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, Gesamttilgung, temp2)
         Next j
 
         ' Replaces the -999 placeholders with running numbers ending at 0. Example: 5 rows
@@ -659,9 +657,9 @@ Partial Public Class MainForm
 
         ZahlungsZahl = DataGridView1.RowCount
         setzeSlider(intLaufzeit_bis_Tilgung)
-        ' Same month-end test as booltageszinseszinsen. When it is set, each instalment date
+        ' Same month-end test as Zinstermine_am_Monatsende. When it is set, each instalment date
         ' is pushed to the last day of its month.
-        If DateTime.DaysInMonth(Year(Tilgungsbeginn), Month(Tilgungsbeginn)) = Tilgungsbeginn.Day Then isSchaltjahr = True
+        If DateTime.DaysInMonth(Year(Tilgungsbeginn), Month(Tilgungsbeginn)) = Tilgungsbeginn.Day Then Raten_am_Monatsende = True
 
         Dim txt As String
         Dim txt2 As String = ""
@@ -669,37 +667,37 @@ Partial Public Class MainForm
             ' Tilgungsdarlehen: the principal part is fixed as the rate minus the first
             ' period's interest. Example: rate 500 on 100000 at 0.0025 gives 250 interest and
             ' 250 principal.
-            Ratenzins = Math.Round(RateUpDown1.Value, 2, MidpointRounding.AwayFromZero) - Math.Round(Kapital * Tageszinsen, 2, MidpointRounding.AwayFromZero)
+            Tilgungsanteil = Math.Round(RateUpDown1.Value, 2, MidpointRounding.AwayFromZero) - Math.Round(Kapital * Zinssatz_Intervall, 2, MidpointRounding.AwayFromZero)
             For i = TilgungsplanOffset To ZahlungsZahl - 1
 
                 If i < ZahlungsZahl - 1 Then
 
-                    BetragZinsen = Math.Round(Kapital * Tageszinsen, 2, MidpointRounding.AwayFromZero)
+                    BetragZinsen = Math.Round(Kapital * Zinssatz_Intervall, 2, MidpointRounding.AwayFromZero)
                     BetragGesamt += BetragZinsen
-                    Restschuld = Kapital - Ratenzins
-                    BetragTilgungsfrei = BetragTilgungsfrei + Ratenzins
+                    Restschuld = Kapital - Tilgungsanteil
+                    Gesamttilgung = Gesamttilgung + Tilgungsanteil
                 Else
 
-                    BetragZinsen = Math.Round(Kapital * Tageszinsen, 2, MidpointRounding.AwayFromZero)
+                    BetragZinsen = Math.Round(Kapital * Zinssatz_Intervall, 2, MidpointRounding.AwayFromZero)
                     BetragGesamt += BetragZinsen
                     ' The last instalment repays everything down to Restdarlehen.
-                    Ratenzins = Kapital - Restdarlehen
-                    BetragTilgungsfrei = BetragTilgungsfrei + Ratenzins
-                    Restschuld = Kapital - Ratenzins
+                    Tilgungsanteil = Kapital - Restdarlehen
+                    Gesamttilgung = Gesamttilgung + Tilgungsanteil
+                    Restschuld = Kapital - Tilgungsanteil
                     If Restdarlehen > 0 Then txt2 = "Das restliche Darlehen von " & FormatCurrency(Restdarlehen) & " ist zum nächsten Tilgungs-/Zinstermin zurückzuzahlen. "
                 End If
                 ' Instalment dates step from Tilgungsbeginn by 12 / Ratenanzahl months.
-                DatumTageszinsen = DateAdd(DateInterval.Month, (i - TilgungsplanOffset) * 12 / Ratenanzahl, Tilgungsbeginn)
-                If isSchaltjahr = True Then
-                    tagegesamt = DateTime.DaysInMonth(Year(DatumTageszinsen), Month(DatumTageszinsen))
-                    tagegesamt = tagegesamt - DatumTageszinsen.Day
-                    DatumTageszinsen = DateAdd(DateInterval.Day, tagegesamt, DatumTageszinsen)
+                Zinsdatum = DateAdd(DateInterval.Month, (i - TilgungsplanOffset) * 12 / Ratenanzahl, Tilgungsbeginn)
+                If Raten_am_Monatsende = True Then
+                    tagegesamt = DateTime.DaysInMonth(Year(Zinsdatum), Month(Zinsdatum))
+                    tagegesamt = tagegesamt - Zinsdatum.Day
+                    Zinsdatum = DateAdd(DateInterval.Day, tagegesamt, Zinsdatum)
                 End If
                 ' Example: a repayment of 250 at Ratenanzahl 12 on 100000 gives 3 % a year.
-                BetragTilgung_pa = (Ratenzins * Ratenanzahl) / Darlehenskapital
-                BetragTilgung_rest = Ratenzins / Kapital
+                BetragTilgung_pa = (Tilgungsanteil * Ratenanzahl) / Darlehenskapital
+                BetragTilgung_rest = Tilgungsanteil / Kapital
                 txt = "Tilgung ist bei " & Format(BetragTilgung_pa, "0.000000%") & " p.a. des Darlehenskapitals und " & Format(BetragTilgung_rest, "0.000000%") & "  der Restschuld"
-                DataGridView1.Rows.Item(i).SetValues(i - TilgungsplanOffset + 1, DatumTageszinsen, Kapital, BetragZinsen, Ratenzins, Restschuld, BetragGesamt, BetragTilgungsfrei, txt2 & txt)
+                DataGridView1.Rows.Item(i).SetValues(i - TilgungsplanOffset + 1, Zinsdatum, Kapital, BetragZinsen, Tilgungsanteil, Restschuld, BetragGesamt, Gesamttilgung, txt2 & txt)
                 Kapital = Restschuld
             Next i
 
@@ -711,38 +709,38 @@ Partial Public Class MainForm
 
                 If i < ZahlungsZahl - 1 Then
 
-                    BetragZinsen = Math.Round(Kapital * Tageszinsen, 2, MidpointRounding.AwayFromZero)
+                    BetragZinsen = Math.Round(Kapital * Zinssatz_Intervall, 2, MidpointRounding.AwayFromZero)
                     BetragGesamt += BetragZinsen
-                    Ratenzins = Math.Round(Rate, 2, MidpointRounding.AwayFromZero) - BetragZinsen
+                    Tilgungsanteil = Math.Round(Rate, 2, MidpointRounding.AwayFromZero) - BetragZinsen
                     ' Principal never exceeds the remaining debt, so Restschuld does not go
                     ' below zero.
-                    If Ratenzins > Restschuld Then Ratenzins = Restschuld
-                    Restschuld = Kapital - Ratenzins
-                    BetragTilgung_pa = (Ratenzins * Ratenanzahl) / Darlehenskapital
+                    If Tilgungsanteil > Restschuld Then Tilgungsanteil = Restschuld
+                    Restschuld = Kapital - Tilgungsanteil
+                    BetragTilgung_pa = (Tilgungsanteil * Ratenanzahl) / Darlehenskapital
                     ' Guards the division once the debt is fully repaid.
                     If Kapital > 0 Then
-                        BetragTilgung_rest = Ratenzins / Kapital
+                        BetragTilgung_rest = Tilgungsanteil / Kapital
                     Else
                         BetragTilgung_rest = 0
                     End If
 
                     If Darlehensart <> "Zinszahlungsdarlehen" Then txt = "Tilgung ist bei " & Format(BetragTilgung_pa, "0.000000%") & " p.a. des Darlehenskapitals und " & Format(BetragTilgung_rest, "0.000000%") & "  der Restschuld"
-                    BetragTilgungsfrei = BetragTilgungsfrei + Ratenzins
+                    Gesamttilgung = Gesamttilgung + Tilgungsanteil
                 Else
 
-                    BetragZinsen = Math.Round(Kapital * Tageszinsen, 2, MidpointRounding.AwayFromZero)
+                    BetragZinsen = Math.Round(Kapital * Zinssatz_Intervall, 2, MidpointRounding.AwayFromZero)
                     BetragGesamt += BetragZinsen
 
                     '160810
                     If Darlehensart = "Zinszahlungsdarlehen" Then
-                        Ratenzins = 0
+                        Tilgungsanteil = 0
                         txt2 = "Das Darlehen von " & FormatCurrency(Restschuld) & " ist zum nächsten Tigungs-/Zinstermin zurückzuzahlen. "
 
                     Else
                         ' For the other kinds, the last row repays the whole remaining
                         ' Kapital.
                         Restschuld = 0
-                        Ratenzins = Kapital
+                        Tilgungsanteil = Kapital
                         If Restdarlehen > 0 Then
                             txt2 = "Rückzahlung des Restdarlehens von " & FormatCurrency(Restdarlehen) & " enthalten. "
                         Else
@@ -751,25 +749,25 @@ Partial Public Class MainForm
 
                     End If
 
-                    BetragTilgung_pa = (Ratenzins * Ratenanzahl) / Darlehenskapital
+                    BetragTilgung_pa = (Tilgungsanteil * Ratenanzahl) / Darlehenskapital
                     If Kapital > 0 Then
-                        BetragTilgung_rest = Ratenzins / Kapital
+                        BetragTilgung_rest = Tilgungsanteil / Kapital
                     Else
                         BetragTilgung_rest = 0
                     End If
 
                     If Darlehensart <> "Zinszahlungsdarlehen" Then txt = "Tilgung ist bei " & Format(BetragTilgung_pa, "0.000000%") & " p.a. des Darlehenskapitals und " & Format(BetragTilgung_rest, "0.000000%") & "  der Restschuld"
 
-                    BetragTilgungsfrei = BetragTilgungsfrei + Ratenzins
-                    Restschuld = Kapital - Ratenzins
+                    Gesamttilgung = Gesamttilgung + Tilgungsanteil
+                    Restschuld = Kapital - Tilgungsanteil
                 End If
-                DatumTageszinsen = DateAdd(DateInterval.Month, (i - TilgungsplanOffset) * 12 / Ratenanzahl, Tilgungsbeginn)
-                If isSchaltjahr = True Then
-                    tagegesamt = DateTime.DaysInMonth(Year(DatumTageszinsen), Month(DatumTageszinsen))
-                    tagegesamt = tagegesamt - DatumTageszinsen.Day
-                    DatumTageszinsen = DateAdd(DateInterval.Day, tagegesamt, DatumTageszinsen)
+                Zinsdatum = DateAdd(DateInterval.Month, (i - TilgungsplanOffset) * 12 / Ratenanzahl, Tilgungsbeginn)
+                If Raten_am_Monatsende = True Then
+                    tagegesamt = DateTime.DaysInMonth(Year(Zinsdatum), Month(Zinsdatum))
+                    tagegesamt = tagegesamt - Zinsdatum.Day
+                    Zinsdatum = DateAdd(DateInterval.Day, tagegesamt, Zinsdatum)
                 End If
-                DataGridView1.Rows.Item(i).SetValues(i - TilgungsplanOffset + 1, DatumTageszinsen, Kapital, BetragZinsen, Ratenzins, Restschuld, BetragGesamt, BetragTilgungsfrei, txt2 & txt)
+                DataGridView1.Rows.Item(i).SetValues(i - TilgungsplanOffset + 1, Zinsdatum, Kapital, BetragZinsen, Tilgungsanteil, Restschuld, BetragGesamt, Gesamttilgung, txt2 & txt)
                 Kapital = Restschuld
             Next i
 

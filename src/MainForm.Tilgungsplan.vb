@@ -4,16 +4,16 @@ Partial Public Class MainForm
     Public Sub Tilgungsplan()
 
         Dim BetragZinsen As Decimal = 0, BetragBRSTZ As Decimal = 0, Zinsen As Decimal = 0, BetragGesamt As Decimal = 0, Gesamttilgung As Decimal = 0
-        Dim date_temp As Date
-        Dim AuszahlungsBetrag As Decimal = 0
+        Dim BRSTZ_Datum As Date
+        Dim Darlehensstand As Decimal = 0
         Dim letztesDatum As Date
-        Dim Kapital As Decimal, VarDarlehenskapital2 As Decimal, Zinssatz_Intervall As Decimal, Tilgungsanteil As Decimal, Restschuld As Decimal
+        Dim Kapital As Decimal, Auszahlungen_bisher As Decimal, Zinssatz_Intervall As Decimal, Tilgungsanteil As Decimal, Restschuld As Decimal
         Dim Agio_Betrag As Decimal, Disagio_Betrag As Decimal
         Dim ZahlungsZahl As Integer, i As Integer, j As Integer, monat As Integer, count As Integer
         Dim Anzahl_Auszahlungen As Integer, tagegesamt As Integer, Zinsperioden As Integer, Zinstage_Rest As Integer
         Dim Raten_am_Monatsende As Boolean = False
-        Dim boolZinsVerrechnung As Boolean = False
-        Dim boolBRSTZVerrechnung As Boolean = False
+        Dim Zinsen_aufschlagen As Boolean = False
+        Dim BRSTZ_aufschlagen As Boolean = False
         Dim Tage As Long, Monate_bis_Zahlung As Long
         Dim Bereitstellungsvorlauf As Integer, Zinstermine_bis_Tilgung As Integer
         Dim Erster_Zinstermin As Date, Startdatum As Date
@@ -23,12 +23,12 @@ Partial Public Class MainForm
         'Tilgungsplanung
 
         Kapital = Darlehenskapital
-        VarDarlehenskapital2 = 0
+        Auszahlungen_bisher = 0
         ZinsenbisTilgung = 0
         BRSZins_Betrag = 0
         count = 0
-        Dim temp As String = ""
-        Dim temp2 As String = ""
+        Dim BRSTZ_Text As String = ""
+        Dim Zins_Text As String = ""
         Zins_Zuzuschlagen = 0
         BRSZ_Zuzuschlagen = 0
         ' Stays True while rows are written and is reset only after the whole plan is built.
@@ -39,8 +39,8 @@ Partial Public Class MainForm
         Dim Ratenanzahl As Integer = Me.Ratenanzahl()
         ' Interest is added to the loan only when the combo text matches exactly and the loan
         ' is not a Zinszahlungsdarlehen.
-        If Zinsen_bis_Tilgung_Verrechnung_ComboBox.Text = "Auf Darlehen aufschlagen" And Darlehensart <> "Zinszahlungsdarlehen" Then boolZinsVerrechnung = True
-        If BRST_Zins_Verrechnung_ComboBox.Text = "Auf Darlehen aufschlagen" And Darlehensart <> "Zinszahlungsdarlehen" Then boolBRSTZVerrechnung = True
+        If Zinsen_bis_Tilgung_Verrechnung_ComboBox.Text = "Auf Darlehen aufschlagen" And Darlehensart <> "Zinszahlungsdarlehen" Then Zinsen_aufschlagen = True
+        If BRST_Zins_Verrechnung_ComboBox.Text = "Auf Darlehen aufschlagen" And Darlehensart <> "Zinszahlungsdarlehen" Then BRSTZ_aufschlagen = True
         'Time difference between full payout and Tilgungsbeginn
         Tage = (DateDiff(DateInterval.Month, Datum_Vollauszahlung, Tilgungsbeginn)) * 30
         'fix day difference
@@ -103,20 +103,20 @@ Partial Public Class MainForm
             Bereitstellungsvorlauf = CInt(DateDiff(DateInterval.Month, Startdatum, Tilgungsbeginn))
         End If
 
-        Dim BetragZinseszinsAddZumDarlehen As Boolean
+        Dim BRSTZ_verzinsen_Bool As Boolean
         ' Compounding of commitment interest needs a positive rate, the checkbox, and
         ' capitalization all at once.
         If BRSTZins > 0 And BRSTZ_Zinseszins_CheckBox2.Checked = True And BRST_Zins_Verrechnung_ComboBox.Text = "Auf Darlehen aufschlagen" Then
-            BetragZinseszinsAddZumDarlehen = True
+            BRSTZ_verzinsen_Bool = True
         Else
-            BetragZinseszinsAddZumDarlehen = False
+            BRSTZ_verzinsen_Bool = False
         End If
 
-        Dim ZinseszinsZuZu As Boolean
+        Dim Zinseszins_Bool As Boolean
         If Zins > 0 And Zinseszins_CheckBox3.Checked = True And Zinsen_bis_Tilgung_Verrechnung_ComboBox.Text = "Auf Darlehen aufschlagen" And Darlehensart <> "Zinszahlungsdarlehen" Then
-            ZinseszinsZuZu = True
+            Zinseszins_Bool = True
         Else
-            ZinseszinsZuZu = False
+            Zinseszins_Bool = False
         End If
 
         ' Whole interest periods in the lead-up months. Example: 14 months at Ratenanzahl 4
@@ -143,57 +143,57 @@ Partial Public Class MainForm
             Erster_Zinstermin = DateAdd(DateInterval.Day, tagegesamt, Erster_Zinstermin)
         End If
 
-        Dim countdaf As Integer = 0
+        Dim MonateBis_Auszahlungstag As Integer = 0
         If BRSTZins > 0 Then
             ' Months of commitment interest before the first payout. This needs row 0 of the
             ' payout grid to hold a date. It is capped at 60, and a negative value becomes 0,
             ' so the loop below does not run.
-            countdaf = CInt(DateDiff(DateInterval.Month, BRSTZins_Datum, CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value)))
+            MonateBis_Auszahlungstag = CInt(DateDiff(DateInterval.Month, BRSTZins_Datum, CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value)))
 
             '180516
-            If countdaf > 60 Then
+            If MonateBis_Auszahlungstag > 60 Then
                 MsgBox("Bereitstellungszinsdatum ist größer als 5 Jahre vor erster Auszahlung." & vbNewLine & "Bereitstellungsdatum wurde auf Maximalwert geändert" & vbNewLine & "Bitte prüfen Sie das Bereitstellungszinsdatum.", MsgBoxStyle.Information, "Achtung!")
-                countdaf = 60
-                BRSTZinsDateTimePicker.Value = DateAdd(DateInterval.Month, -countdaf, CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value))
+                MonateBis_Auszahlungstag = 60
+                BRSTZinsDateTimePicker.Value = DateAdd(DateInterval.Month, -MonateBis_Auszahlungstag, CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value))
                 ' Moves the date back to the first of its month. Example: the 17th minus 16
                 ' days.
                 BRSTZinsDateTimePicker.Value = DateAdd(DateInterval.Day, -DatePart(DateInterval.Day, BRSTZinsDateTimePicker.Value) + 1, BRSTZinsDateTimePicker.Value)
                 BRSTZins_Datum = BRSTZinsDateTimePicker.Value
             End If
 
-            date_temp = BRSTZins_Datum
-            If countdaf < 0 Then countdaf = 0
+            BRSTZ_Datum = BRSTZins_Datum
+            If MonateBis_Auszahlungstag < 0 Then MonateBis_Auszahlungstag = 0
         End If
 
         Dim Zinstermin As Date
-        Dim b As Integer = 0
-        Dim c As Integer = 0
-        Dim Rzv2 As Decimal
-        Dim tempdatum As Date
+        Dim Zinstermin_Zähler As Integer = 0
+        Dim Zinstermin_Zähler2 As Integer = 0
+        Dim Zinsbasis_Auszahlung As Decimal
+        Dim BRSTZ_Enddatum As Date
         Dim intLaufzeit_bis_Tilgung As Integer
         Dim BetragTilgung_pa As Decimal, BetragTilgung_rest As Decimal
         If BRSTZins > 0 Then
-            For i = 0 To countdaf - 1
-                Zinstermin = DateAdd(DateInterval.Month, b * 12 / Ratenanzahl, Erster_Zinstermin)
+            For i = 0 To MonateBis_Auszahlungstag - 1
+                Zinstermin = DateAdd(DateInterval.Month, Zinstermin_Zähler * 12 / Ratenanzahl, Erster_Zinstermin)
                 If Zinstermine_am_Monatsende = True Then
                     tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, Zinstermin), DatePart(DateInterval.Month, Zinstermin))
                     tagegesamt = tagegesamt - DatePart(DateInterval.Day, Zinstermin)
                     Zinstermin = DateAdd(DateInterval.Day, tagegesamt, Zinstermin)
                 End If
                 If i = 0 Then
-                    ' The first month runs from date_temp to the 30th, so the 10th gives 21
-                    ' days and the 31st gives 1. Later months always count 30 days. date_temp
+                    ' The first month runs from BRSTZ_Datum to the 30th, so the 10th gives 21
+                    ' days and the 31st gives 1. Later months always count 30 days. BRSTZ_Datum
                     ' is moved to the end of its month each time, so adding a month from the
                     ' 28th of February still lands on the 31st of March.
-                    Tage = 30 - (DatePart(DateInterval.Day, date_temp)) + 1
-                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, date_temp), DatePart(DateInterval.Month, date_temp)) - DatePart(DateInterval.Day, date_temp)
-                    If DatePart(DateInterval.Day, date_temp) = 31 Then Tage = Tage + 1
-                    date_temp = DateAdd(DateInterval.Day, tagegesamt, date_temp)
+                    Tage = 30 - (DatePart(DateInterval.Day, BRSTZ_Datum)) + 1
+                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Datum), DatePart(DateInterval.Month, BRSTZ_Datum)) - DatePart(DateInterval.Day, BRSTZ_Datum)
+                    If DatePart(DateInterval.Day, BRSTZ_Datum) = 31 Then Tage = Tage + 1
+                    BRSTZ_Datum = DateAdd(DateInterval.Day, tagegesamt, BRSTZ_Datum)
                 Else
                     Tage = 30
-                    date_temp = DateAdd(DateInterval.Month, 1, date_temp)
-                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, date_temp), DatePart(DateInterval.Month, date_temp)) - DatePart(DateInterval.Day, date_temp)
-                    date_temp = DateAdd(DateInterval.Day, tagegesamt, date_temp)
+                    BRSTZ_Datum = DateAdd(DateInterval.Month, 1, BRSTZ_Datum)
+                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Datum), DatePart(DateInterval.Month, BRSTZ_Datum)) - DatePart(DateInterval.Day, BRSTZ_Datum)
+                    BRSTZ_Datum = DateAdd(DateInterval.Day, tagegesamt, BRSTZ_Datum)
                 End If
 
                 ' Commitment interest is charged on the whole Darlehenskapital because nothing
@@ -203,92 +203,93 @@ Partial Public Class MainForm
                 BRSZins_Betrag += BetragBRSTZ 'Bereitstellungszinsen Gesamt
                 ZinsenbisTilgung += BetragBRSTZ
                 BetragGesamt += BetragBRSTZ
-                If boolBRSTZVerrechnung = True Then
+                If BRSTZ_aufschlagen = True Then
                     'Neu 170409
                     BRSZ_Zuzuschlagen += BetragBRSTZ
-                    AuszahlungsBetrag += BetragBRSTZ
+                    Darlehensstand += BetragBRSTZ
                 End If
-                If BetragZinseszinsAddZumDarlehen = True Then
+                If BRSTZ_verzinsen_Bool = True Then
                     ''Neu 170409
                     Zinsen += BetragBRSTZ
                 End If
 
                 If BetragBRSTZ > 0 Then
-                    temp = FormatCurrency(BetragBRSTZ) & " BRSTZ für " & CStr(Tage) & " Tage auf " & FormatCurrency(Darlehenskapital) & ". "
-                    If boolBRSTZVerrechnung = True Then
-                        temp = temp & " Werden dem Darlehen zugeschlagen. "
+                    BRSTZ_Text = FormatCurrency(BetragBRSTZ) & " BRSTZ für " & CStr(Tage) & " Tage auf " & FormatCurrency(Darlehenskapital) & ". "
+                    If BRSTZ_aufschlagen = True Then
+                        BRSTZ_Text = BRSTZ_Text & " Werden dem Darlehen zugeschlagen. "
                     End If
                 Else
-                    temp = "Es fallen keine BRSTZ zu diesem Umsatz an. "
+                    BRSTZ_Text = "Es fallen keine BRSTZ zu diesem Umsatz an. "
                 End If
                 ' -999 is a placeholder number, rewritten after all rows before Tilgungsbeginn
                 ' exist.
-                DataGridView1.Rows.Insert(count, -999, date_temp, AuszahlungsBetrag, BetragBRSTZ, 0, AuszahlungsBetrag, BetragGesamt, 0, temp)
+                DataGridView1.Rows.Insert(count, -999, BRSTZ_Datum, Darlehensstand, BetragBRSTZ, 0, Darlehensstand, BetragGesamt, 0, BRSTZ_Text)
                 count = count + 1
 
                 'Zinseszinsberechnungen für Zinstermin (Bereitstellungszinsen bis Zinstermin mit Zinsen verzinsen)
 
-                If BetragZinseszinsAddZumDarlehen = True Then
-                    Tage = DateDiff(DateInterval.Month, date_temp, Zinstermin) * 30
+                If BRSTZ_verzinsen_Bool = True Then
+                    Tage = DateDiff(DateInterval.Month, BRSTZ_Datum, Zinstermin) * 30
                     'fix day difference
-                    If DatePart(DateInterval.Day, date_temp) = 31 And Tage > 0 Then Tage = Tage + 1
-                    Tage = Tage - DatePart(DateInterval.Day, date_temp)
+                    If DatePart(DateInterval.Day, BRSTZ_Datum) = 31 And Tage > 0 Then Tage = Tage + 1
+                    Tage = Tage - DatePart(DateInterval.Day, BRSTZ_Datum)
                     Tage = Tage + DatePart(DateInterval.Day, Zinstermin)
                     BetragZinsen = Math.Round(BetragBRSTZ * Zins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
-                    temp2 = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(BetragZinsen) _
+                    Zins_Text = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(BetragZinsen) _
                     & " für " & CStr(Tage) & " Tage auf " & FormatCurrency(BetragBRSTZ)
-                    If boolZinsVerrechnung = True Then
-                        temp2 = temp2 & " werden dem Darlehen am Zinstermin zugeschlagen. "
+                    If Zinsen_aufschlagen = True Then
+                        Zins_Text = Zins_Text & " werden dem Darlehen am Zinstermin zugeschlagen. "
                         ''Neu 170409
                         Zins_Zuzuschlagen += BetragZinsen
-                        AuszahlungsBetrag += BetragZinsen
+                        Darlehensstand += BetragZinsen
                     End If
-                    If ZinseszinsZuZu = True Then Zinsen += BetragZinsen
+                    If Zinseszins_Bool = True Then Zinsen += BetragZinsen
                     ''Neu 170409
                     ZinsenbisTilgung += BetragZinsen
                     BetragGesamt += BetragZinsen
-                    DataGridView1.Rows.Insert(count, -999, date_temp, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, 0, temp2)
+                    DataGridView1.Rows.Insert(count, -999, BRSTZ_Datum, Darlehensstand, BetragZinsen, 0, Darlehensstand, BetragGesamt, 0, Zins_Text)
                     count = count + 1
                 End If
 
                 'Zinseszinsberechnung, falls Datum als Zinstermin (Bereitstellungszinsen bis Zinstermin mit Zinsen verzinsen)
-                If DateAdd(DateInterval.Month, 1, date_temp) >= Zinstermin And BetragZinseszinsAddZumDarlehen = True Then
+                If DateAdd(DateInterval.Month, 1, BRSTZ_Datum) >= Zinstermin And BRSTZ_verzinsen_Bool = True Then
 
                     ' Zins * 12 / Ratenanzahl / 12 / 100 is the rate for one period. The
                     ' interest on the commitment interest computed just above has its own row.
                     BetragZinsen = Math.Round(Zinsen * Zins * 12 / Ratenanzahl / 12 / 100, 2, MidpointRounding.AwayFromZero)
-                    temp2 = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(360 / Ratenanzahl) & " Tage auf " & FormatCurrency(Zinsen)
-                    If boolZinsVerrechnung = True Then
+                    Zins_Text = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(360 / Ratenanzahl) & " Tage auf " & FormatCurrency(Zinsen)
+                    If Zinsen_aufschlagen = True Then
                         ''Neu 170409
                         Zins_Zuzuschlagen += BetragZinsen
-                        temp2 = temp2 & " werden dem Darlehen zugeschlagen."
-                        AuszahlungsBetrag += BetragZinsen
+                        Zins_Text = Zins_Text & " werden dem Darlehen zugeschlagen."
+                        Darlehensstand += BetragZinsen
                     End If
                     ''Neu 170409
                     ZinsenbisTilgung += BetragZinsen
                     BetragGesamt += BetragZinsen
-                    If ZinseszinsZuZu = True Then Zinsen += BetragZinsen
-                    DataGridView1.Rows.Insert(count, -999, Zinstermin, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, 0, temp2)
+                    If Zinseszins_Bool = True Then Zinsen += BetragZinsen
+                    DataGridView1.Rows.Insert(count, -999, Zinstermin, Darlehensstand, BetragZinsen, 0, Darlehensstand, BetragGesamt, 0, Zins_Text)
                     count = count + 1
-                    b = b + 1
+                    Zinstermin_Zähler = Zinstermin_Zähler + 1
                 End If
-                temp2 = ""
-                temp = ""
+                Zins_Text = ""
+                BRSTZ_Text = ""
             Next i
 
-            ' date_temp ends on a month end. The next day, the first of the following month,
+            ' BRSTZ_Datum ends on a month end. The next day, the first of the following month,
             ' is where the next commitment span starts.
-            If countdaf > 0 Then date_temp = DateAdd(DateInterval.Day, 1, date_temp)
+            If MonateBis_Auszahlungstag > 0 Then BRSTZ_Datum = DateAdd(DateInterval.Day, 1, BRSTZ_Datum)
         End If
 
         ' Every payout except the last is handled here. When the loop ends, i equals
         ' Anzahl_Auszahlungen - 1, and the code after it uses that value for the last payout.
         ' With a single payout the loop does not run and i stays 0.
         For i = 0 To Anzahl_Auszahlungen - 2
-            Dim boolAuszahlungTilgbarkeit As Boolean = False
-            Dim boolAuszahlungTilgbarkeit2 As Boolean = False
-            ' Runs over interest dates, skipping the b + c dates already booked.
-            For j = (b + c) To Zinstermine_bis_Tilgung
+            Dim Auszahlung_erfasst As Boolean = False
+            Dim Auszahlungstag_überschritten As Boolean = False
+            ' Runs over interest dates, skipping the Zinstermin_Zähler + Zinstermin_Zähler2 dates
+            ' already booked.
+            For j = (Zinstermin_Zähler + Zinstermin_Zähler2) To Zinstermine_bis_Tilgung
                 Zinstermin = DateAdd(DateInterval.Month, j * 12 / Ratenanzahl, Erster_Zinstermin)
                 If Zinstermine_am_Monatsende = True Then
                     tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, Zinstermin), DatePart(DateInterval.Month, Zinstermin))
@@ -299,50 +300,50 @@ Partial Public Class MainForm
                 ' The first interest date after the last payout is still processed. The second
                 ' one ends the loop.
                 If Zinstermin > CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, Anzahl_Auszahlungen - 1).Value) Then
-                    If boolAuszahlungTilgbarkeit2 = True Then Exit For
-                    boolAuszahlungTilgbarkeit2 = True
+                    If Auszahlungstag_überschritten = True Then Exit For
+                    Auszahlungstag_überschritten = True
                 End If
 
-                ' boolAuszahlungTilgbarkeit limits the payout row to one: the first interest
+                ' Auszahlung_erfasst limits the payout row to one: the first interest
                 ' date on or after the payout date.
-                If CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) <= Zinstermin And boolAuszahlungTilgbarkeit = False Then
+                If CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) <= Zinstermin And Auszahlung_erfasst = False Then
 
-                    temp = ""
+                    BRSTZ_Text = ""
                     If BRSTZins > 0 Then
                         BetragBRSTZ = 0
                         Tage = 0
                         ' Commitment interest for the part of the month up to this payout,
-                        ' counted as payout day minus the day of date_temp. Example: from the
+                        ' counted as payout day minus the day of BRSTZ_Datum. Example: from the
                         ' 1st to the 15th gives 14 days.
                         If DateDiff(DateInterval.Day, BRSTZins_Datum, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) > 0 Then
-                            If DatePart(DateInterval.Day, date_temp) = 31 And Tage > 0 Then Tage = Tage + 1
-                            Tage = Tage - DatePart(DateInterval.Day, date_temp)
+                            If DatePart(DateInterval.Day, BRSTZ_Datum) = 31 And Tage > 0 Then Tage = Tage + 1
+                            Tage = Tage - DatePart(DateInterval.Day, BRSTZ_Datum)
                             Tage = Tage + DatePart(DateInterval.Day, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value)
                         End If
                         ' The base is the capital not yet paid out. It is computed before this
-                        ' payout is added to VarDarlehenskapital2, so later spans use a
+                        ' payout is added to Auszahlungen_bisher, so later spans use a
                         ' smaller base.
-                        BetragBRSTZ = Math.Round((Darlehenskapital - VarDarlehenskapital2) * BRSTZins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
+                        BetragBRSTZ = Math.Round((Darlehenskapital - Auszahlungen_bisher) * BRSTZins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
                         'bis zum nächsten Tilgungstermin
                         BRSZins_Betrag = BRSZins_Betrag + BetragBRSTZ
-                        If boolBRSTZVerrechnung = True Then
+                        If BRSTZ_aufschlagen = True Then
                             ''Neu 170409
                             BRSZ_Zuzuschlagen += BetragBRSTZ
-                            AuszahlungsBetrag += BetragBRSTZ
+                            Darlehensstand += BetragBRSTZ
                         End If
                         If DateDiff(DateInterval.Day, BRSTZins_Datum, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) > 0 Then
-                            date_temp = AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value
+                            BRSTZ_Datum = AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value
                             If BetragBRSTZ > 0 Then
-                                temp = FormatCurrency(BetragBRSTZ) & " BRSTZ für " & CStr(Tage) & " Tage auf " & FormatCurrency(Darlehenskapital - VarDarlehenskapital2) & ". "
-                                If boolBRSTZVerrechnung = True Then
-                                    temp = temp & " Werden dem Darlehen zugeschlagen. "
+                                BRSTZ_Text = FormatCurrency(BetragBRSTZ) & " BRSTZ für " & CStr(Tage) & " Tage auf " & FormatCurrency(Darlehenskapital - Auszahlungen_bisher) & ". "
+                                If BRSTZ_aufschlagen = True Then
+                                    BRSTZ_Text = BRSTZ_Text & " Werden dem Darlehen zugeschlagen. "
                                 End If
                             Else
-                                temp = "Es fallen keine BRSTZ zu diesem Umsatz an. "
+                                BRSTZ_Text = "Es fallen keine BRSTZ zu diesem Umsatz an. "
                             End If
 
                         End If
-                        VarDarlehenskapital2 = VarDarlehenskapital2 + AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
+                        Auszahlungen_bisher = Auszahlungen_bisher + AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
                     End If
 
                     ' Interest dates never go past Tilgungsbeginn.
@@ -365,38 +366,38 @@ Partial Public Class MainForm
                     Tage = Tage - DatePart(DateInterval.Day, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value)
                     Tage = Tage + DatePart(DateInterval.Day, Zinstermin)
 
-                    AuszahlungsBetrag += AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
+                    Darlehensstand += AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
 
-                    ' Rzv2 is the base for the interest from this payout to the interest date:
-                    ' the payout amount, plus its commitment interest when that interest is
-                    ' compounded into the loan.
-                    Rzv2 = AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
+                    ' Zinsbasis_Auszahlung is the base for the interest from this payout to the
+                    ' interest date: the payout amount, plus its commitment interest when that
+                    ' interest is compounded into the loan.
+                    Zinsbasis_Auszahlung = AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
 
                     ' Zinsen is the base for later period interest. It is everything added to
                     ' the loan so far, minus capitalized commitment interest and capitalized
                     ' interest unless each is compounded.
-                    If BetragZinseszinsAddZumDarlehen = True Then
-                        Zinsen = AuszahlungsBetrag
-                        Rzv2 = Rzv2 + BetragBRSTZ
+                    If BRSTZ_verzinsen_Bool = True Then
+                        Zinsen = Darlehensstand
+                        Zinsbasis_Auszahlung = Zinsbasis_Auszahlung + BetragBRSTZ
                     Else
-                        Zinsen = AuszahlungsBetrag - BRSZ_Zuzuschlagen
+                        Zinsen = Darlehensstand - BRSZ_Zuzuschlagen
                     End If
 
-                    If ZinseszinsZuZu = False Then
+                    If Zinseszins_Bool = False Then
                         'Neu 170409
                         Zinsen = Zinsen - Zins_Zuzuschlagen
                     End If
 
-                    BetragZinsen = Math.Round((Rzv2 * Zins * Tage / 36000), 2, MidpointRounding.AwayFromZero)
+                    BetragZinsen = Math.Round((Zinsbasis_Auszahlung * Zins * Tage / 36000), 2, MidpointRounding.AwayFromZero)
 
-                    temp2 = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(Tage) & " Tage auf " & FormatCurrency(Rzv2)
-                    If boolZinsVerrechnung = True Then
+                    Zins_Text = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(Tage) & " Tage auf " & FormatCurrency(Zinsbasis_Auszahlung)
+                    If Zinsen_aufschlagen = True Then
                         ''Neu 170409
                         Zins_Zuzuschlagen += BetragZinsen
-                        temp2 = temp2 & " wurden dem Darlehen zugeschlagen."
-                        AuszahlungsBetrag += BetragZinsen
+                        Zins_Text = Zins_Text & " wurden dem Darlehen zugeschlagen."
+                        Darlehensstand += BetragZinsen
                     End If
-                    If ZinseszinsZuZu = True Then Zinsen = Zinsen + BetragZinsen
+                    If Zinseszins_Bool = True Then Zinsen = Zinsen + BetragZinsen
                     ''Neu 170409
                     ZinsenbisTilgung += BetragZinsen + BetragBRSTZ
                     BetragGesamt += BetragZinsen + BetragBRSTZ
@@ -409,8 +410,8 @@ Partial Public Class MainForm
                     ' gives 20.00.
                     Agio_Betrag = Math.Round(AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value * Agio_in__NumericUpDown.Value / (100 + Agio_in__NumericUpDown.Value), 2, MidpointRounding.AwayFromZero)
                     BetragGesamt += Agio_Betrag + Disagio_Betrag
-                    DataGridView1.Rows.Insert(count, -999, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value, AuszahlungsBetrag, BetragZinsen + BetragBRSTZ, 0, AuszahlungsBetrag, BetragGesamt, 0, temp & temp2)
-                    boolAuszahlungTilgbarkeit = True
+                    DataGridView1.Rows.Insert(count, -999, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value, Darlehensstand, BetragZinsen + BetragBRSTZ, 0, Darlehensstand, BetragGesamt, 0, BRSTZ_Text & Zins_Text)
+                    Auszahlung_erfasst = True
                     count = count + 1
                 End If
 
@@ -418,7 +419,7 @@ Partial Public Class MainForm
                 ' same month get no separate commitment rows.
                 If DateDiff(DateInterval.Month, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value) <> 0 Then
                     '^^^NEU 160529 Filter added
-                    temp = ""
+                    BRSTZ_Text = ""
 
                     If BRSTZins > 0 Then
                         BetragBRSTZ = 0
@@ -428,42 +429,42 @@ Partial Public Class MainForm
                         ' month. Example: the 30th minus 29 days.
                         If CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value) >= Zinstermin Then
                             Tage = DatePart(DateInterval.Day, Zinstermin)
-                            tempdatum = DateAdd(DateInterval.Day, -Tage + 1, Zinstermin)
+                            BRSTZ_Enddatum = DateAdd(DateInterval.Day, -Tage + 1, Zinstermin)
                         Else
-                            tempdatum = AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value
+                            BRSTZ_Enddatum = AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value
                         End If
-                        If DateDiff(DateInterval.Day, BRSTZins_Datum, tempdatum) > 0 Then
+                        If DateDiff(DateInterval.Day, BRSTZins_Datum, BRSTZ_Enddatum) > 0 Then
                             ' One commitment row is written per month.
-                            Monate_bis_Zahlung = DateDiff(DateInterval.Month, date_temp, tempdatum)
+                            Monate_bis_Zahlung = DateDiff(DateInterval.Month, BRSTZ_Datum, BRSTZ_Enddatum)
                             For monat = 0 To Monate_bis_Zahlung - 1
                                 If monat = 0 Then
-                                    Tage = 30 - (DatePart(DateInterval.Day, date_temp)) + 1
-                                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, date_temp), DatePart(DateInterval.Month, date_temp)) - DatePart(DateInterval.Day, date_temp)
-                                    If DatePart(DateInterval.Day, date_temp) = 31 Then Tage = Tage + 1
-                                    date_temp = DateAdd(DateInterval.Day, tagegesamt, date_temp)
+                                    Tage = 30 - (DatePart(DateInterval.Day, BRSTZ_Datum)) + 1
+                                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Datum), DatePart(DateInterval.Month, BRSTZ_Datum)) - DatePart(DateInterval.Day, BRSTZ_Datum)
+                                    If DatePart(DateInterval.Day, BRSTZ_Datum) = 31 Then Tage = Tage + 1
+                                    BRSTZ_Datum = DateAdd(DateInterval.Day, tagegesamt, BRSTZ_Datum)
                                 Else
                                     Tage = 30
-                                    date_temp = DateAdd(DateInterval.Month, 1, date_temp)
-                                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, date_temp), DatePart(DateInterval.Month, date_temp)) - DatePart(DateInterval.Day, date_temp)
-                                    date_temp = DateAdd(DateInterval.Day, tagegesamt, date_temp)
+                                    BRSTZ_Datum = DateAdd(DateInterval.Month, 1, BRSTZ_Datum)
+                                    tagegesamt = DateTime.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Datum), DatePart(DateInterval.Month, BRSTZ_Datum)) - DatePart(DateInterval.Day, BRSTZ_Datum)
+                                    BRSTZ_Datum = DateAdd(DateInterval.Day, tagegesamt, BRSTZ_Datum)
                                 End If
 
-                                BetragBRSTZ = Math.Round((Darlehenskapital - VarDarlehenskapital2) * BRSTZins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
+                                BetragBRSTZ = Math.Round((Darlehenskapital - Auszahlungen_bisher) * BRSTZins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
 
                                 BRSZins_Betrag = BRSZins_Betrag + BetragBRSTZ
-                                If boolBRSTZVerrechnung = True Then
+                                If BRSTZ_aufschlagen = True Then
                                     ''Neu 170409
                                     BRSZ_Zuzuschlagen += BetragBRSTZ
-                                    AuszahlungsBetrag += BetragBRSTZ
+                                    Darlehensstand += BetragBRSTZ
                                 End If
 
-                                If BetragZinseszinsAddZumDarlehen = True Then
-                                    Zinsen = AuszahlungsBetrag
+                                If BRSTZ_verzinsen_Bool = True Then
+                                    Zinsen = Darlehensstand
                                 Else
-                                    Zinsen = AuszahlungsBetrag - BRSZ_Zuzuschlagen
+                                    Zinsen = Darlehensstand - BRSZ_Zuzuschlagen
                                 End If
 
-                                If ZinseszinsZuZu = False Then
+                                If Zinseszins_Bool = False Then
                                     '170409
                                     Zinsen = Zinsen - Zins_Zuzuschlagen
                                 End If
@@ -473,43 +474,43 @@ Partial Public Class MainForm
                                 BetragGesamt += BetragBRSTZ
 
                                 If BetragBRSTZ > 0 Then
-                                    temp = FormatCurrency(BetragBRSTZ) & " BRSTZ für " & CStr(Tage) & " Tage auf " & FormatCurrency(Darlehenskapital - VarDarlehenskapital2) & ". "
-                                    If boolBRSTZVerrechnung = True Then
-                                        temp = temp & " Werden dem Darlehen zugeschlagen. "
+                                    BRSTZ_Text = FormatCurrency(BetragBRSTZ) & " BRSTZ für " & CStr(Tage) & " Tage auf " & FormatCurrency(Darlehenskapital - Auszahlungen_bisher) & ". "
+                                    If BRSTZ_aufschlagen = True Then
+                                        BRSTZ_Text = BRSTZ_Text & " Werden dem Darlehen zugeschlagen. "
                                     End If
                                 Else
-                                    temp = "Es fallen keine BRSTZ zu diesem Umsatz an. "
+                                    BRSTZ_Text = "Es fallen keine BRSTZ zu diesem Umsatz an. "
                                 End If
 
-                                DataGridView1.Rows.Insert(count, -999, date_temp, AuszahlungsBetrag, BetragBRSTZ, 0, AuszahlungsBetrag, BetragGesamt, 0, temp)
+                                DataGridView1.Rows.Insert(count, -999, BRSTZ_Datum, Darlehensstand, BetragBRSTZ, 0, Darlehensstand, BetragGesamt, 0, BRSTZ_Text)
                                 count = count + 1
 
                                 'Zinseszinsberechnungen für Neueinstieg nach bereits erfolgten Auszahlungen - wenn Zinseszinsberechnung auf Darlehen aufgeschlagen ist
-                                If BetragZinseszinsAddZumDarlehen = True Then
-                                    Tage = DateDiff(DateInterval.Month, date_temp, Zinstermin) * 30
+                                If BRSTZ_verzinsen_Bool = True Then
+                                    Tage = DateDiff(DateInterval.Month, BRSTZ_Datum, Zinstermin) * 30
                                     'fix day difference
-                                    If DatePart(DateInterval.Day, date_temp) = 31 And Tage > 0 Then Tage = Tage + 1
-                                    Tage = Tage - DatePart(DateInterval.Day, date_temp)
+                                    If DatePart(DateInterval.Day, BRSTZ_Datum) = 31 And Tage > 0 Then Tage = Tage + 1
+                                    Tage = Tage - DatePart(DateInterval.Day, BRSTZ_Datum)
                                     Tage = Tage + DatePart(DateInterval.Day, Zinstermin)
 
                                     BetragZinsen = Math.Round(BetragBRSTZ * Zins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
-                                    temp2 = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(BetragZinsen) _
+                                    Zins_Text = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(BetragZinsen) _
                                     & " für " & CStr(Tage) & " Tage auf " & FormatCurrency(BetragBRSTZ)
-                                    If boolZinsVerrechnung = True Then
-                                        temp2 = temp2 & " werden dem Darlehen am Zinstermin zugeschlagen. "
+                                    If Zinsen_aufschlagen = True Then
+                                        Zins_Text = Zins_Text & " werden dem Darlehen am Zinstermin zugeschlagen. "
                                         ''Neu 170409
                                         Zins_Zuzuschlagen += BetragZinsen
-                                        AuszahlungsBetrag += BetragZinsen
+                                        Darlehensstand += BetragZinsen
                                     End If
-                                    If ZinseszinsZuZu = True Then Zinsen += BetragZinsen
+                                    If Zinseszins_Bool = True Then Zinsen += BetragZinsen
                                     ''170409
                                     ZinsenbisTilgung = ZinsenbisTilgung + BetragZinsen
                                     BetragGesamt += BetragZinsen
-                                    DataGridView1.Rows.Insert(count, -999, date_temp, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, 0, temp2)
+                                    DataGridView1.Rows.Insert(count, -999, BRSTZ_Datum, Darlehensstand, BetragZinsen, 0, Darlehensstand, BetragGesamt, 0, Zins_Text)
                                     count = count + 1
                                 End If
                             Next monat
-                            If Monate_bis_Zahlung > 0 Then date_temp = DateAdd(DateInterval.Day, 1, date_temp)
+                            If Monate_bis_Zahlung > 0 Then BRSTZ_Datum = DateAdd(DateInterval.Day, 1, BRSTZ_Datum)
                         End If
                     End If
                 End If
@@ -519,51 +520,51 @@ Partial Public Class MainForm
                     ' One period's interest. Example: 10000 at 4 % with Ratenanzahl 4 gives
                     ' 100.00.
                     BetragZinsen = Math.Round((Zinsen * Zins / Ratenanzahl / 100), 2, MidpointRounding.AwayFromZero)
-                    temp2 = "Zinsen am Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(360 / Ratenanzahl) & " Tage auf " & FormatCurrency(Zinsen) & "."
-                    If boolZinsVerrechnung = True Then
+                    Zins_Text = "Zinsen am Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(360 / Ratenanzahl) & " Tage auf " & FormatCurrency(Zinsen) & "."
+                    If Zinsen_aufschlagen = True Then
                         ''Neu 170409
                         Zins_Zuzuschlagen = Zins_Zuzuschlagen + BetragZinsen
-                        AuszahlungsBetrag += BetragZinsen
-                        temp2 = temp2 + " Wurden dem Darlehen zugeschlagen."
+                        Darlehensstand += BetragZinsen
+                        Zins_Text = Zins_Text + " Wurden dem Darlehen zugeschlagen."
                     End If
-                    If ZinseszinsZuZu = True Then
+                    If Zinseszins_Bool = True Then
                         Zinsen = Zinsen + BetragZinsen
                     End If
                     ''Neu 170409
                     ZinsenbisTilgung = ZinsenbisTilgung + BetragZinsen
                     BetragGesamt = BetragGesamt + BetragZinsen
-                    DataGridView1.Rows.Insert(count, -999, Zinstermin, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, 0, temp2)
+                    DataGridView1.Rows.Insert(count, -999, Zinstermin, Darlehensstand, BetragZinsen, 0, Darlehensstand, BetragGesamt, 0, Zins_Text)
                     count = count + 1
                     letztesDatum = Zinstermin
-                    c = c + 1
+                    Zinstermin_Zähler2 = Zinstermin_Zähler2 + 1
                 End If
 
             Next j
 
         Next i
 
-        temp = ""
+        BRSTZ_Text = ""
         BetragBRSTZ = 0
         Tage = 0
         ' i here is the index of the last payout, left over from the loop above.
         If BRSTZins > 0 AndAlso DateDiff(DateInterval.Day, BRSTZins_Datum, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) > 0 Then
-            Tage = Tage - DatePart(DateInterval.Day, date_temp)
+            Tage = Tage - DatePart(DateInterval.Day, BRSTZ_Datum)
             Tage = Tage + DatePart(DateInterval.Day, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value)
 
-            BetragBRSTZ = Math.Round((Darlehenskapital - VarDarlehenskapital2) * BRSTZins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
+            BetragBRSTZ = Math.Round((Darlehenskapital - Auszahlungen_bisher) * BRSTZins * Tage / 36000, 2, MidpointRounding.AwayFromZero)
             BRSZins_Betrag = BRSZins_Betrag + BetragBRSTZ
-            If boolBRSTZVerrechnung = True Then
+            If BRSTZ_aufschlagen = True Then
                 ''Neu 170409
                 BRSZ_Zuzuschlagen += BetragBRSTZ
-                AuszahlungsBetrag += BetragBRSTZ
+                Darlehensstand += BetragBRSTZ
             End If
             If BetragBRSTZ > 0 Then
-                temp = FormatCurrency(BetragBRSTZ) & " BRSTZ für " & CStr(Tage) & " Tage auf " & FormatCurrency(Darlehenskapital - VarDarlehenskapital2) & ". "
-                If boolBRSTZVerrechnung = True Then
-                    temp = temp & " Werden dem Darlehen zugeschlagen. "
+                BRSTZ_Text = FormatCurrency(BetragBRSTZ) & " BRSTZ für " & CStr(Tage) & " Tage auf " & FormatCurrency(Darlehenskapital - Auszahlungen_bisher) & ". "
+                If BRSTZ_aufschlagen = True Then
+                    BRSTZ_Text = BRSTZ_Text & " Werden dem Darlehen zugeschlagen. "
                 End If
             Else
-                temp = "Es fallen keine BRSTZ zu diesem Umsatz an. "
+                BRSTZ_Text = "Es fallen keine BRSTZ zu diesem Umsatz an. "
             End If
         End If
 
@@ -573,30 +574,30 @@ Partial Public Class MainForm
             BetragGesamt = BetragGesamt + (Kreditgebührbetrag + Restschuldvers_Betrag)
         End If
 
-        AuszahlungsBetrag = AuszahlungsBetrag + AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
-        Rzv2 = AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
+        Darlehensstand = Darlehensstand + AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
+        Zinsbasis_Auszahlung = AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
 
-        If BetragZinseszinsAddZumDarlehen = True Then
-            Zinsen = AuszahlungsBetrag
-            Rzv2 = Rzv2 + BetragBRSTZ
+        If BRSTZ_verzinsen_Bool = True Then
+            Zinsen = Darlehensstand
+            Zinsbasis_Auszahlung = Zinsbasis_Auszahlung + BetragBRSTZ
         Else
-            Zinsen = AuszahlungsBetrag - BRSZ_Zuzuschlagen
+            Zinsen = Darlehensstand - BRSZ_Zuzuschlagen
         End If
 
-        If ZinseszinsZuZu = False Then
+        If Zinseszins_Bool = False Then
             Zinsen = Zinsen - Zins_Zuzuschlagen
         End If
 
         ' Interest on the last payout for the leftover days from the period split above, up to
         ' Ratenbeginn.
-        BetragZinsen = Math.Round((Rzv2 * Zins * Zinstage_Rest / 36000), 2, MidpointRounding.AwayFromZero)
-        temp2 = "Zinsen bis Ratenbeginn " & FormatCurrency(BetragZinsen) & " für " & CStr(Zinstage_Rest) & " Tage auf " & FormatCurrency(Rzv2)
-        If boolZinsVerrechnung = True Then
+        BetragZinsen = Math.Round((Zinsbasis_Auszahlung * Zins * Zinstage_Rest / 36000), 2, MidpointRounding.AwayFromZero)
+        Zins_Text = "Zinsen bis Ratenbeginn " & FormatCurrency(BetragZinsen) & " für " & CStr(Zinstage_Rest) & " Tage auf " & FormatCurrency(Zinsbasis_Auszahlung)
+        If Zinsen_aufschlagen = True Then
             Zins_Zuzuschlagen = Zins_Zuzuschlagen + BetragZinsen
-            temp2 = temp2 & " wurden dem Darlehen zugeschlagen. "
-            AuszahlungsBetrag += BetragZinsen
+            Zins_Text = Zins_Text & " wurden dem Darlehen zugeschlagen. "
+            Darlehensstand += BetragZinsen
         End If
-        If ZinseszinsZuZu = True Then
+        If Zinseszins_Bool = True Then
             Zinsen += BetragZinsen
         End If
         ''NEU 170409 BRTZ
@@ -607,7 +608,7 @@ Partial Public Class MainForm
 
         BetragGesamt += BetragZinsen + BetragBRSTZ + Agio_Betrag + Disagio_Betrag
 
-        DataGridView1.Rows.Insert(count, -999, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value, AuszahlungsBetrag, BetragZinsen + BetragBRSTZ, 0, AuszahlungsBetrag, BetragGesamt, 0, temp & temp2)
+        DataGridView1.Rows.Insert(count, -999, AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value, Darlehensstand, BetragZinsen + BetragBRSTZ, 0, Darlehensstand, BetragGesamt, 0, BRSTZ_Text & Zins_Text)
         count = count + 1
         TilgungsplanOffset = count
 
@@ -623,20 +624,20 @@ Partial Public Class MainForm
         DataGridView1.RowCount = TilgungsplanOffset
         For j = 0 To Zinsperioden - 1
             BetragZinsen = Math.Round((Zinsen * Zinssatz_Intervall), 2, MidpointRounding.AwayFromZero)
-            temp2 = "Zinszahlung für " & CStr(12 / Ratenanzahl * 30) & " Tage auf " & FormatCurrency(Zinsen)
-            If boolZinsVerrechnung = True Then temp2 = temp2 & " wurden dem Darlehen zugeschlagen. "
+            Zins_Text = "Zinszahlung für " & CStr(12 / Ratenanzahl * 30) & " Tage auf " & FormatCurrency(Zinsen)
+            If Zinsen_aufschlagen = True Then Zins_Text = Zins_Text & " wurden dem Darlehen zugeschlagen. "
             Zinsdatum = DateAdd(DateInterval.Month, 12 / Ratenanzahl * (j), Datum)
             BetragGesamt += BetragZinsen
             ZinsenbisTilgung = ZinsenbisTilgung + BetragZinsen
-            If boolZinsVerrechnung = True Then
+            If Zinsen_aufschlagen = True Then
                 Zins_Zuzuschlagen += BetragZinsen
-                AuszahlungsBetrag += BetragZinsen
+                Darlehensstand += BetragZinsen
             End If
-            If ZinseszinsZuZu = True Then
+            If Zinseszins_Bool = True Then
                 Zinsen += BetragZinsen
             End If
 
-            DataGridView1.Rows(j + TilgungsplanOffset - Zinsperioden).SetValues(-999, Zinsdatum, AuszahlungsBetrag, BetragZinsen, 0, AuszahlungsBetrag, BetragGesamt, Gesamttilgung, temp2)
+            DataGridView1.Rows(j + TilgungsplanOffset - Zinsperioden).SetValues(-999, Zinsdatum, Darlehensstand, BetragZinsen, 0, Darlehensstand, BetragGesamt, Gesamttilgung, Zins_Text)
         Next j
 
         ' Replaces the -999 placeholders with running numbers ending at 0. Example: 5 rows
@@ -646,7 +647,7 @@ Partial Public Class MainForm
         Next
         ' Instalments run on everything added to the loan before Tilgungsbeginn, not only the
         ' paid-out capital.
-        Kapital = AuszahlungsBetrag
+        Kapital = Darlehensstand
         Laufzeit_bis_Tilgung = Raten_bis_Tilgung(Kapital, Zins, Tilgung, Restdarlehen)
         ' Rounds the period count up. Example: 47.3 becomes 48 rows.
         intLaufzeit_bis_Tilgung = CInt(Math.Ceiling(Math.Round(Laufzeit_bis_Tilgung, 4, MidpointRounding.AwayFromZero)))
@@ -661,8 +662,8 @@ Partial Public Class MainForm
         ' is pushed to the last day of its month.
         If DateTime.DaysInMonth(Year(Tilgungsbeginn), Month(Tilgungsbeginn)) = Tilgungsbeginn.Day Then Raten_am_Monatsende = True
 
-        Dim txt As String
-        Dim txt2 As String = ""
+        Dim Tilgung_Text As String
+        Dim Rückzahlungstext As String = ""
         If Darlehensart = "Tilgungsdarlehen" Then
             ' Tilgungsdarlehen: the principal part is fixed as the rate minus the first
             ' period's interest. Example: rate 500 on 100000 at 0.0025 gives 250 interest and
@@ -684,7 +685,7 @@ Partial Public Class MainForm
                     Tilgungsanteil = Kapital - Restdarlehen
                     Gesamttilgung = Gesamttilgung + Tilgungsanteil
                     Restschuld = Kapital - Tilgungsanteil
-                    If Restdarlehen > 0 Then txt2 = "Das restliche Darlehen von " & FormatCurrency(Restdarlehen) & " ist zum nächsten Tilgungs-/Zinstermin zurückzuzahlen. "
+                    If Restdarlehen > 0 Then Rückzahlungstext = "Das restliche Darlehen von " & FormatCurrency(Restdarlehen) & " ist zum nächsten Tilgungs-/Zinstermin zurückzuzahlen. "
                 End If
                 ' Instalment dates step from Tilgungsbeginn by 12 / Ratenanzahl months.
                 Zinsdatum = DateAdd(DateInterval.Month, (i - TilgungsplanOffset) * 12 / Ratenanzahl, Tilgungsbeginn)
@@ -696,14 +697,14 @@ Partial Public Class MainForm
                 ' Example: a repayment of 250 at Ratenanzahl 12 on 100000 gives 3 % a year.
                 BetragTilgung_pa = (Tilgungsanteil * Ratenanzahl) / Darlehenskapital
                 BetragTilgung_rest = Tilgungsanteil / Kapital
-                txt = "Tilgung ist bei " & Format(BetragTilgung_pa, "0.000000%") & " p.a. des Darlehenskapitals und " & Format(BetragTilgung_rest, "0.000000%") & "  der Restschuld"
-                DataGridView1.Rows.Item(i).SetValues(i - TilgungsplanOffset + 1, Zinsdatum, Kapital, BetragZinsen, Tilgungsanteil, Restschuld, BetragGesamt, Gesamttilgung, txt2 & txt)
+                Tilgung_Text = "Tilgung ist bei " & Format(BetragTilgung_pa, "0.000000%") & " p.a. des Darlehenskapitals und " & Format(BetragTilgung_rest, "0.000000%") & "  der Restschuld"
+                DataGridView1.Rows.Item(i).SetValues(i - TilgungsplanOffset + 1, Zinsdatum, Kapital, BetragZinsen, Tilgungsanteil, Restschuld, BetragGesamt, Gesamttilgung, Rückzahlungstext & Tilgung_Text)
                 Kapital = Restschuld
             Next i
 
         Else
             'Zinszahlungsdarlehen und Annuitätsdarlehen
-            txt = ""
+            Tilgung_Text = ""
             Restschuld = Kapital
             For i = TilgungsplanOffset To ZahlungsZahl - 1
 
@@ -724,7 +725,7 @@ Partial Public Class MainForm
                         BetragTilgung_rest = 0
                     End If
 
-                    If Darlehensart <> "Zinszahlungsdarlehen" Then txt = "Tilgung ist bei " & Format(BetragTilgung_pa, "0.000000%") & " p.a. des Darlehenskapitals und " & Format(BetragTilgung_rest, "0.000000%") & "  der Restschuld"
+                    If Darlehensart <> "Zinszahlungsdarlehen" Then Tilgung_Text = "Tilgung ist bei " & Format(BetragTilgung_pa, "0.000000%") & " p.a. des Darlehenskapitals und " & Format(BetragTilgung_rest, "0.000000%") & "  der Restschuld"
                     Gesamttilgung = Gesamttilgung + Tilgungsanteil
                 Else
 
@@ -734,7 +735,7 @@ Partial Public Class MainForm
                     '160810
                     If Darlehensart = "Zinszahlungsdarlehen" Then
                         Tilgungsanteil = 0
-                        txt2 = "Das Darlehen von " & FormatCurrency(Restschuld) & " ist zum nächsten Tigungs-/Zinstermin zurückzuzahlen. "
+                        Rückzahlungstext = "Das Darlehen von " & FormatCurrency(Restschuld) & " ist zum nächsten Tigungs-/Zinstermin zurückzuzahlen. "
 
                     Else
                         ' For the other kinds, the last row repays the whole remaining
@@ -742,9 +743,9 @@ Partial Public Class MainForm
                         Restschuld = 0
                         Tilgungsanteil = Kapital
                         If Restdarlehen > 0 Then
-                            txt2 = "Rückzahlung des Restdarlehens von " & FormatCurrency(Restdarlehen) & " enthalten. "
+                            Rückzahlungstext = "Rückzahlung des Restdarlehens von " & FormatCurrency(Restdarlehen) & " enthalten. "
                         Else
-                            txt2 = "Das restliche Darlehen von " & FormatCurrency(Kapital) & " ist zum nächsten Tilgungs-/Zinstermin zurückzuzahlen. "
+                            Rückzahlungstext = "Das restliche Darlehen von " & FormatCurrency(Kapital) & " ist zum nächsten Tilgungs-/Zinstermin zurückzuzahlen. "
                         End If
 
                     End If
@@ -756,7 +757,7 @@ Partial Public Class MainForm
                         BetragTilgung_rest = 0
                     End If
 
-                    If Darlehensart <> "Zinszahlungsdarlehen" Then txt = "Tilgung ist bei " & Format(BetragTilgung_pa, "0.000000%") & " p.a. des Darlehenskapitals und " & Format(BetragTilgung_rest, "0.000000%") & "  der Restschuld"
+                    If Darlehensart <> "Zinszahlungsdarlehen" Then Tilgung_Text = "Tilgung ist bei " & Format(BetragTilgung_pa, "0.000000%") & " p.a. des Darlehenskapitals und " & Format(BetragTilgung_rest, "0.000000%") & "  der Restschuld"
 
                     Gesamttilgung = Gesamttilgung + Tilgungsanteil
                     Restschuld = Kapital - Tilgungsanteil
@@ -767,7 +768,7 @@ Partial Public Class MainForm
                     tagegesamt = tagegesamt - Zinsdatum.Day
                     Zinsdatum = DateAdd(DateInterval.Day, tagegesamt, Zinsdatum)
                 End If
-                DataGridView1.Rows.Item(i).SetValues(i - TilgungsplanOffset + 1, Zinsdatum, Kapital, BetragZinsen, Tilgungsanteil, Restschuld, BetragGesamt, Gesamttilgung, txt2 & txt)
+                DataGridView1.Rows.Item(i).SetValues(i - TilgungsplanOffset + 1, Zinsdatum, Kapital, BetragZinsen, Tilgungsanteil, Restschuld, BetragGesamt, Gesamttilgung, Rückzahlungstext & Tilgung_Text)
                 Kapital = Restschuld
             Next i
 

@@ -38,59 +38,59 @@ Partial Public Class MainForm
         Dim Monatszähler As Integer
         Dim Zinsperioden As Integer
         Dim Zinstage_Rest As Integer
-        Dim MonateBis_Auszahlungstag_Integer As Integer
+        Dim MonateBis_Auszahlungstag As Integer
         Dim Gebühren_offen As Boolean = True
-        Dim AuszahlungsdarlehenBool As Boolean = False
-        Dim AuszahlungsdarlehenBRSTZBool As Boolean = False
+        Dim Zinsen_aufschlagen As Boolean = False
+        Dim BRSTZ_aufschlagen As Boolean = False
         Auszahlungen_bisher = 0
         Dim Tilgungsdatum As Date
         Dim BRSTZ_Datum As Date
-        Dim Monatsunterschied_pro_Tag_integer As Long
+        Dim Tage As Long
         Dim Monate_bis_Zahlung As Long
         Dim Auszahlungsdatum As Date
         Dim Tilgungsbeginn_Datum As Date
         Dim BRSTZ_Beginn_Datum As Date
-        Dim Kreditbetrag_distinct As Decimal
+        Dim Kreditbetrag As Decimal
         Dim Zinssatz As Decimal
         Dim Tilgungssatz As Decimal
         Dim annuität As Decimal
-        Dim BRSTZ_Zinsensatz_distinct As Decimal
-        Dim Disagio_Betrag_current As Decimal
-        Dim Disagio_Prozent_distinct As Decimal
-        Dim Agio_Betrag_current As Decimal
-        Dim Agio_Prozent_distinct As Decimal
+        Dim BRSTZ_Zinssatz As Decimal
+        Dim Disagio_Betrag As Decimal
+        Dim Disagio_Prozent As Decimal
+        Dim Agio_Betrag As Decimal
+        Dim Agio_Prozent As Decimal
         Dim Kreditgebühr As Decimal
         Dim Restschuldversicherung As Decimal
-        Dim Restdarlehen_distinct As Decimal
+        Dim Restdarlehen_Baustein As Decimal
         Dim Auszahlung_netto As Decimal
         Dim Darlehensart As String
         Dim Auszahlungsanzahl As Integer
-        Dim AnzahlTage_in_Monat_Integer As Integer
+        Dim AnzahlTage_in_Monat As Integer
         Dim Zinsen_zugeschlagen As Decimal = 0
         Dim BRSTZ_zugeschlagen As Decimal = 0
 
-        Kreditbetrag_distinct = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_Darlehenshöhe.Index, BausteinIndex).Value)
+        Kreditbetrag = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_Darlehenshöhe.Index, BausteinIndex).Value)
         Zinssatz = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_Zinssatz.Index, BausteinIndex).Value)
         Tilgungssatz = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_Tilgung.Index, BausteinIndex).Value)
         Auszahlungsdatum = CDate(Finanzierungsbausteine_DataGridView2.Item(DGV2_Auszahlungstag.Index, BausteinIndex).Value)
         Tilgungsbeginn_Datum = CDate(Finanzierungsbausteine_DataGridView2.Item(DGV2_Tilgungsbeginn.Index, BausteinIndex).Value)
-        Restdarlehen_distinct = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_Restdarlehen.Index, BausteinIndex).Value)
-        Disagio_Prozent_distinct = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_Disagio_Proz.Index, BausteinIndex).Value)
-        Agio_Prozent_distinct = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_AgioProz.Index, BausteinIndex).Value)
+        Restdarlehen_Baustein = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_Restdarlehen.Index, BausteinIndex).Value)
+        Disagio_Prozent = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_Disagio_Proz.Index, BausteinIndex).Value)
+        Agio_Prozent = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_AgioProz.Index, BausteinIndex).Value)
         Kreditgebühr = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_Kreditgebührbetrag.Index, BausteinIndex).Value)
         Restschuldversicherung = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_RestschuldversicherungBetrag.Index, BausteinIndex).Value)
         BRSTZ_Beginn_Datum = CDate(Finanzierungsbausteine_DataGridView2.Item(DGV2_BRSTZInsen_Datum.Index, BausteinIndex).Value)
         BRSTZ_Datum = BRSTZ_Beginn_Datum
-        BRSTZ_Zinsensatz_distinct = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_BRST_Zinssatz.Index, BausteinIndex).Value)
+        BRSTZ_Zinssatz = CDec(Finanzierungsbausteine_DataGridView2.Item(DGV2_BRST_Zinssatz.Index, BausteinIndex).Value)
         Darlehensart = CStr(Finanzierungsbausteine_DataGridView2.Item(DGV2_Darlehensart.Index, BausteinIndex).Value)
         Auszahlungsanzahl = CInt(Finanzierungsbausteine_DataGridView2.Item(DGV2_Auszahlungsanzahl.Index, BausteinIndex).Value)
         ' A "Zinszahlungsdarlehen" never has interest or commitment interest added to the loan,
         ' whatever the settlement setting says.
         If Finanzierungsbausteine_DataGridView2.Item(DGV2_Zinsen_bis_Tilgung.Index, BausteinIndex).Value = "Auf Darlehen aufschlagen" And Darlehensart <> "Zinszahlungsdarlehen" Then
-            AuszahlungsdarlehenBool = True
+            Zinsen_aufschlagen = True
         End If
         If Finanzierungsbausteine_DataGridView2.Item(DGV2_BRSTZins_Verrechnung.Index, BausteinIndex).Value = "Auf Darlehen aufschlagen" And Darlehensart <> "Zinszahlungsdarlehen" Then
-            AuszahlungsdarlehenBRSTZBool = True
+            BRSTZ_aufschlagen = True
         End If
 
         Dim MonateBis_Tilgungsbeginn As Integer
@@ -99,7 +99,7 @@ Partial Public Class MainForm
         Dim Startdatum As Date
         Dim BRSTZ_verzinsen_Bool As Boolean
         Dim Zinseszins_Bool As Boolean
-        Dim ZinsKorrekturMonateBoolean_distinct As Boolean
+        Dim Zinstermine_am_Monatsende As Boolean
         Dim Zinstermin As Date
         Dim Zinstermin_Zähler As Integer
         Dim Zinstermin_Zähler2 As Integer
@@ -127,22 +127,22 @@ Partial Public Class MainForm
                 Zinsenanzahl_pa = 1
         End Select
         ' For example, 100000 * (0.03 + 0.02) / 12 = 416.67.
-        annuität = Math.Round(Kreditbetrag_distinct * (Zinssatz + Tilgungssatz) / Zinsenanzahl_pa, 2, MidpointRounding.AwayFromZero)
+        annuität = Math.Round(Kreditbetrag * (Zinssatz + Tilgungssatz) / Zinsenanzahl_pa, 2, MidpointRounding.AwayFromZero)
         ' This is a 30/360 day count: 30 days per month boundary, minus the start day, plus the
         ' end day. A start on the 31st gets one day back. For example, 15 Jan to 1 Apr gives 3*30
         ' - 15 + 1 = 76 days.
-        Monatsunterschied_pro_Tag_integer = DateDiff(DateInterval.Month, Auszahlungsdatum, Tilgungsbeginn_Datum) * 30
-        If DatePart(DateInterval.Day, Auszahlungsdatum) = 31 And Monatsunterschied_pro_Tag_integer > 0 Then
-            Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer + 1
+        Tage = DateDiff(DateInterval.Month, Auszahlungsdatum, Tilgungsbeginn_Datum) * 30
+        If DatePart(DateInterval.Day, Auszahlungsdatum) = 31 And Tage > 0 Then
+            Tage = Tage + 1
         End If
         'Tage vom Auszahlungstag, wenn es im Monat vorher gewesen wäre bis zum Ende des Monats
-        Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer - DatePart(DateInterval.Day, Auszahlungsdatum)
+        Tage = Tage - DatePart(DateInterval.Day, Auszahlungsdatum)
         'Tage vom Beginn des Monats bis zum eigentlichen Tilgungsbeginn, also inklusive des Tages
-        Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer + DatePart(DateInterval.Day, Tilgungsbeginn_Datum)
+        Tage = Tage + DatePart(DateInterval.Day, Tilgungsbeginn_Datum)
         ' Splits the 30/360 days into whole interest periods and leftover days. For example, 76
         ' days with monthly interest gives 2 periods of 30 days and 16 leftover days.
-        Zinsperioden = CInt(Fix(Monatsunterschied_pro_Tag_integer / (360 / Zinsenanzahl_pa)))
-        Zinstage_Rest = CInt(Monatsunterschied_pro_Tag_integer - Zinsperioden * 360 / Zinsenanzahl_pa)
+        Zinsperioden = CInt(Fix(Tage / (360 / Zinsenanzahl_pa)))
+        Zinstage_Rest = CInt(Tage - Zinsperioden * 360 / Zinsenanzahl_pa)
         ' When the days divide evenly, one full period is moved into the leftover days. This keeps
         ' the interest to the start of repayment from covering zero days. For example, 90 days
         ' with quarterly interest gives 0 periods and 90 leftover days.
@@ -186,17 +186,17 @@ Partial Public Class MainForm
         ' When commitment interest is added to the loan and earns interest, and commitment starts
         ' no later than the first payout, counting starts at the end of the commitment month. For
         ' example, 10 Mar gives 31 Mar.
-        If BRSTZ_Zinsensatz_distinct > 0 And Finanzierungsbausteine_DataGridView2.Item(DGV2_BRSTZ_verzinsen.Index, BausteinIndex).Value = True And
+        If BRSTZ_Zinssatz > 0 And Finanzierungsbausteine_DataGridView2.Item(DGV2_BRSTZ_verzinsen.Index, BausteinIndex).Value = True And
             BRSTZ_Beginn_Datum <= Auszahlungsdatum And Finanzierungsbausteine_DataGridView2.Item(DGV2_BRSTZins_Verrechnung.Index, BausteinIndex).Value = "Auf Darlehen aufschlagen" Then
-            AnzahlTage_in_Monat_Integer = Date.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Beginn_Datum), DatePart(DateInterval.Month, BRSTZ_Beginn_Datum)) - DatePart(DateInterval.Day, BRSTZ_Beginn_Datum)
-            Startdatum = DateAdd(DateInterval.Day, AnzahlTage_in_Monat_Integer, BRSTZ_Beginn_Datum)
+            AnzahlTage_in_Monat = Date.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Beginn_Datum), DatePart(DateInterval.Month, BRSTZ_Beginn_Datum)) - DatePart(DateInterval.Day, BRSTZ_Beginn_Datum)
+            Startdatum = DateAdd(DateInterval.Day, AnzahlTage_in_Monat, BRSTZ_Beginn_Datum)
             MonateBis_Tilgungsbeginn = CInt(DateDiff(DateInterval.Month, Startdatum, Tilgungsbeginn_Datum))
         Else
             Startdatum = Auszahlungsdatum
             MonateBis_Tilgungsbeginn = CInt(DateDiff(DateInterval.Month, Startdatum, Tilgungsbeginn_Datum))
         End If
         ' Festlegen ob Bereitstellungszinsen verzinst und aufgeschlagen werden sollen
-        If BRSTZ_Zinsensatz_distinct > 0 And Finanzierungsbausteine_DataGridView2.Item(DGV2_BRSTZ_verzinsen.Index, BausteinIndex).Value = True And
+        If BRSTZ_Zinssatz > 0 And Finanzierungsbausteine_DataGridView2.Item(DGV2_BRSTZ_verzinsen.Index, BausteinIndex).Value = True And
             Finanzierungsbausteine_DataGridView2.Item(DGV2_BRSTZins_Verrechnung.Index, BausteinIndex).Value = "Auf Darlehen aufschlagen" Then
             BRSTZ_verzinsen_Bool = True
         Else
@@ -215,11 +215,11 @@ Partial Public Class MainForm
         ' with quarterly interest gives 7/12*4 = 2.33, so 2 periods.
         Zinstermine_bis_Tilgung = CInt(Fix(MonateBis_Tilgungsbeginn / 12 * Zinsenanzahl_pa))
         'Hier wird die Anzahl der Tage im Monat des Tilgungsbeginns bestimmt.
-        AnzahlTage_in_Monat_Integer = Date.DaysInMonth(DatePart(DateInterval.Year, Tilgungsbeginn_Datum), DatePart(DateInterval.Month, Tilgungsbeginn_Datum))
-        If AnzahlTage_in_Monat_Integer - DatePart(DateInterval.Day, Tilgungsbeginn_Datum) = 0 Then 'Hier wird bestimmt ob der Tilgungsbeginn der letzte Tag des Monats ist
-            ZinsKorrekturMonateBoolean_distinct = True
+        AnzahlTage_in_Monat = Date.DaysInMonth(DatePart(DateInterval.Year, Tilgungsbeginn_Datum), DatePart(DateInterval.Month, Tilgungsbeginn_Datum))
+        If AnzahlTage_in_Monat - DatePart(DateInterval.Day, Tilgungsbeginn_Datum) = 0 Then 'Hier wird bestimmt ob der Tilgungsbeginn der letzte Tag des Monats ist
+            Zinstermine_am_Monatsende = True
         Else
-            ZinsKorrekturMonateBoolean_distinct = False
+            Zinstermine_am_Monatsende = False
         End If
         ' Steps back from the start of repayment by whole periods. If that lands before the start
         ' date, it moves one period forward again. For example, 30 Sep back two quarters is 30
@@ -228,11 +228,11 @@ Partial Public Class MainForm
         If Startdatum > Erster_Zinstermin Then
             Erster_Zinstermin = DateAdd(DateInterval.Month, 12 / Zinsenanzahl_pa, Erster_Zinstermin)
         End If
-        If ZinsKorrekturMonateBoolean_distinct Then
+        If Zinstermine_am_Monatsende Then
             ' Zinstermin wird auf das Monatsende verschoben
-            AnzahlTage_in_Monat_Integer = Date.DaysInMonth(DatePart(DateInterval.Year, Erster_Zinstermin), DatePart(DateInterval.Month, Erster_Zinstermin))
-            AnzahlTage_in_Monat_Integer = AnzahlTage_in_Monat_Integer - DatePart(DateInterval.Day, Erster_Zinstermin)
-            Erster_Zinstermin = DateAdd(DateInterval.Day, AnzahlTage_in_Monat_Integer, Erster_Zinstermin)
+            AnzahlTage_in_Monat = Date.DaysInMonth(DatePart(DateInterval.Year, Erster_Zinstermin), DatePart(DateInterval.Month, Erster_Zinstermin))
+            AnzahlTage_in_Monat = AnzahlTage_in_Monat - DatePart(DateInterval.Day, Erster_Zinstermin)
+            Erster_Zinstermin = DateAdd(DateInterval.Day, AnzahlTage_in_Monat, Erster_Zinstermin)
         End If
         Zinstermin_Zähler = 0
         Zinstermin_Zähler2 = 0
@@ -240,7 +240,7 @@ Partial Public Class MainForm
         BRSTzText = ""
 
         'Bereitstellungszinsen bis zur ersten Auszahlung berechnen
-        If BRSTZ_Zinsensatz_distinct > 0 Then
+        If BRSTZ_Zinssatz > 0 Then
             For ZeileNummer2 = 0 To FinPlanAuszahlungenDataGridView.Rows.Count - 1
                 If FinPlanAuszahlungenDataGridView.Item(DGV3_DarlNummer.Index, ZeileNummer2).Value = BausteinIndex Then
                     DarlText = "Darl. Nr. " & BausteinIndex & " = "
@@ -249,36 +249,36 @@ Partial Public Class MainForm
             Next ZeileNummer2
             ' A payout row for this component must exist. The loop above leaves ZeileNummer2 on
             ' the match, or on Rows.Count when nothing matches.
-            MonateBis_Auszahlungstag_Integer = CInt(DateDiff(DateInterval.Month, BRSTZ_Datum, CDate(FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungstag.Index, ZeileNummer2).Value)))
-            For ZeileNummer = 0 To MonateBis_Auszahlungstag_Integer - 1
+            MonateBis_Auszahlungstag = CInt(DateDiff(DateInterval.Month, BRSTZ_Datum, CDate(FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungstag.Index, ZeileNummer2).Value)))
+            For ZeileNummer = 0 To MonateBis_Auszahlungstag - 1
                 Zinstermin = DateAdd(DateInterval.Month, Zinstermin_Zähler * 12 / Zinsenanzahl_pa, Erster_Zinstermin)
-                If ZinsKorrekturMonateBoolean_distinct Then
-                    AnzahlTage_in_Monat_Integer = Date.DaysInMonth(DatePart(DateInterval.Year, Zinstermin), DatePart(DateInterval.Month, Zinstermin))
-                    AnzahlTage_in_Monat_Integer = AnzahlTage_in_Monat_Integer - DatePart(DateInterval.Day, Zinstermin)
-                    Zinstermin = DateAdd(DateInterval.Day, AnzahlTage_in_Monat_Integer, Zinstermin)
+                If Zinstermine_am_Monatsende Then
+                    AnzahlTage_in_Monat = Date.DaysInMonth(DatePart(DateInterval.Year, Zinstermin), DatePart(DateInterval.Month, Zinstermin))
+                    AnzahlTage_in_Monat = AnzahlTage_in_Monat - DatePart(DateInterval.Day, Zinstermin)
+                    Zinstermin = DateAdd(DateInterval.Day, AnzahlTage_in_Monat, Zinstermin)
                 End If
                 If ZeileNummer = 0 Then
                     ' Für den ersten Durchlauf: Tage bis zum Ende des Monats
-                    Monatsunterschied_pro_Tag_integer = 30 - DatePart(DateInterval.Day, BRSTZ_Datum) + 1
-                    AnzahlTage_in_Monat_Integer = Date.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Datum), DatePart(DateInterval.Month, BRSTZ_Datum)) - DatePart(DateInterval.Day, BRSTZ_Datum)
+                    Tage = 30 - DatePart(DateInterval.Day, BRSTZ_Datum) + 1
+                    AnzahlTage_in_Monat = Date.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Datum), DatePart(DateInterval.Month, BRSTZ_Datum)) - DatePart(DateInterval.Day, BRSTZ_Datum)
                     ' A start on the 31st still counts 1 day instead of 0.
                     If DatePart(DateInterval.Day, BRSTZ_Datum) = 31 Then
-                        Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer + 1
+                        Tage = Tage + 1
                     End If
-                    BRSTZ_Datum = DateAdd(DateInterval.Day, AnzahlTage_in_Monat_Integer, BRSTZ_Datum)
+                    BRSTZ_Datum = DateAdd(DateInterval.Day, AnzahlTage_in_Monat, BRSTZ_Datum)
                 Else
                     'Nach dem ersten Durchlauf sind es immer volle Monate
-                    Monatsunterschied_pro_Tag_integer = 30
+                    Tage = 30
                     BRSTZ_Datum = DateAdd(DateInterval.Month, 1, BRSTZ_Datum)
                     ' Adding a month keeps the day, so 28 Feb would become 28 Mar. This step
                     ' pushes the date back to the end of the month.
-                    AnzahlTage_in_Monat_Integer = Date.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Datum), DatePart(DateInterval.Month, BRSTZ_Datum)) - DatePart(DateInterval.Day, BRSTZ_Datum)
-                    BRSTZ_Datum = DateAdd(DateInterval.Day, AnzahlTage_in_Monat_Integer, BRSTZ_Datum)
+                    AnzahlTage_in_Monat = Date.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Datum), DatePart(DateInterval.Month, BRSTZ_Datum)) - DatePart(DateInterval.Day, BRSTZ_Datum)
+                    BRSTZ_Datum = DateAdd(DateInterval.Day, AnzahlTage_in_Monat, BRSTZ_Datum)
                 End If
                 ' Commitment interest for this month on the full loan amount. For example, 100000
                 ' * 0.03 * 21 / 360 = 175.00 for a start on the 10th.
-                BRSTZInsen_bisAuszahlung = Math.Round(Kreditbetrag_distinct * BRSTZ_Zinsensatz_distinct * Monatsunterschied_pro_Tag_integer / 360, 2, MidpointRounding.AwayFromZero)
-                If AuszahlungsdarlehenBRSTZBool Then
+                BRSTZInsen_bisAuszahlung = Math.Round(Kreditbetrag * BRSTZ_Zinssatz * Tage / 360, 2, MidpointRounding.AwayFromZero)
+                If BRSTZ_aufschlagen Then
                     BRSTZ_zugeschlagen = BRSTZInsen_bisAuszahlung
                     BRSTZ_zugeschlagen_Gesamt = BRSTZ_zugeschlagen_Gesamt + BRSTZInsen_bisAuszahlung
                     Darlehensstand = Darlehensstand + BRSTZInsen_bisAuszahlung
@@ -286,10 +286,10 @@ Partial Public Class MainForm
                 If BRSTZ_verzinsen_Bool Then
                     Zinsbasis = Zinsbasis + BRSTZInsen_bisAuszahlung
                 End If
-                If BRSTZ_Zinsensatz_distinct > 0 Then
+                If BRSTZ_Zinssatz > 0 Then
                     If BRSTZInsen_bisAuszahlung > 0 Then
-                        BRSTzText = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Monatsunterschied_pro_Tag_integer & " Tage auf " & FormatCurrency(Kreditbetrag_distinct, -1) & ". "
-                        If AuszahlungsdarlehenBRSTZBool Then
+                        BRSTzText = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Tage & " Tage auf " & FormatCurrency(Kreditbetrag, -1) & ". "
+                        If BRSTZ_aufschlagen Then
                             BRSTzText = BRSTzText & " Werden dem Darlehen zugeschlagen. "
                         End If
                     ElseIf BRSTZ_Datum > Auszahlungsdatum Then
@@ -318,15 +318,15 @@ Partial Public Class MainForm
                 If BRSTZ_verzinsen_Bool Then
                     ' Days from the month end to the next interest date, counted 30/360. For
                     ' example, 31 Mar to 30 Jun gives 3*30 + 1 - 31 + 30 = 90 days.
-                    Monatsunterschied_pro_Tag_integer = DateDiff(DateInterval.Month, BRSTZ_Datum, Zinstermin) * 30
-                    If DatePart(DateInterval.Day, BRSTZ_Datum) = 31 And Monatsunterschied_pro_Tag_integer > 0 Then
-                        Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer + 1
+                    Tage = DateDiff(DateInterval.Month, BRSTZ_Datum, Zinstermin) * 30
+                    If DatePart(DateInterval.Day, BRSTZ_Datum) = 31 And Tage > 0 Then
+                        Tage = Tage + 1
                     End If
-                    Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer - DatePart(DateInterval.Day, BRSTZ_Datum)
-                    Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer + DatePart(DateInterval.Day, Zinstermin)
-                    Zinsen = Math.Round(BRSTZInsen_bisAuszahlung * Zinssatz * Monatsunterschied_pro_Tag_integer / 360, 2, MidpointRounding.AwayFromZero)
-                    ZinText = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & Monatsunterschied_pro_Tag_integer & " Tage auf " & FormatCurrency(BRSTZInsen_bisAuszahlung, -1)
-                    If AuszahlungsdarlehenBool Then
+                    Tage = Tage - DatePart(DateInterval.Day, BRSTZ_Datum)
+                    Tage = Tage + DatePart(DateInterval.Day, Zinstermin)
+                    Zinsen = Math.Round(BRSTZInsen_bisAuszahlung * Zinssatz * Tage / 360, 2, MidpointRounding.AwayFromZero)
+                    ZinText = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & Tage & " Tage auf " & FormatCurrency(BRSTZInsen_bisAuszahlung, -1)
+                    If Zinsen_aufschlagen Then
                         ZinText = ZinText & " werden dem Darlehen am Zinstermin zugeschlagen. "
                         Zinsen_zugeschlagen = Zinsen
                         Zinsen_zugeschlagen_Gesamt = Zinsen_zugeschlagen_Gesamt + Zinsen
@@ -353,7 +353,7 @@ Partial Public Class MainForm
                 If DateAdd(DateInterval.Month, 1, BRSTZ_Datum) >= Zinstermin And BRSTZ_verzinsen_Bool Then
                     Zinsen = Math.Round(Zinsbasis * Zinssatz * 12 / Zinsenanzahl_pa / 12, 2, MidpointRounding.AwayFromZero)
                     ZinText = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & 360 / Zinsenanzahl_pa & " Tage auf " & FormatCurrency(Zinsbasis, -1)
-                    If AuszahlungsdarlehenBool Then
+                    If Zinsen_aufschlagen Then
                         Zinsen_zugeschlagen = Zinsen
                         Zinsen_zugeschlagen_Gesamt = Zinsen_zugeschlagen_Gesamt + Zinsen
                         ZinText = ZinText & " werden dem Darlehen zugeschlagen."
@@ -378,7 +378,7 @@ Partial Public Class MainForm
                 ZinText = ""
                 BRSTzText = ""
             Next ZeileNummer
-            If MonateBis_Auszahlungstag_Integer > 0 Then
+            If MonateBis_Auszahlungstag > 0 Then
                 BRSTZ_Datum = DateAdd(DateInterval.Day, 1, BRSTZ_Datum)
             End If
         End If
@@ -412,10 +412,10 @@ Partial Public Class MainForm
                 ' between payouts.
                 For Zinsterminnummer = Zinstermin_Zähler + Zinstermin_Zähler2 To Zinstermine_bis_Tilgung
                     Zinstermin = DateAdd(DateInterval.Month, Zinsterminnummer * 12 / Zinsenanzahl_pa, Erster_Zinstermin)
-                    If ZinsKorrekturMonateBoolean_distinct Then
-                        AnzahlTage_in_Monat_Integer = Date.DaysInMonth(DatePart(DateInterval.Year, Zinstermin), DatePart(DateInterval.Month, Zinstermin))
-                        AnzahlTage_in_Monat_Integer = AnzahlTage_in_Monat_Integer - DatePart(DateInterval.Day, Zinstermin)
-                        Zinstermin = DateAdd(DateInterval.Day, AnzahlTage_in_Monat_Integer, Zinstermin)
+                    If Zinstermine_am_Monatsende Then
+                        AnzahlTage_in_Monat = Date.DaysInMonth(DatePart(DateInterval.Year, Zinstermin), DatePart(DateInterval.Month, Zinstermin))
+                        AnzahlTage_in_Monat = AnzahlTage_in_Monat - DatePart(DateInterval.Day, Zinstermin)
+                        Zinstermin = DateAdd(DateInterval.Day, AnzahlTage_in_Monat, Zinstermin)
                     End If
                     ' The component's own payout-day cell, which is also taken as the last payout
                     ' further below, bounds this loop. One interest date after it is still
@@ -429,21 +429,21 @@ Partial Public Class MainForm
                     ' Each payout is booked once, at the first interest date on or after it.
                     If Auszahlungsdatum <= Zinstermin And Not Auszahlung_erfasst Then
                         BRSTzText = ""
-                        If BRSTZ_Zinsensatz_distinct > 0 Then
+                        If BRSTZ_Zinssatz > 0 Then
                             BRSTZInsen_bisAuszahlung = 0
-                            Monatsunterschied_pro_Tag_integer = 0
+                            Tage = 0
                             ' Commitment interest from the current commitment date to the payout
                             ' is charged on the part not yet drawn. For example, (100000 - 40000)
                             ' * 0.03 * 19 / 360 = 95.00.
                             If DateDiff(DateInterval.Day, BRSTZ_Beginn_Datum, Auszahlungsdatum) > 0 Then
-                                If DatePart(DateInterval.Day, BRSTZ_Datum) = 31 And Monatsunterschied_pro_Tag_integer > 0 Then
-                                    Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer + 1
+                                If DatePart(DateInterval.Day, BRSTZ_Datum) = 31 And Tage > 0 Then
+                                    Tage = Tage + 1
                                 End If
-                                Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer - DatePart(DateInterval.Day, BRSTZ_Datum)
-                                Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer + DatePart(DateInterval.Day, Auszahlungsdatum)
+                                Tage = Tage - DatePart(DateInterval.Day, BRSTZ_Datum)
+                                Tage = Tage + DatePart(DateInterval.Day, Auszahlungsdatum)
                             End If
-                            BRSTZInsen_bisAuszahlung = Math.Round((Kreditbetrag_distinct - Auszahlungen_bisher) * BRSTZ_Zinsensatz_distinct * Monatsunterschied_pro_Tag_integer / 360, 2, MidpointRounding.AwayFromZero)
-                            If AuszahlungsdarlehenBRSTZBool Then
+                            BRSTZInsen_bisAuszahlung = Math.Round((Kreditbetrag - Auszahlungen_bisher) * BRSTZ_Zinssatz * Tage / 360, 2, MidpointRounding.AwayFromZero)
+                            If BRSTZ_aufschlagen Then
                                 BRSTZ_zugeschlagen = BRSTZInsen_bisAuszahlung
                                 BRSTZ_zugeschlagen_Gesamt = BRSTZ_zugeschlagen_Gesamt + BRSTZInsen_bisAuszahlung
                                 Darlehensstand = Darlehensstand + BRSTZInsen_bisAuszahlung
@@ -451,8 +451,8 @@ Partial Public Class MainForm
                             If DateDiff(DateInterval.Day, BRSTZ_Beginn_Datum, Auszahlungsdatum) > 0 Then
                                 BRSTZ_Datum = Auszahlungsdatum
                                 If BRSTZInsen_bisAuszahlung > 0 Then
-                                    BRSTzText = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Monatsunterschied_pro_Tag_integer & " Tage auf " & FormatCurrency(Darlehenskapital - Auszahlungen_bisher, -1) & ". "
-                                    If AuszahlungsdarlehenBRSTZBool Then
+                                    BRSTzText = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Tage & " Tage auf " & FormatCurrency(Darlehenskapital - Auszahlungen_bisher, -1) & ". "
+                                    If BRSTZ_aufschlagen Then
                                         BRSTzText = BRSTzText & " Werden dem Darlehen zugeschlagen. "
                                     End If
                                 Else
@@ -470,20 +470,20 @@ Partial Public Class MainForm
                         ' interest date. Otherwise its stub interest would cover zero days.
                         If Zinstermin = Auszahlungsdatum And Auszahlungsdatum <> Tilgungsbeginn_Datum Then
                             Zinstermin = DateAdd(DateInterval.Month, (Zinsterminnummer + 1) * 12 / Zinsenanzahl_pa, Erster_Zinstermin)
-                            If ZinsKorrekturMonateBoolean_distinct Then
-                                AnzahlTage_in_Monat_Integer = Date.DaysInMonth(DatePart(DateInterval.Year, Zinstermin), DatePart(DateInterval.Month, Zinstermin))
-                                AnzahlTage_in_Monat_Integer = AnzahlTage_in_Monat_Integer - DatePart(DateInterval.Day, Zinstermin)
-                                Zinstermin = DateAdd(DateInterval.Day, AnzahlTage_in_Monat_Integer, Zinstermin)
+                            If Zinstermine_am_Monatsende Then
+                                AnzahlTage_in_Monat = Date.DaysInMonth(DatePart(DateInterval.Year, Zinstermin), DatePart(DateInterval.Month, Zinstermin))
+                                AnzahlTage_in_Monat = AnzahlTage_in_Monat - DatePart(DateInterval.Day, Zinstermin)
+                                Zinstermin = DateAdd(DateInterval.Day, AnzahlTage_in_Monat, Zinstermin)
                             End If
                         End If
                         ' Stub days from the payout to the interest date, counted 30/360. For
                         ' example, 20 May to 30 Jun gives 30 - 20 + 30 = 40 days.
-                        Monatsunterschied_pro_Tag_integer = DateDiff(DateInterval.Month, Auszahlungsdatum, Zinstermin) * 30
-                        If DatePart(DateInterval.Day, Auszahlungsdatum) = 31 And Monatsunterschied_pro_Tag_integer > 0 Then
-                            Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer + 1
+                        Tage = DateDiff(DateInterval.Month, Auszahlungsdatum, Zinstermin) * 30
+                        If DatePart(DateInterval.Day, Auszahlungsdatum) = 31 And Tage > 0 Then
+                            Tage = Tage + 1
                         End If
-                        Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer - DatePart(DateInterval.Day, Auszahlungsdatum)
-                        Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer + DatePart(DateInterval.Day, Zinstermin)
+                        Tage = Tage - DatePart(DateInterval.Day, Auszahlungsdatum)
+                        Tage = Tage + DatePart(DateInterval.Day, Zinstermin)
                         Darlehensstand = Darlehensstand + FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value
                         Auszahlungsbetrag = CDec(FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value)
                         ' The interest base includes added commitment interest only when that
@@ -502,9 +502,9 @@ Partial Public Class MainForm
                         ' interest when that earns interest. The earlier balance gets its interest
                         ' on the regular interest date. For example, 50000 * 0.03 * 40 / 360 =
                         ' 166.67.
-                        Zinsen = Math.Round(Auszahlungsbetrag * Zinssatz * Monatsunterschied_pro_Tag_integer / 360, 2, MidpointRounding.AwayFromZero)
-                        ZinText = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & Monatsunterschied_pro_Tag_integer & " Tage auf " & FormatCurrency(Auszahlungsbetrag, -1)
-                        If AuszahlungsdarlehenBool Then
+                        Zinsen = Math.Round(Auszahlungsbetrag * Zinssatz * Tage / 360, 2, MidpointRounding.AwayFromZero)
+                        ZinText = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & Tage & " Tage auf " & FormatCurrency(Auszahlungsbetrag, -1)
+                        If Zinsen_aufschlagen Then
                             Zinsen_zugeschlagen = Zinsen
                             Zinsen_zugeschlagen_Gesamt = Zinsen_zugeschlagen_Gesamt + Zinsen
                             ZinText = ZinText & " wurden dem Darlehen zugeschlagen."
@@ -532,17 +532,17 @@ Partial Public Class MainForm
                         Gebühren_offen = False
                         ' The discount is a plain percentage of the gross payout. For example,
                         ' 50000 * 0.02 = 1000.00.
-                        Disagio_Betrag_current = Math.Round(FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value * Disagio_Prozent_distinct, 2, MidpointRounding.AwayFromZero)
-                        Gebühren = Gebühren + Disagio_Betrag_current
+                        Disagio_Betrag = Math.Round(FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value * Disagio_Prozent, 2, MidpointRounding.AwayFromZero)
+                        Gebühren = Gebühren + Disagio_Betrag
                         ' The premium is taken as the share already contained in the gross amount,
                         ' p/(1+p), not p itself. For example, 50000 * 0.02 / 1.02 = 980.39.
-                        Agio_Betrag_current = Math.Round(FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value * Agio_Prozent_distinct / (1 + Agio_Prozent_distinct), 2, MidpointRounding.AwayFromZero)
-                        Gebühren = Gebühren + Agio_Betrag_current
+                        Agio_Betrag = Math.Round(FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value * Agio_Prozent / (1 + Agio_Prozent), 2, MidpointRounding.AwayFromZero)
+                        Gebühren = Gebühren + Agio_Betrag
                         ' Net payout is the gross amount less the fees settled against it, the
                         ' discount and the premium. For example, 50000 - 0 - 1000 - 980.39 =
                         ' 48019.61. Fees marked "Zusätzlich zahlen" are not deducted here and go
                         ' into the payment value instead.
-                        Auszahlung_netto = FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value - Gebühren_verrechnet - Disagio_Betrag_current - Agio_Betrag_current
+                        Auszahlung_netto = FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value - Gebühren_verrechnet - Disagio_Betrag - Agio_Betrag
                         ' The payout row shows commitment interest and stub interest in one
                         ' interest value. The text built above lists them separately.
                         Zinsen = Zinsen + BRSTZInsen_bisAuszahlung
@@ -568,15 +568,15 @@ Partial Public Class MainForm
                     ' Bereitstellungszinsen bis zur nächsten Auszahlung
                     If DateDiff(DateInterval.Month, Auszahlungsdatum, NächsteAuszahlung) <> 0 Then
                         BRSTzText = ""
-                        If BRSTZ_Zinsensatz_distinct > 0 Then
+                        If BRSTZ_Zinssatz > 0 Then
                             BRSTZInsen_bisAuszahlung = 0
-                            Monatsunterschied_pro_Tag_integer = 0
+                            Tage = 0
                             ' When the next payout is on or after the interest date, the stretch
                             ' stops at the first day of the interest date's month. For example, an
                             ' interest date of 30 Jun gives 1 Jun.
                             If NächsteAuszahlung >= Zinstermin Then
-                                Monatsunterschied_pro_Tag_integer = DatePart(DateInterval.Day, Zinstermin)
-                                BRSTZ_Enddatum = DateAdd(DateInterval.Day, -Monatsunterschied_pro_Tag_integer + 1, Zinstermin)
+                                Tage = DatePart(DateInterval.Day, Zinstermin)
+                                BRSTZ_Enddatum = DateAdd(DateInterval.Day, -Tage + 1, Zinstermin)
                             Else
                                 BRSTZ_Enddatum = NächsteAuszahlung
                             End If
@@ -584,20 +584,20 @@ Partial Public Class MainForm
                                 Monate_bis_Zahlung = DateDiff(DateInterval.Month, BRSTZ_Datum, BRSTZ_Enddatum)
                                 For Monatszähler = 0 To Monate_bis_Zahlung - 1
                                     If Monatszähler = 0 Then
-                                        Monatsunterschied_pro_Tag_integer = 30 - DatePart(DateInterval.Day, BRSTZ_Datum) + 1
-                                        AnzahlTage_in_Monat_Integer = Date.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Datum), DatePart(DateInterval.Month, BRSTZ_Datum)) - DatePart(DateInterval.Day, BRSTZ_Datum)
+                                        Tage = 30 - DatePart(DateInterval.Day, BRSTZ_Datum) + 1
+                                        AnzahlTage_in_Monat = Date.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Datum), DatePart(DateInterval.Month, BRSTZ_Datum)) - DatePart(DateInterval.Day, BRSTZ_Datum)
                                         If DatePart(DateInterval.Day, BRSTZ_Datum) = 31 Then
-                                            Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer + 1
+                                            Tage = Tage + 1
                                         End If
-                                        BRSTZ_Datum = DateAdd(DateInterval.Day, AnzahlTage_in_Monat_Integer, BRSTZ_Datum)
+                                        BRSTZ_Datum = DateAdd(DateInterval.Day, AnzahlTage_in_Monat, BRSTZ_Datum)
                                     Else
-                                        Monatsunterschied_pro_Tag_integer = 30
+                                        Tage = 30
                                         BRSTZ_Datum = DateAdd(DateInterval.Month, 1, BRSTZ_Datum)
-                                        AnzahlTage_in_Monat_Integer = Date.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Datum), DatePart(DateInterval.Month, BRSTZ_Datum)) - DatePart(DateInterval.Day, BRSTZ_Datum)
-                                        BRSTZ_Datum = DateAdd(DateInterval.Day, AnzahlTage_in_Monat_Integer, BRSTZ_Datum)
+                                        AnzahlTage_in_Monat = Date.DaysInMonth(DatePart(DateInterval.Year, BRSTZ_Datum), DatePart(DateInterval.Month, BRSTZ_Datum)) - DatePart(DateInterval.Day, BRSTZ_Datum)
+                                        BRSTZ_Datum = DateAdd(DateInterval.Day, AnzahlTage_in_Monat, BRSTZ_Datum)
                                     End If
-                                    BRSTZInsen_bisAuszahlung = Math.Round((Kreditbetrag_distinct - Auszahlungen_bisher) * BRSTZ_Zinsensatz_distinct * Monatsunterschied_pro_Tag_integer / 360, 2, MidpointRounding.AwayFromZero)
-                                    If AuszahlungsdarlehenBRSTZBool Then
+                                    BRSTZInsen_bisAuszahlung = Math.Round((Kreditbetrag - Auszahlungen_bisher) * BRSTZ_Zinssatz * Tage / 360, 2, MidpointRounding.AwayFromZero)
+                                    If BRSTZ_aufschlagen Then
                                         BRSTZ_zugeschlagen = BRSTZInsen_bisAuszahlung
                                         BRSTZ_zugeschlagen_Gesamt = BRSTZ_zugeschlagen_Gesamt + BRSTZInsen_bisAuszahlung
                                         Darlehensstand = Darlehensstand + BRSTZInsen_bisAuszahlung
@@ -611,8 +611,8 @@ Partial Public Class MainForm
                                         Zinsbasis = Zinsbasis - Zinsen_zugeschlagen_Gesamt
                                     End If
                                     If BRSTZInsen_bisAuszahlung > 0 Then
-                                        BRSTzText = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Monatsunterschied_pro_Tag_integer & " Tage auf " & FormatCurrency(Kreditbetrag_distinct - Auszahlungen_bisher, -1) & ". "
-                                        If AuszahlungsdarlehenBRSTZBool Then
+                                        BRSTzText = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Tage & " Tage auf " & FormatCurrency(Kreditbetrag - Auszahlungen_bisher, -1) & ". "
+                                        If BRSTZ_aufschlagen Then
                                             BRSTzText = BRSTzText & " Werden dem Darlehen zugeschlagen. "
                                         End If
                                     Else
@@ -630,15 +630,15 @@ Partial Public Class MainForm
                                         End If
                                     Next Schleifenzähler
                                     If BRSTZ_verzinsen_Bool Then
-                                        Monatsunterschied_pro_Tag_integer = DateDiff(DateInterval.Month, BRSTZ_Datum, Zinstermin) * 30
-                                        If DatePart(DateInterval.Day, BRSTZ_Datum) = 31 And Monatsunterschied_pro_Tag_integer > 0 Then
-                                            Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer + 1
+                                        Tage = DateDiff(DateInterval.Month, BRSTZ_Datum, Zinstermin) * 30
+                                        If DatePart(DateInterval.Day, BRSTZ_Datum) = 31 And Tage > 0 Then
+                                            Tage = Tage + 1
                                         End If
-                                        Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer - DatePart(DateInterval.Day, BRSTZ_Datum)
-                                        Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer + DatePart(DateInterval.Day, Zinstermin)
-                                        Zinsen = Math.Round(BRSTZInsen_bisAuszahlung * Zinssatz * Monatsunterschied_pro_Tag_integer / 360, 2, MidpointRounding.AwayFromZero)
-                                        ZinText = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & Monatsunterschied_pro_Tag_integer & " Tage auf " & FormatCurrency(BRSTZInsen_bisAuszahlung, -1)
-                                        If AuszahlungsdarlehenBool Then
+                                        Tage = Tage - DatePart(DateInterval.Day, BRSTZ_Datum)
+                                        Tage = Tage + DatePart(DateInterval.Day, Zinstermin)
+                                        Zinsen = Math.Round(BRSTZInsen_bisAuszahlung * Zinssatz * Tage / 360, 2, MidpointRounding.AwayFromZero)
+                                        ZinText = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & Tage & " Tage auf " & FormatCurrency(BRSTZInsen_bisAuszahlung, -1)
+                                        If Zinsen_aufschlagen Then
                                             ZinText = ZinText & " werden dem Darlehen am Zinstermin zugeschlagen. "
                                             Zinsen_zugeschlagen = Zinsen
                                             Zinsen_zugeschlagen_Gesamt = Zinsen_zugeschlagen_Gesamt + Zinsen
@@ -679,7 +679,7 @@ Partial Public Class MainForm
                         ' / 4 = 375.00.
                         Zinsen = Math.Round(Zinsbasis * Zinssatz / Zinsenanzahl_pa, 2, MidpointRounding.AwayFromZero)
                         ZinText = "Zinsen am Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & 360 / Zinsenanzahl_pa & " Tage auf " & FormatCurrency(Zinsbasis, -1) & "."
-                        If AuszahlungsdarlehenBool Then
+                        If Zinsen_aufschlagen Then
                             Zinsen_zugeschlagen = Zinsen
                             Zinsen_zugeschlagen_Gesamt = Zinsen_zugeschlagen_Gesamt + Zinsen
                             Darlehensstand = Darlehensstand + Zinsen
@@ -723,21 +723,21 @@ Partial Public Class MainForm
         ZeileNummer = ZeileNummer - 1
         BRSTzText = ""
         BRSTZInsen_bisAuszahlung = 0
-        Monatsunterschied_pro_Tag_integer = 0
+        Tage = 0
         ' Commitment days to the last payout are the difference in the day of the month from the
         ' current commitment date.
-        If BRSTZ_Zinsensatz_distinct > 0 AndAlso DateDiff(DateInterval.Day, BRSTZ_Beginn_Datum, Auszahlungsdatum) > 0 Then
-            Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer - DatePart(DateInterval.Day, BRSTZ_Datum)
-            Monatsunterschied_pro_Tag_integer = Monatsunterschied_pro_Tag_integer + DatePart(DateInterval.Day, Auszahlungsdatum)
-            BRSTZInsen_bisAuszahlung = Math.Round((Kreditbetrag_distinct - Auszahlungen_bisher) * BRSTZ_Zinsensatz_distinct * Monatsunterschied_pro_Tag_integer / 360, 2, MidpointRounding.AwayFromZero)
-            If AuszahlungsdarlehenBRSTZBool Then
+        If BRSTZ_Zinssatz > 0 AndAlso DateDiff(DateInterval.Day, BRSTZ_Beginn_Datum, Auszahlungsdatum) > 0 Then
+            Tage = Tage - DatePart(DateInterval.Day, BRSTZ_Datum)
+            Tage = Tage + DatePart(DateInterval.Day, Auszahlungsdatum)
+            BRSTZInsen_bisAuszahlung = Math.Round((Kreditbetrag - Auszahlungen_bisher) * BRSTZ_Zinssatz * Tage / 360, 2, MidpointRounding.AwayFromZero)
+            If BRSTZ_aufschlagen Then
                 BRSTZ_zugeschlagen = BRSTZInsen_bisAuszahlung
                 BRSTZ_zugeschlagen_Gesamt = BRSTZ_zugeschlagen_Gesamt + BRSTZInsen_bisAuszahlung
                 Darlehensstand = Darlehensstand + BRSTZInsen_bisAuszahlung
             End If
             If BRSTZInsen_bisAuszahlung > 0 Then
-                BRSTzText = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Monatsunterschied_pro_Tag_integer & " Tage auf " & FormatCurrency(Kreditbetrag_distinct - Auszahlungen_bisher, -1) & ". "
-                If AuszahlungsdarlehenBRSTZBool Then
+                BRSTzText = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Tage & " Tage auf " & FormatCurrency(Kreditbetrag - Auszahlungen_bisher, -1) & ". "
+                If BRSTZ_aufschlagen Then
                     BRSTzText = BRSTzText & " Werden dem Darlehen zugeschlagen. "
                 End If
             Else
@@ -759,7 +759,7 @@ Partial Public Class MainForm
         ' 50000 * 0.03 * 16 / 360 = 66.67.
         Zinsen = Math.Round(Auszahlungsbetrag * Zinssatz * Zinstage_Rest / 360, 2, MidpointRounding.AwayFromZero)
         ZinText = "Zinsen bis Ratenbeginn " & FormatCurrency(Zinsen, -1) & " für " & Zinstage_Rest & " Tage auf " & FormatCurrency(Auszahlungsbetrag, -1)
-        If AuszahlungsdarlehenBool Then
+        If Zinsen_aufschlagen Then
             Zinsen_zugeschlagen = Zinsen
             Zinsen_zugeschlagen_Gesamt = Zinsen_zugeschlagen_Gesamt + Zinsen
             ZinText = ZinText & " wurden dem Darlehen zugeschlagen. "
@@ -773,11 +773,11 @@ Partial Public Class MainForm
             If Finanzierungsbausteine_DataGridView2.Item(DGV2_Restschuldversicherungsverrechnung.Index, BausteinIndex).Value = "Zusätzlich zahlen" Then Gebühren_zusätzlich += Restschuldversicherung Else Gebühren_verrechnet += Restschuldversicherung
             If Finanzierungsbausteine_DataGridView2.Item(DGV2_KreditgebVerrechnung.Index, BausteinIndex).Value = "Zusätzlich zahlen" Then Gebühren_zusätzlich += Kreditgebühr Else Gebühren_verrechnet += Kreditgebühr
         End If
-        Disagio_Betrag_current = Math.Round(FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value * Disagio_Prozent_distinct, 2, MidpointRounding.AwayFromZero)
-        Gebühren = Gebühren + Disagio_Betrag_current
-        Agio_Betrag_current = Math.Round(FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value * Agio_Prozent_distinct / (1 + Agio_Prozent_distinct), 2, MidpointRounding.AwayFromZero)
-        Gebühren = Gebühren + Agio_Betrag_current
-        Auszahlung_netto = FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value - Gebühren_verrechnet - Disagio_Betrag_current - Agio_Betrag_current
+        Disagio_Betrag = Math.Round(FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value * Disagio_Prozent, 2, MidpointRounding.AwayFromZero)
+        Gebühren = Gebühren + Disagio_Betrag
+        Agio_Betrag = Math.Round(FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value * Agio_Prozent / (1 + Agio_Prozent), 2, MidpointRounding.AwayFromZero)
+        Gebühren = Gebühren + Agio_Betrag
+        Auszahlung_netto = FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value - Gebühren_verrechnet - Disagio_Betrag - Agio_Betrag
         Zinsen = Zinsen + BRSTZInsen_bisAuszahlung
         Zeilenanzahl = GesamtPlanDataGridView3.Rows.Count
         For Schleifenzähler = 0 To Zeilenanzahl
@@ -795,7 +795,7 @@ Partial Public Class MainForm
         Zinsbeginn_vor_Tilgung = DateAdd(DateInterval.Month, Zinsperioden * 12 / Zinsenanzahl_pa * -1, Tilgungsbeginn_Datum)
         For Monatszähler = 1 To Zinsperioden
             Zinsen = Math.Round(Zinsbasis * Zinssatz_Intervall, 2, MidpointRounding.AwayFromZero)
-            If AuszahlungsdarlehenBool Then
+            If Zinsen_aufschlagen Then
                 Zinsen_zugeschlagen = Zinsen
                 Zinsen_zugeschlagen_Gesamt = Zinsen_zugeschlagen_Gesamt + Zinsen
             End If
@@ -843,7 +843,7 @@ Partial Public Class MainForm
         Next Monatszähler
 
         'Raten ab Tilgungsbeginn
-        Kreditbetrag_distinct = Kreditbetrag_distinct + (Zinsen_zugeschlagen_Gesamt + BRSTZ_zugeschlagen_Gesamt)
+        Kreditbetrag = Kreditbetrag + (Zinsen_zugeschlagen_Gesamt + BRSTZ_zugeschlagen_Gesamt)
         ' With a repayment rate, 1200 is only an upper bound, and the loop ends once the balance
         ' reaches 0. With a repayment rate of 0, the term sets the count. For example, 10 years of
         ' monthly instalments gives 120, and 18 months with quarterly instalments gives 6. An
@@ -864,11 +864,11 @@ Partial Public Class MainForm
         ' after interest was added. The annuity itself was worked out from the amount before that
         ' addition. For example, 416.67 - 250.00 = 166.67. A "Tilgungsdarlehen" uses this same
         ' repayment for every instalment.
-        Tilgung_fest = Math.Round(annuität, 2, MidpointRounding.AwayFromZero) - Math.Round(Kreditbetrag_distinct * Zinssatz_Intervall, 2, MidpointRounding.AwayFromZero)
+        Tilgung_fest = Math.Round(annuität, 2, MidpointRounding.AwayFromZero) - Math.Round(Kreditbetrag * Zinssatz_Intervall, 2, MidpointRounding.AwayFromZero)
         Rückzahlungstext = ""
         Schleifenzähler = 0
         For Ratennummer = 0 To CInt(Ratenanzahl - 1)
-            Zinsen = Math.Round(Kreditbetrag_distinct * Zinssatz_Intervall, 2, MidpointRounding.AwayFromZero)
+            Zinsen = Math.Round(Kreditbetrag * Zinssatz_Intervall, 2, MidpointRounding.AwayFromZero)
             If Darlehensart = "Tilgungsdarlehen" Then
                 Tilgung = Tilgung_fest
             Else
@@ -879,24 +879,24 @@ Partial Public Class MainForm
                     Tilgung = 0
                 End If
             End If
-            Restschuld = Kreditbetrag_distinct - Tilgung
+            Restschuld = Kreditbetrag - Tilgung
             ' When this instalment would bring the balance to or below the agreed remaining loan,
             ' the instalment repays the whole balance instead, and the loop then ends at the zero
             ' check below. For example, with a remaining loan of 20000, a balance of 20100 and a
             ' repayment of 166.67, the result of 19933.33 is at or below 20000, so 20100 is
             ' repaid.
-            If Restschuld - Restdarlehen_distinct <= 0 Then
+            If Restschuld - Restdarlehen_Baustein <= 0 Then
                 Restschuld = 0
-                Tilgung = Kreditbetrag_distinct
-                If Restdarlehen_distinct > 0 Then
-                    Rückzahlungstext = "Rückzahlung des Restdarlehens Darlehen Nr. " & BausteinIndex & " von " & FormatCurrency(Restdarlehen_distinct, -1) & " enthalten. "
+                Tilgung = Kreditbetrag
+                If Restdarlehen_Baustein > 0 Then
+                    Rückzahlungstext = "Rückzahlung des Restdarlehens Darlehen Nr. " & BausteinIndex & " von " & FormatCurrency(Restdarlehen_Baustein, -1) & " enthalten. "
                 End If
             End If
             ' The last planned instalment repays whatever balance is left.
             If Ratennummer = Ratenanzahl - 1 Then
                 Restschuld = 0
-                Tilgung = Kreditbetrag_distinct
-                Rückzahlungstext = "Rückzahlung des Restdarlehens Darlehen Nr. " & BausteinIndex & " von " & FormatCurrency(Kreditbetrag_distinct, -1) & " enthalten. "
+                Tilgung = Kreditbetrag
+                Rückzahlungstext = "Rückzahlung des Restdarlehens Darlehen Nr. " & BausteinIndex & " von " & FormatCurrency(Kreditbetrag, -1) & " enthalten. "
             End If
             Schleifenzähler = Schleifenzähler + 1
             ' Schleifenzähler counts instalments from 1, so the first one falls on the start of
@@ -927,8 +927,8 @@ Partial Public Class MainForm
                     End If
                 End If
             Next ZeileNummer
-            Kreditbetrag_distinct = Restschuld
-            If Kreditbetrag_distinct = 0 Then
+            Kreditbetrag = Restschuld
+            If Kreditbetrag = 0 Then
                 Exit For
             End If
         Next Ratennummer

@@ -1,7 +1,7 @@
 Public Class AuszÄndernForm
 
     Dim Currentrow As Integer
-    Public ÄnderunDatum As Date
+    Public ÄnderungDatum As Date
     Public ÄnderungText As String
     Public ÄnderungBetrag As Decimal
 
@@ -9,7 +9,7 @@ Public Class AuszÄndernForm
     ''' The caller reads these public fields after the dialog returns OK.
     ''' </summary>
     Private Sub OK_Button_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ÄnderunDatum = DateTimePicker1.Value
+        ÄnderungDatum = DateTimePicker1.Value
         ÄnderungText = TextBox1.Text
         ÄnderungBetrag = AuszNumericUpDown1.Value
         Me.DialogResult = DialogResult.OK

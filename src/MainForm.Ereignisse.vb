@@ -84,7 +84,7 @@ Partial Class MainForm
         Tilgung = d.Tilgung : TilgungUpDown2.Value = d.Tilgung
         Darlehensart = d.Darlehensart : Darlehensart_ComboBox.SelectedItem = d.Darlehensart
         Tilgungsintervall = d.Tilgungsintervall : TilgungsIntervallComboBox1.SelectedItem = d.Tilgungsintervall
-        Laufzeitintervall = d.Laufzeitintervall : Laufzeitinterwall_Auswahl_alt = d.Laufzeitintervall : LaufzeitintervallComboBox.SelectedItem = d.Laufzeitintervall
+        Laufzeitintervall = d.Laufzeitintervall : Laufzeitintervall_Auswahl_alt = d.Laufzeitintervall : LaufzeitintervallComboBox.SelectedItem = d.Laufzeitintervall
         gewünschte_Laufzeit = d.gewünschte_Laufzeit : LaufzeitUpDown1.Value = d.gewünschte_Laufzeit
         Datum_Vollauszahlung = d.Datum_Vollauszahlung : AuszahlungDateTimePicker1.Value = d.Datum_Vollauszahlung
         Tilgungsbeginn = d.Tilgungsbeginn : TilgungsbeginnDateTimePicker1.Value = d.Tilgungsbeginn
@@ -424,7 +424,7 @@ Partial Class MainForm
         Dim Zeile As Integer = AuszahlungenDataGridView2.CurrentRow.Index
         If AuszÄndernForm.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim Auszahlungen As List(Of Auszahlungen_Datas) = Auszahlungen_lesen().ToList()
-        Auszahlungen(Zeile).Auszahlungstag = AuszÄndernForm.ÄnderunDatum.Date
+        Auszahlungen(Zeile).Auszahlungstag = AuszÄndernForm.ÄnderungDatum.Date
         Auszahlungen(Zeile).Auszahlungstext = AuszÄndernForm.ÄnderungText
         Auszahlungen(Zeile).Auszahlungsbetrag = AuszÄndernForm.ÄnderungBetrag
         Auszahlungen_setzen(Auszahlungen)

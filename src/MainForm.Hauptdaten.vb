@@ -10,8 +10,8 @@ Partial Public Class MainForm
         ' 30-day month, e.g. 2 years → 720 days → 24 months. If the previous unit is none of the
         ' three, the day count stays 0 and the term becomes 0, which the minimum checks below then
         ' raise.
-        If Laufzeitintervall <> Laufzeitinterwall_Auswahl_alt Then
-            Select Case Laufzeitinterwall_Auswahl_alt
+        If Laufzeitintervall <> Laufzeitintervall_Auswahl_alt Then
+            Select Case Laufzeitintervall_Auswahl_alt
                 Case "Jahre"
                     Laufzeit_in_Tage = gewünschte_Laufzeit * 360   'Jahr zu Tage
                 Case "Monate"
@@ -107,7 +107,7 @@ Partial Public Class MainForm
 
         ' The unit is stored only after the conversion, so the next call converts from the unit
         ' the term is now expressed in.
-        Laufzeitinterwall_Auswahl_alt = Laufzeitintervall
+        Laufzeitintervall_Auswahl_alt = Laufzeitintervall
 
         ' This raise to 30 days shows no message, unlike the minimum checks above.
         If Laufzeitintervall = "Tage" Then

@@ -7,7 +7,7 @@ Partial Public Class MainForm
     Public isLoading As Boolean = True
     Public isKapitalchange As Boolean = True
     Public isFinBausteine_dirty As Boolean = False
-    Public Laufzeitinterwall_Auswahl_alt As String = ""
+    Public Laufzeitintervall_Auswahl_alt As String = ""
     Public Kreditgebühr_Auswahl_alt As String = ""
 
     Private Ausz_Backup(10) As Auszahlungen_Datas

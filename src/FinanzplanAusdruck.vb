@@ -11,32 +11,30 @@ Public Class FinanzplanAusdruck
     ''' </summary>
     Private Sub FinanzplanAusdruck_Shown(sender As System.Object, e As System.EventArgs) Handles Me.Shown
 
-        Dim BLA As Integer
+        Dim Spalte As Integer
 
         Dim doc As New FlowDocument
         Dim p As New Paragraph
-        Dim DHMain As System.Windows.Media.Imaging.BitmapSource
-        Dim HVC2 As New System.Windows.Controls.Image
+        Dim LogoQuelle As System.Windows.Media.Imaging.BitmapSource
+        Dim LogoBild As New System.Windows.Controls.Image
         Dim Logo As Bitmap = My.Resources.Kreditor_Logo
 
         ' The WPF Image inside the FlowDocument only accepts a WPF BitmapSource, so the GDI+ logo
         ' is converted. Int32Rect.Empty takes the whole bitmap.
-        DHMain = System.Windows.Interop.Imaging.CreateBitmapSourceFromHBitmap(Logo.GetHbitmap,
+        LogoQuelle = System.Windows.Interop.Imaging.CreateBitmapSourceFromHBitmap(Logo.GetHbitmap,
                                                                         IntPtr.Zero,
                                                                         System.Windows.Int32Rect.Empty,
                                                                         System.Windows.Media.Imaging.BitmapSizeOptions.FromEmptyOptions)
 
-        Dim iWidth As Int32 = Logo.Width
-        Dim iHeight As Int32 = Logo.Height
 
         ' Sized to the logo's pixel size, but WPF measures in 1/96 inch, so it only matches pixel
         ' size at 96 DPI.
-        HVC2.Width = iWidth
-        HVC2.Height = iHeight
-        HVC2.HorizontalAlignment = Windows.HorizontalAlignment.Left
-        HVC2.Source = DHMain
+        LogoBild.Width = Logo.Width
+        LogoBild.Height = Logo.Height
+        LogoBild.HorizontalAlignment = Windows.HorizontalAlignment.Left
+        LogoBild.Source = LogoQuelle
 
-        doc.Blocks.Add(New BlockUIContainer(HVC2))
+        doc.Blocks.Add(New BlockUIContainer(LogoBild))
         doc.FontFamily = New System.Windows.Media.FontFamily("Century Gothic")
         ' Size 6 reaches only the creation line. Header and data rows set size 10 on their rows.
         doc.FontSize = 6
@@ -49,7 +47,7 @@ Public Class FinanzplanAusdruck
 
         Dim row0 As New TableRow
         Dim table0 As New Table
-        Dim column1 As Integer = 0
+        Dim Tabellenspalte0 As Integer = 0
         doc.Blocks.Add(table0)
         table0.CellSpacing = 0
         table0.RowGroups.Add(New TableRowGroup)
@@ -59,19 +57,19 @@ Public Class FinanzplanAusdruck
 
         ' Grid columns 1, 2 and 6 get no header. Columns 1 and 2 go into each entry's title row
         ' instead, so 13 - 3 = 10 table columns are created.
-        For BLA = 0 To 12
-            If BLA <> 6 And BLA <> 1 And BLA <> 2 Then
+        For Spalte = 0 To 12
+            If Spalte <> 6 And Spalte <> 1 And Spalte <> 2 Then
                 table0.Columns.Add(New TableColumn)
                 row0.FontSize = 10
                 row0.FontWeight = FontWeights.Bold
-                table0.Columns(column1).Background = Brushes.White
-                ' BLA indexes the grid column and column1 indexes the table column. The two differ
-                ' once a column has been skipped.
-                row0.Cells.Add(New TableCell(New Paragraph(New Run(MainForm.Finanzierungsbausteine_DataGridView2.Columns(BLA).HeaderText))))
-                row0.Cells(column1).TextAlignment = TextAlignment.Center
-                row0.Cells(column1).BorderBrush = Brushes.SteelBlue
-                row0.Cells(column1).BorderThickness = New Thickness(1, 1, 1, 1)
-                column1 += 1
+                table0.Columns(Tabellenspalte0).Background = Brushes.White
+                ' Spalte indexes the grid column and Tabellenspalte0 the table column. The two
+                ' differ once a column has been skipped.
+                row0.Cells.Add(New TableCell(New Paragraph(New Run(MainForm.Finanzierungsbausteine_DataGridView2.Columns(Spalte).HeaderText))))
+                row0.Cells(Tabellenspalte0).TextAlignment = TextAlignment.Center
+                row0.Cells(Tabellenspalte0).BorderBrush = Brushes.SteelBlue
+                row0.Cells(Tabellenspalte0).BorderThickness = New Thickness(1, 1, 1, 1)
+                Tabellenspalte0 += 1
             End If
         Next
 
@@ -145,7 +143,7 @@ Public Class FinanzplanAusdruck
 
         Dim table1 As New Table
         Dim row1 As TableRow
-        Dim column3 As Integer = 0
+        Dim Tabellenspalte1 As Integer = 0
 
         doc.Blocks.Add(table1)
         table1.CellSpacing = 0
@@ -154,21 +152,21 @@ Public Class FinanzplanAusdruck
 
         row1 = table1.RowGroups(0).Rows(0)
 
-        For BLA = 0 To 7
+        For Spalte = 0 To 7
 
             table1.Columns.Add(New TableColumn)
 
             row1.FontSize = 10
             row1.FontWeight = FontWeights.Bold
 
-            table1.Columns(column3).Background = Brushes.White
+            table1.Columns(Tabellenspalte1).Background = Brushes.White
 
-            row1.Cells.Add(New TableCell(New Paragraph(New Run(MainForm.FinPlanAuszahlungenDataGridView.Columns(BLA).HeaderText))))
-            row1.Cells(column3).TextAlignment = TextAlignment.Center
-            row1.Cells(column3).BorderBrush = Brushes.SteelBlue
-            row1.Cells(column3).BorderThickness = New Thickness(1, 1, 1, 1)
+            row1.Cells.Add(New TableCell(New Paragraph(New Run(MainForm.FinPlanAuszahlungenDataGridView.Columns(Spalte).HeaderText))))
+            row1.Cells(Tabellenspalte1).TextAlignment = TextAlignment.Center
+            row1.Cells(Tabellenspalte1).BorderBrush = Brushes.SteelBlue
+            row1.Cells(Tabellenspalte1).BorderThickness = New Thickness(1, 1, 1, 1)
 
-            column3 += 1
+            Tabellenspalte1 += 1
 
         Next
         ' Indexes 0..7 match the 8 columns. All grid columns 0..7 are taken, none skipped.
@@ -235,21 +233,21 @@ Public Class FinanzplanAusdruck
 
         row2 = table2.RowGroups(0).Rows(0)
 
-        For BLA = 0 To 8
+        For Spalte = 0 To 8
 
             table2.Columns.Add(New TableColumn)
 
             row2.FontSize = 10
             row2.FontWeight = FontWeights.Bold
 
-            ' No columns are skipped here, so BLA serves as both the grid index and the table
+            ' No columns are skipped here, so Spalte serves as both the grid index and the table
             ' index for all 9 columns.
-            table2.Columns(BLA).Background = Brushes.White
+            table2.Columns(Spalte).Background = Brushes.White
 
-            row2.Cells.Add(New TableCell(New Paragraph(New Run(MainForm.GesamtPlanDataGridView3.Columns(BLA).HeaderText))))
-            row2.Cells(BLA).TextAlignment = TextAlignment.Center
-            row2.Cells(BLA).BorderBrush = Brushes.SteelBlue
-            row2.Cells(BLA).BorderThickness = New Thickness(1, 1, 1, 1)
+            row2.Cells.Add(New TableCell(New Paragraph(New Run(MainForm.GesamtPlanDataGridView3.Columns(Spalte).HeaderText))))
+            row2.Cells(Spalte).TextAlignment = TextAlignment.Center
+            row2.Cells(Spalte).BorderBrush = Brushes.SteelBlue
+            row2.Cells(Spalte).BorderThickness = New Thickness(1, 1, 1, 1)
 
         Next
 
@@ -301,33 +299,33 @@ Public Class FinanzplanAusdruck
         '*******************************************************************************
 
         Dim rectangle As System.Drawing.Rectangle
-        Dim bmap As Bitmap
-        Dim MSource As System.Windows.Media.Imaging.BitmapSource
-        Dim uielement As System.Windows.Controls.Image
+        Dim ChartBitmap As Bitmap
+        Dim ChartQuelle As System.Windows.Media.Imaging.BitmapSource
+        Dim ChartBild As System.Windows.Controls.Image
 
-        uielement = New System.Windows.Controls.Image
+        ChartBild = New System.Windows.Controls.Image
         ' The resource bitmap serves as the canvas, and its size fixes the area of the chart that
         ' gets drawn.
-        bmap = My.Resources.Chart_Blanko
+        ChartBitmap = My.Resources.Chart_Blanko
         ' The rectangle is a structure, so X and Y stay 0 and drawing starts at the chart's
         ' top-left corner.
-        rectangle.Height = bmap.Height
-        rectangle.Width = bmap.Width
-        MainForm.FinanzierungsplanChart3.DrawToBitmap(bmap, rectangle)
+        rectangle.Height = ChartBitmap.Height
+        rectangle.Width = ChartBitmap.Width
+        MainForm.FinanzierungsplanChart3.DrawToBitmap(ChartBitmap, rectangle)
 
-        MSource = System.Windows.Interop.Imaging.CreateBitmapSourceFromHBitmap(bmap.GetHbitmap,
+        ChartQuelle = System.Windows.Interop.Imaging.CreateBitmapSourceFromHBitmap(ChartBitmap.GetHbitmap,
                                                                        IntPtr.Zero,
                                                                        System.Windows.Int32Rect.Empty,
                                                                        System.Windows.Media.Imaging.BitmapSizeOptions.FromEmptyOptions)
 
         ' Displayed at 900 x 450 whatever the bitmap's pixel size. Image's default Uniform stretch
         ' keeps the aspect ratio within that box.
-        uielement.Width = 900
-        uielement.Height = 450
-        uielement.HorizontalAlignment = Windows.HorizontalAlignment.Left
-        uielement.Source = MSource
+        ChartBild.Width = 900
+        ChartBild.Height = 450
+        ChartBild.HorizontalAlignment = Windows.HorizontalAlignment.Left
+        ChartBild.Source = ChartQuelle
 
-        doc.Blocks.Add(New BlockUIContainer(uielement))
+        doc.Blocks.Add(New BlockUIContainer(ChartBild))
 
 
         '*******************************************************************************

@@ -17,24 +17,21 @@ Public Class AusdruckFormular
         Dim flowDoc As System.Windows.Documents.FlowDocument = New System.Windows.Documents.FlowDocument()
 
         'KrEditor Mini Grafik in das Dokument einfügen
-        Dim fdParagraph As System.Windows.Documents.Paragraph = New System.Windows.Documents.Paragraph()
         Dim logo As System.Windows.Controls.Image = New System.Windows.Controls.Image
         Dim bmSource As System.Windows.Media.Imaging.BitmapSource
-        Dim sizeLogo As Drawing.Bitmap
+        Dim logoBitmap As Drawing.Bitmap
 
-        sizeLogo = My.Resources.Kreditor_Logo
+        logoBitmap = My.Resources.Kreditor_Logo
         ' Converts the GDI bitmap into a WPF BitmapSource. IntPtr.Zero means no palette, and
         ' Int32Rect.Empty takes the whole bitmap.
-        bmSource = CreateBitmapSourceFromHBitmap(sizeLogo.GetHbitmap(),
+        bmSource = CreateBitmapSourceFromHBitmap(logoBitmap.GetHbitmap(),
                                                  IntPtr.Zero,
                                                  Int32Rect.Empty,
                                                  System.Windows.Media.Imaging.BitmapSizeOptions.FromEmptyOptions())
         ' The logo is sized to the resource's pixel dimensions. WPF units are 1/96 inch, so it
         ' keeps its pixel size at 96 DPI.
-        Dim width As Integer = sizeLogo.Width
-        Dim height As Integer = sizeLogo.Height
-        logo.Width = width
-        logo.Height = height
+        logo.Width = logoBitmap.Width
+        logo.Height = logoBitmap.Height
         logo.HorizontalAlignment = HorizontalAlignment.Left
         logo.Source = bmSource
         ' BlockUIContainer is what lets a WPF Image sit among the document's blocks.

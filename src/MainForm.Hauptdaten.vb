@@ -37,19 +37,19 @@ Partial Public Class MainForm
         ' minimum.
         Select Case Laufzeitintervall
             Case "Jahre"
-                If Anzahl_Raten = 12 And CDbl(gewünschte_Laufzeit) < 1 / 12 Then
+                If Anzahl_Raten = 12 And gewünschte_Laufzeit < 1 / 12 Then
                     gewünschte_Laufzeit = 1 / 12
                     LaufzeitChanged = True
                 End If
-                If Anzahl_Raten = 6 And CDbl(gewünschte_Laufzeit) < 1 / 6 Then
+                If Anzahl_Raten = 6 And gewünschte_Laufzeit < 1 / 6 Then
                     gewünschte_Laufzeit = 1 / 6
                     LaufzeitChanged = True
                 End If
-                If Anzahl_Raten = 4 And CDbl(gewünschte_Laufzeit) < 1 / 4 Then
+                If Anzahl_Raten = 4 And gewünschte_Laufzeit < 1 / 4 Then
                     gewünschte_Laufzeit = 1 / 4
                     LaufzeitChanged = True
                 End If
-                If Anzahl_Raten = 2 And CDbl(gewünschte_Laufzeit) < 1 / 2 Then
+                If Anzahl_Raten = 2 And gewünschte_Laufzeit < 1 / 2 Then
                     gewünschte_Laufzeit = 1 / 2
                     LaufzeitChanged = True
                 End If

@@ -195,8 +195,7 @@ Partial Public Class MainForm
         End Select
 
         Dim faktor_p As Decimal
-        Dim TilgDaZi As Decimal
-        Dim RateH0 As Decimal
+        Dim Tilgungsanteil As Decimal
         Dim RateDa As Decimal
         Dim Tilg As Decimal
 
@@ -216,11 +215,10 @@ Partial Public Class MainForm
                 ' Subtracting the first instalment's interest on Kapital leaves the first
                 ' repayment share. Example: 1110.21 - 500 = 610.21, which becomes 610.21 · 12 ·
                 ' 100 / 100000 ≈ 7.32 % a year.
-                RateH0 = RateDa - Kapital * Zins / (100 * (Ratenanzahl))
-                TilgDaZi = RateH0
+                Tilgungsanteil = RateDa - Kapital * Zins / (100 * (Ratenanzahl))
                 'Berechnung der Tilgung in % für gewünschte Laufzeit
                 If Kapital > 0 Then
-                    Tilg = TilgDaZi * (Ratenanzahl) * 100 / Kapital
+                    Tilg = Tilgungsanteil * (Ratenanzahl) * 100 / Kapital
                     'Falls Null oder negativ festsetzen
                     If Tilg < 0 Then Tilg = 0
                 End If

@@ -130,22 +130,22 @@ Partial Public Class MainForm
                 Raten_bis_Tilgung = 1
             Else    'Berechnung nach Formel
                 Dim ZiZ_Rate As Decimal
-                Dim factor_p As Decimal
+                Dim faktor_p As Decimal
                 If Darlehensart = "Tilgungsdarlehen" Then
                     ' The repayment share stays fixed here: the rate minus the interest on the
                     ' original capital, rounded to cents. Example: rate 1000 and interest 500 on
                     ' 100000 give (100000 - 0) / 500 = 200 instalments.
                     Laufzeit_in_Raten = (Kapital - Restkapital) / (Rate - Round((Zins * Kapital / 100 / (Ratenanzahl)), 2, MidpointRounding.AwayFromZero))
                 Else
-                    factor_p = (Zinssatz / 100 / Ratenanzahl) + 1
-                    ZiZ_Rate = Rate / ((factor_p - 1) * Kapital)
+                    faktor_p = (Zinssatz / 100 / Ratenanzahl) + 1
+                    ZiZ_Rate = Rate / ((faktor_p - 1) * Kapital)
                     Dim ZiZ_Restdarlehenfactor As Decimal = Restkapital / Kapital
                     Dim Restnenner As Decimal = (ZiZ_Rate - ZiZ_Restdarlehenfactor) / (ZiZ_Rate - 1)
                     ' Solves the annuity balance formula for n: with a = rate / (one instalment's
                     ' interest on Kapital) and r = Restkapital / Kapital, q^n = (a - r) / (a - 1).
                     ' Example: 100000 at 6 % monthly gives q = 1.005 and interest 500; a rate of
                     ' 1000 gives a = 2, r = 0, so n = ln 2 / ln 1.005 ≈ 138.98 instalments.
-                    Laufzeit_in_Raten = Math.Log(Restnenner, factor_p)
+                    Laufzeit_in_Raten = Math.Log(Restnenner, faktor_p)
                 End If
                 If Laufzeit_in_Raten > 1200 Then
                     MsgBox("Die Anzahl der Raten zur gewünschten Tilgungszeit ist" & vbCr & _
@@ -236,7 +236,7 @@ Partial Public Class MainForm
 
     Public Sub RechneRestdarlehen()
         Dim Ratenanzahl As Integer = Me.Ratenanzahl
-        Dim strZins_Tilgung_str As String = "Tilgungen"
+        Dim Zahlungsart As String = "Tilgungen"
         Dim Darlehensrest As Decimal
         Dim faktor_p As Decimal
         Dim Raten_dauer As Integer = LaufzeitRateNummerNumericUpDown1.Value
@@ -267,7 +267,7 @@ Partial Public Class MainForm
                     End If
                 ElseIf Darlehensart = "Zinszahlungsdarlehen" Then
                     Darlehensrest = Darlehenskapital
-                    strZins_Tilgung_str = "Zinszahlungen"
+                    Zahlungsart = "Zinszahlungen"
                 Else    '(Darlehensart = "Annuitätendarlehen")
                     faktor_p = (Zins / 100 / (Ratenanzahl)) + 1
                     ' Balance after n annuity instalments: K·q^n minus the rate times (q^n - 1) /
@@ -282,7 +282,7 @@ Partial Public Class MainForm
                 End If
 
                 ' The total number of instalments is shown rounded to 4 decimal places.
-                LaufzeitRestdarlehenLabel20.Text = FormatCurrency(Darlehensrest) & "  Darlehensrest nach " & Raten_dauer & " " & strZins_Tilgung_str & " von insgesamt " & Round(Laufzeit_bis_Tilgung, 4, MidpointRounding.AwayFromZero)
+                LaufzeitRestdarlehenLabel20.Text = FormatCurrency(Darlehensrest) & "  Darlehensrest nach " & Raten_dauer & " " & Zahlungsart & " von insgesamt " & Round(Laufzeit_bis_Tilgung, 4, MidpointRounding.AwayFromZero)
             End If
         Else    'Auszahlungsphase
             LaufzeitRestdarlehenLabel20.Text = "Auszahlungsphase Darlehensstand " & FormatCurrency(Me.DataGridView1.Item(DGV0_DarlStand.Index, (Raten_dauer + TilgungsplanOffset - 1)).Value)

@@ -668,11 +668,8 @@ Public Class UpdateCheck
 
     Private Function ReadProfileInteger(ByVal strSectionName As String, ByVal strKeyName As String, ByVal strFileName As String) As Integer
         'update file information
-        Dim intResult As Integer
-
         ' A missing key, a missing file or a non-numeric value all give the default 0.
-        intResult = fncGetPrivateProfileInt(strSectionName, strKeyName, 0, strFileName)
-        Return intResult
+        Return fncGetPrivateProfileInt(strSectionName, strKeyName, 0, strFileName)
     End Function
 
     Private Function ReadProfileBoolean(ByVal strSectionName As String, ByVal strKeyName As String, ByVal strFileName As String) As Boolean
@@ -695,8 +692,7 @@ Public Class UpdateCheck
     End Function
 
     Private Function WriteProfileInteger(ByVal strSectionName As String, ByVal strKeyName As String, ByVal nValue As Integer, ByVal strFileName As String) As Boolean
-        Dim res As Boolean = fncWritePrivateProfileString(strSectionName, strKeyName, nValue.ToString(), strFileName)
-        Return res
+        Return fncWritePrivateProfileString(strSectionName, strKeyName, nValue.ToString(), strFileName)
     End Function
 
     Private Function WriteProfileBoolean(ByVal strSectionName As String, ByVal strKeyName As String, ByVal bValue As Boolean, ByVal strFileName As String) As Boolean

@@ -172,7 +172,6 @@ Public Class AusdruckFormular
             rowAuszahlung.Cells(1).TextAlignment = TextAlignment.Right
         End If
 
-        ' Decimal locals start at 0, so the sums below begin from zero.
         Dim Auszahlung_einbehalten As Decimal
         Dim zusaetzlich_zahlen As Decimal
         Dim auf_Darlehen_aufschlagen As Decimal

@@ -55,23 +55,23 @@ Public Class AusdruckFormular
 
         'Tabelle mit den wichtigsten Daten des Darlehens
 
-        Dim tableAudszahlung As System.Windows.Documents.Table = New System.Windows.Documents.Table
+        Dim tableAuszahlung As System.Windows.Documents.Table = New System.Windows.Documents.Table
         ' The table is added before it is filled. Rows appended later still appear, because the
         ' document holds this same object.
-        flowDoc.Blocks.Add(tableAudszahlung)
-        tableAudszahlung.CellSpacing = 5
+        flowDoc.Blocks.Add(tableAuszahlung)
+        tableAuszahlung.CellSpacing = 5
 
-        tableAudszahlung.Columns.Add(New System.Windows.Documents.TableColumn())
-        tableAudszahlung.Columns.Add(New System.Windows.Documents.TableColumn())
+        tableAuszahlung.Columns.Add(New System.Windows.Documents.TableColumn())
+        tableAuszahlung.Columns.Add(New System.Windows.Documents.TableColumn())
         'Hintergründe        
-        tableAudszahlung.Columns(0).Background = System.Windows.Media.Brushes.Beige
-        tableAudszahlung.Columns(1).Background = System.Windows.Media.Brushes.LightSteelBlue
+        tableAuszahlung.Columns(0).Background = System.Windows.Media.Brushes.Beige
+        tableAuszahlung.Columns(1).Background = System.Windows.Media.Brushes.LightSteelBlue
 
         ' Absolute widths in device-independent units, not proportional star sizes.
-        tableAudszahlung.Columns(0).Width = New GridLength(200) : tableAudszahlung.Columns(1).Width = New GridLength(250)
+        tableAuszahlung.Columns(0).Width = New GridLength(200) : tableAuszahlung.Columns(1).Width = New GridLength(250)
 
-        tableAudszahlung.RowGroups.Add(New System.Windows.Documents.TableRowGroup())
-        tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+        tableAuszahlung.RowGroups.Add(New System.Windows.Documents.TableRowGroup())
+        tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
 
         Dim rowAuszahlung As System.Windows.Documents.TableRow = New System.Windows.Documents.TableRow()
         ' y is the index of the row just added. Each block adds exactly one row and then fetches
@@ -80,7 +80,7 @@ Public Class AusdruckFormular
         Dim y As Integer = 0
 
 
-        rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+        rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
 
         rowAuszahlung.FontSize = 14
         rowAuszahlung.FontWeight = FontWeights.Bold
@@ -91,9 +91,9 @@ Public Class AusdruckFormular
         ' The heading cell spans both columns and is centred on a silver background.
         rowAuszahlung.Cells(0).Background = System.Windows.Media.Brushes.Silver : rowAuszahlung.Cells(0).ColumnSpan = 2 : rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Center
 
-        tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+        tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
         y = y + 1
-        rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+        rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
         rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Darlehenshöhe:"))))
         rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
         ' FormatCurrency uses the current culture's currency symbol and separators, with 2
@@ -107,17 +107,17 @@ Public Class AusdruckFormular
         ' 9,500, and the total costs are 600.
         Dim Auszahlung As Decimal = MainForm.Darlehenskapital
 
-        tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+        tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
         y = y + 1
-        rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+        rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
         rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Darlehensart:"))))
         rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
         rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(MainForm.Darlehensart))))
         rowAuszahlung.Cells(1).TextAlignment = TextAlignment.Right
 
-        tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+        tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
         y = y + 1
-        rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+        rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
         rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Zinssatz pro Jahr:"))))
         rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
         ' The interest rate is shown with 4 decimals and repayment with 10, followed by a literal
@@ -125,26 +125,26 @@ Public Class AusdruckFormular
         rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(FormatNumber(MainForm.Zins, 4) & " %"))))
         rowAuszahlung.Cells(1).TextAlignment = TextAlignment.Right
 
-        tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+        tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
         y = y + 1
-        rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+        rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
         rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Tilgung pro Jahr:"))))
         rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
         rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(FormatNumber(MainForm.Tilgung, 10) & " %"))))
         rowAuszahlung.Cells(1).TextAlignment = TextAlignment.Right
 
-        tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+        tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
         y = y + 1
-        rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+        rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
         rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Tilgungsintervall:"))))
         rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
         rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(MainForm.Tilgungsintervall))))
         rowAuszahlung.Cells(1).TextAlignment = TextAlignment.Right
 
 
-        tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+        tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
         y = y + 1
-        rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+        rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
 
         ' Darlehensart must equal one of these three strings exactly. The lines below assume the
         ' label cell exists at index 0 and the amount at index 1.
@@ -163,9 +163,9 @@ Public Class AusdruckFormular
         ' An interest-only loan has no row for interest up to the start of repayment.
         If MainForm.Darlehensart <> "Zinszahlungsdarlehen" Then
 
-            tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+            tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
             y = y + 1
-            rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+            rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Zinsen bis Tilgungbeginn:"))))
             rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(FormatCurrency(MainForm.ZinsenbisTilgung, 2)))))
@@ -180,9 +180,9 @@ Public Class AusdruckFormular
         ' Each cost row appears only for a positive amount. Disagio and Agio are always withheld
         ' from the payout, with no choice of settlement.
         If MainForm.DisagiobetragNumericUpDown1.Value > 0 Then
-            tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+            tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
             y = y + 1
-            rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+            rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Disagio:"))))
             rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(FormatCurrency(MainForm.DisagiobetragNumericUpDown1.Value, 2)))))
@@ -193,9 +193,9 @@ Public Class AusdruckFormular
         End If
 
         If MainForm.AgiobetragNumericUpDown.Value > 0 Then
-            tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+            tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
             y = y + 1
-            rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+            rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Agio:"))))
             rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(FormatCurrency(MainForm.AgiobetragNumericUpDown.Value, 2)))))
@@ -206,9 +206,9 @@ Public Class AusdruckFormular
         End If
 
         If MainForm.RestschuldversicherungNumericUpDown.Value > 0 Then
-            tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+            tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
             y = y + 1
-            rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+            rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Restschuldversicherung:"))))
             rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(FormatCurrency(MainForm.RestschuldversicherungNumericUpDown.Value, 2)))))
@@ -229,9 +229,9 @@ Public Class AusdruckFormular
         End If
 
         If MainForm.KreditgebührNumericUpDown.Value > 0 Then
-            tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+            tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
             y = y + 1
-            rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+            rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Kreditgebühren:"))))
             rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(FormatCurrency(MainForm.KreditgebührNumericUpDown.Value, 2)))))
@@ -251,9 +251,9 @@ Public Class AusdruckFormular
         ' The cost breakdown and the payout row appear only when there is at least one cost. With
         ' no costs, the summary has no payout line.
         If Kreditkosten_gesamt > 0 Then
-            tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+            tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
             y = y + 1
-            rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+            rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Kreditkosten insgesamt:"))))
             rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(FormatCurrency(Kreditkosten_gesamt, 2)))))
@@ -262,9 +262,9 @@ Public Class AusdruckFormular
             ' The three bucket rows show only non-zero buckets. Their sum can be less than the
             ' total costs if a settlement text matched nothing.
             If auf_Darlehen_aufschlagen > 0 Then
-                tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+                tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
                 y = y + 1
-                rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+                rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
                 rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Auf Darlehen aufgeschlagen:"))))
                 rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
                 rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(FormatCurrency(auf_Darlehen_aufschlagen, 2)))))
@@ -272,9 +272,9 @@ Public Class AusdruckFormular
             End If
 
             If Auszahlung_einbehalten > 0 Then
-                tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+                tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
                 y = y + 1
-                rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+                rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
                 rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Von Auszahlung einbehalten:"))))
                 rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
                 rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(FormatCurrency(Auszahlung_einbehalten, 2)))))
@@ -282,18 +282,18 @@ Public Class AusdruckFormular
             End If
 
             If zusaetzlich_zahlen > 0 Then
-                tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+                tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
                 y = y + 1
-                rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+                rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
                 rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("zusätzlich zu zahlen:"))))
                 rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
                 rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(FormatCurrency(zusaetzlich_zahlen, 2)))))
                 rowAuszahlung.Cells(1).TextAlignment = TextAlignment.Right
             End If
 
-            tableAudszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
+            tableAuszahlung.RowGroups(0).Rows.Add(New System.Windows.Documents.TableRow())
             y = y + 1
-            rowAuszahlung = tableAudszahlung.RowGroups(0).Rows(y)
+            rowAuszahlung = tableAuszahlung.RowGroups(0).Rows(y)
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run("Auszahlungsbetrag:"))))
             rowAuszahlung.Cells(0).TextAlignment = TextAlignment.Left
             rowAuszahlung.Cells.Add(New System.Windows.Documents.TableCell(New System.Windows.Documents.Paragraph(New System.Windows.Documents.Run(FormatCurrency(Auszahlung, 2)))))

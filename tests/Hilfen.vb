@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Opens the program's main window on the test thread as the program does, and answers the
-''' message boxes and dialogs that a job shows while it runs.
+''' message boxes and dialogs that the program shows while a test runs.
 ''' </summary>
 Module Hilfen
 

@@ -3,7 +3,7 @@ Partial Public Class MainForm
 
     Public Sub Tilgungsplan()
 
-        Dim BetragZinsen As Decimal = 0, BetragBRSTZ As Decimal = 0, Zinsen As Decimal = 0, BetragGesamt As Decimal = 0, Gesamttilgung As Decimal = 0
+        Dim BetragZinsen As Decimal = 0, BetragBRSTZ As Decimal = 0, Zinsbasis As Decimal = 0, BetragGesamt As Decimal = 0, Gesamttilgung As Decimal = 0
         Dim BRSTZ_Datum As Date
         Dim Darlehensstand As Decimal = 0
         Dim letztesDatum As Date
@@ -210,7 +210,7 @@ Partial Public Class MainForm
                 End If
                 If BRSTZ_verzinsen_Bool = True Then
                     ''Neu 170409
-                    Zinsen += BetragBRSTZ
+                    Zinsbasis += BetragBRSTZ
                 End If
 
                 If BetragBRSTZ > 0 Then
@@ -243,7 +243,7 @@ Partial Public Class MainForm
                         Zins_Zuzuschlagen += BetragZinsen
                         Darlehensstand += BetragZinsen
                     End If
-                    If Zinseszins_Bool = True Then Zinsen += BetragZinsen
+                    If Zinseszins_Bool = True Then Zinsbasis += BetragZinsen
                     ''Neu 170409
                     ZinsenbisTilgung += BetragZinsen
                     BetragGesamt += BetragZinsen
@@ -256,8 +256,8 @@ Partial Public Class MainForm
 
                     ' Zins * 12 / Ratenanzahl / 12 / 100 is the rate for one period. The
                     ' interest on the commitment interest computed just above has its own row.
-                    BetragZinsen = Math.Round(Zinsen * Zins * 12 / Ratenanzahl / 12 / 100, 2, MidpointRounding.AwayFromZero)
-                    Zins_Text = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(360 / Ratenanzahl) & " Tage auf " & FormatCurrency(Zinsen)
+                    BetragZinsen = Math.Round(Zinsbasis * Zins * 12 / Ratenanzahl / 12 / 100, 2, MidpointRounding.AwayFromZero)
+                    Zins_Text = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(360 / Ratenanzahl) & " Tage auf " & FormatCurrency(Zinsbasis)
                     If Zinsen_aufschlagen = True Then
                         ''Neu 170409
                         Zins_Zuzuschlagen += BetragZinsen
@@ -267,7 +267,7 @@ Partial Public Class MainForm
                     ''Neu 170409
                     ZinsenbisTilgung += BetragZinsen
                     BetragGesamt += BetragZinsen
-                    If Zinseszins_Bool = True Then Zinsen += BetragZinsen
+                    If Zinseszins_Bool = True Then Zinsbasis += BetragZinsen
                     DataGridView1.Rows.Insert(count, -999, Zinstermin, Darlehensstand, BetragZinsen, 0, Darlehensstand, BetragGesamt, 0, Zins_Text)
                     count = count + 1
                     Zinstermin_Zähler = Zinstermin_Zähler + 1
@@ -373,19 +373,19 @@ Partial Public Class MainForm
                     ' interest is compounded into the loan.
                     Zinsbasis_Auszahlung = AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
 
-                    ' Zinsen is the base for later period interest. It is everything added to
+                    ' Zinsbasis is the base for later period interest. It is everything added to
                     ' the loan so far, minus capitalized commitment interest and capitalized
                     ' interest unless each is compounded.
                     If BRSTZ_verzinsen_Bool = True Then
-                        Zinsen = Darlehensstand
+                        Zinsbasis = Darlehensstand
                         Zinsbasis_Auszahlung = Zinsbasis_Auszahlung + BetragBRSTZ
                     Else
-                        Zinsen = Darlehensstand - BRSZ_Zuzuschlagen
+                        Zinsbasis = Darlehensstand - BRSZ_Zuzuschlagen
                     End If
 
                     If Zinseszins_Bool = False Then
                         'Neu 170409
-                        Zinsen = Zinsen - Zins_Zuzuschlagen
+                        Zinsbasis = Zinsbasis - Zins_Zuzuschlagen
                     End If
 
                     BetragZinsen = Math.Round((Zinsbasis_Auszahlung * Zins * Tage / 36000), 2, MidpointRounding.AwayFromZero)
@@ -397,7 +397,7 @@ Partial Public Class MainForm
                         Zins_Text = Zins_Text & " wurden dem Darlehen zugeschlagen."
                         Darlehensstand += BetragZinsen
                     End If
-                    If Zinseszins_Bool = True Then Zinsen = Zinsen + BetragZinsen
+                    If Zinseszins_Bool = True Then Zinsbasis = Zinsbasis + BetragZinsen
                     ''Neu 170409
                     ZinsenbisTilgung += BetragZinsen + BetragBRSTZ
                     BetragGesamt += BetragZinsen + BetragBRSTZ
@@ -459,14 +459,14 @@ Partial Public Class MainForm
                                 End If
 
                                 If BRSTZ_verzinsen_Bool = True Then
-                                    Zinsen = Darlehensstand
+                                    Zinsbasis = Darlehensstand
                                 Else
-                                    Zinsen = Darlehensstand - BRSZ_Zuzuschlagen
+                                    Zinsbasis = Darlehensstand - BRSZ_Zuzuschlagen
                                 End If
 
                                 If Zinseszins_Bool = False Then
                                     '170409
-                                    Zinsen = Zinsen - Zins_Zuzuschlagen
+                                    Zinsbasis = Zinsbasis - Zins_Zuzuschlagen
                                 End If
 
                                 ''Neu 170409
@@ -502,7 +502,7 @@ Partial Public Class MainForm
                                         Zins_Zuzuschlagen += BetragZinsen
                                         Darlehensstand += BetragZinsen
                                     End If
-                                    If Zinseszins_Bool = True Then Zinsen += BetragZinsen
+                                    If Zinseszins_Bool = True Then Zinsbasis += BetragZinsen
                                     ''170409
                                     ZinsenbisTilgung = ZinsenbisTilgung + BetragZinsen
                                     BetragGesamt += BetragZinsen
@@ -519,8 +519,8 @@ Partial Public Class MainForm
                 If CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i).Value) < Zinstermin And CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, i + 1).Value) >= Zinstermin And Zinstermin < Tilgungsbeginn AndAlso (Zinstermin > letztesDatum And Zinstermin > CDate(AuszahlungenDataGridView2(DGV1_Auszahlungstag.Index, 0).Value)) Then
                     ' One period's interest. Example: 10000 at 4 % with Ratenanzahl 4 gives
                     ' 100.00.
-                    BetragZinsen = Math.Round((Zinsen * Zins / Ratenanzahl / 100), 2, MidpointRounding.AwayFromZero)
-                    Zins_Text = "Zinsen am Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(360 / Ratenanzahl) & " Tage auf " & FormatCurrency(Zinsen) & "."
+                    BetragZinsen = Math.Round((Zinsbasis * Zins / Ratenanzahl / 100), 2, MidpointRounding.AwayFromZero)
+                    Zins_Text = "Zinsen am Zinstermin " & FormatCurrency(BetragZinsen) & " für " & CStr(360 / Ratenanzahl) & " Tage auf " & FormatCurrency(Zinsbasis) & "."
                     If Zinsen_aufschlagen = True Then
                         ''Neu 170409
                         Zins_Zuzuschlagen = Zins_Zuzuschlagen + BetragZinsen
@@ -528,7 +528,7 @@ Partial Public Class MainForm
                         Zins_Text = Zins_Text + " Wurden dem Darlehen zugeschlagen."
                     End If
                     If Zinseszins_Bool = True Then
-                        Zinsen = Zinsen + BetragZinsen
+                        Zinsbasis = Zinsbasis + BetragZinsen
                     End If
                     ''Neu 170409
                     ZinsenbisTilgung = ZinsenbisTilgung + BetragZinsen
@@ -578,14 +578,14 @@ Partial Public Class MainForm
         Zinsbasis_Auszahlung = AuszahlungenDataGridView2(DGV1_Auszahlungsbetrag.Index, i).Value
 
         If BRSTZ_verzinsen_Bool = True Then
-            Zinsen = Darlehensstand
+            Zinsbasis = Darlehensstand
             Zinsbasis_Auszahlung = Zinsbasis_Auszahlung + BetragBRSTZ
         Else
-            Zinsen = Darlehensstand - BRSZ_Zuzuschlagen
+            Zinsbasis = Darlehensstand - BRSZ_Zuzuschlagen
         End If
 
         If Zinseszins_Bool = False Then
-            Zinsen = Zinsen - Zins_Zuzuschlagen
+            Zinsbasis = Zinsbasis - Zins_Zuzuschlagen
         End If
 
         ' Interest on the last payout for the leftover days from the period split above, up to
@@ -598,7 +598,7 @@ Partial Public Class MainForm
             Darlehensstand += BetragZinsen
         End If
         If Zinseszins_Bool = True Then
-            Zinsen += BetragZinsen
+            Zinsbasis += BetragZinsen
         End If
         ''NEU 170409 BRTZ
         ZinsenbisTilgung += BetragZinsen + BetragBRSTZ
@@ -623,8 +623,8 @@ Partial Public Class MainForm
         ' Must happen before SetValues below, which writes by row index.
         DataGridView1.RowCount = TilgungsplanOffset
         For j = 0 To Zinsperioden - 1
-            BetragZinsen = Math.Round((Zinsen * Zinssatz_Intervall), 2, MidpointRounding.AwayFromZero)
-            Zins_Text = "Zinszahlung für " & CStr(12 / Ratenanzahl * 30) & " Tage auf " & FormatCurrency(Zinsen)
+            BetragZinsen = Math.Round((Zinsbasis * Zinssatz_Intervall), 2, MidpointRounding.AwayFromZero)
+            Zins_Text = "Zinszahlung für " & CStr(12 / Ratenanzahl * 30) & " Tage auf " & FormatCurrency(Zinsbasis)
             If Zinsen_aufschlagen = True Then Zins_Text = Zins_Text & " wurden dem Darlehen zugeschlagen. "
             Zinsdatum = DateAdd(DateInterval.Month, 12 / Ratenanzahl * (j), Datum)
             BetragGesamt += BetragZinsen
@@ -634,7 +634,7 @@ Partial Public Class MainForm
                 Darlehensstand += BetragZinsen
             End If
             If Zinseszins_Bool = True Then
-                Zinsen += BetragZinsen
+                Zinsbasis += BetragZinsen
             End If
 
             DataGridView1.Rows(j + TilgungsplanOffset - Zinsperioden).SetValues(-999, Zinsdatum, Darlehensstand, BetragZinsen, 0, Darlehensstand, BetragGesamt, Gesamttilgung, Zins_Text)

@@ -28,8 +28,8 @@ Partial Public Class MainForm
         Dim Zinssatz_Intervall As Decimal
         Dim Tilgung As Decimal
         Dim Restschuld As Decimal
-        Dim BRSTzText As String
-        Dim ZinText As String
+        Dim BRSTZ_Text As String
+        Dim Zins_Text As String
         Dim DarlText As String
         Dim Zeilenanzahl As Integer
         Dim ZeileNummer2 As Integer
@@ -237,7 +237,7 @@ Partial Public Class MainForm
         Zinstermin_Zähler = 0
         Zinstermin_Zähler2 = 0
         DarlText = ""
-        BRSTzText = ""
+        BRSTZ_Text = ""
 
         'Bereitstellungszinsen bis zur ersten Auszahlung berechnen
         If BRSTZ_Zinssatz > 0 Then
@@ -288,17 +288,17 @@ Partial Public Class MainForm
                 End If
                 If BRSTZ_Zinssatz > 0 Then
                     If BRSTZInsen_bisAuszahlung > 0 Then
-                        BRSTzText = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Tage & " Tage auf " & FormatCurrency(Kreditbetrag, -1) & ". "
+                        BRSTZ_Text = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Tage & " Tage auf " & FormatCurrency(Kreditbetrag, -1) & ". "
                         If BRSTZ_aufschlagen Then
-                            BRSTzText = BRSTzText & " Werden dem Darlehen zugeschlagen. "
+                            BRSTZ_Text = BRSTZ_Text & " Werden dem Darlehen zugeschlagen. "
                         End If
                     ElseIf BRSTZ_Datum > Auszahlungsdatum Then
-                        BRSTzText = ""
+                        BRSTZ_Text = ""
                     Else
-                        BRSTzText = "Es fallen keine BRSTZ zu diesem Umsatz an. "
+                        BRSTZ_Text = "Es fallen keine BRSTZ zu diesem Umsatz an. "
                     End If
                 Else
-                    BRSTzText = ""
+                    BRSTZ_Text = ""
                 End If
                 Zeilenanzahl = GesamtPlanDataGridView3.Rows.Count
                 ' Inserts before the first row with a later date, so the grid stays in date order
@@ -308,11 +308,11 @@ Partial Public Class MainForm
                 For Schleifenzähler = 0 To Zeilenanzahl
                     If Schleifenzähler < Zeilenanzahl Then
                         If BRSTZ_Datum < CDate(GesamtPlanDataGridView3.Item(DGV4_lfdDatum.Index, Schleifenzähler).Value) Then
-                            GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -BRSTZ_zugeschlagen, BRSTZInsen_bisAuszahlung, 0, BRSTZ_zugeschlagen, 0, 0, DarlText & BRSTzText)
+                            GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -BRSTZ_zugeschlagen, BRSTZInsen_bisAuszahlung, 0, BRSTZ_zugeschlagen, 0, 0, DarlText & BRSTZ_Text)
                             Exit For
                         End If
                     Else
-                        GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -BRSTZ_zugeschlagen, BRSTZInsen_bisAuszahlung, 0, BRSTZ_zugeschlagen, 0, 0, DarlText & BRSTzText)
+                        GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -BRSTZ_zugeschlagen, BRSTZInsen_bisAuszahlung, 0, BRSTZ_zugeschlagen, 0, 0, DarlText & BRSTZ_Text)
                     End If
                 Next Schleifenzähler
                 If BRSTZ_verzinsen_Bool Then
@@ -325,9 +325,9 @@ Partial Public Class MainForm
                     Tage = Tage - DatePart(DateInterval.Day, BRSTZ_Datum)
                     Tage = Tage + DatePart(DateInterval.Day, Zinstermin)
                     Zinsen = Math.Round(BRSTZInsen_bisAuszahlung * Zinssatz * Tage / 360, 2, MidpointRounding.AwayFromZero)
-                    ZinText = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & Tage & " Tage auf " & FormatCurrency(BRSTZInsen_bisAuszahlung, -1)
+                    Zins_Text = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & Tage & " Tage auf " & FormatCurrency(BRSTZInsen_bisAuszahlung, -1)
                     If Zinsen_aufschlagen Then
-                        ZinText = ZinText & " werden dem Darlehen am Zinstermin zugeschlagen. "
+                        Zins_Text = Zins_Text & " werden dem Darlehen am Zinstermin zugeschlagen. "
                         Zinsen_zugeschlagen = Zinsen
                         Zinsen_zugeschlagen_Gesamt = Zinsen_zugeschlagen_Gesamt + Zinsen
                         Darlehensstand = Darlehensstand + Zinsen
@@ -339,11 +339,11 @@ Partial Public Class MainForm
                     For Schleifenzähler = 0 To Zeilenanzahl
                         If Schleifenzähler < Zeilenanzahl Then
                             If BRSTZ_Datum < CDate(GesamtPlanDataGridView3.Item(DGV4_lfdDatum.Index, Schleifenzähler).Value) Then
-                                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & ZinText)
+                                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & Zins_Text)
                                 Exit For
                             End If
                         Else
-                            GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & ZinText)
+                            GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & Zins_Text)
                         End If
                     Next Schleifenzähler
                 End If
@@ -352,11 +352,11 @@ Partial Public Class MainForm
                 ' payout loop starts after this date.
                 If DateAdd(DateInterval.Month, 1, BRSTZ_Datum) >= Zinstermin And BRSTZ_verzinsen_Bool Then
                     Zinsen = Math.Round(Zinsbasis * Zinssatz * 12 / Zinsenanzahl_pa / 12, 2, MidpointRounding.AwayFromZero)
-                    ZinText = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & 360 / Zinsenanzahl_pa & " Tage auf " & FormatCurrency(Zinsbasis, -1)
+                    Zins_Text = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & 360 / Zinsenanzahl_pa & " Tage auf " & FormatCurrency(Zinsbasis, -1)
                     If Zinsen_aufschlagen Then
                         Zinsen_zugeschlagen = Zinsen
                         Zinsen_zugeschlagen_Gesamt = Zinsen_zugeschlagen_Gesamt + Zinsen
-                        ZinText = ZinText & " werden dem Darlehen zugeschlagen."
+                        Zins_Text = Zins_Text & " werden dem Darlehen zugeschlagen."
                         Darlehensstand = Darlehensstand + Zinsen
                     End If
                     If Zinseszins_Bool Then
@@ -366,17 +366,17 @@ Partial Public Class MainForm
                     For Schleifenzähler = 0 To Zeilenanzahl
                         If Schleifenzähler < Zeilenanzahl Then
                             If Zinstermin < CDate(GesamtPlanDataGridView3.Item(DGV4_lfdDatum.Index, Schleifenzähler).Value) Then
-                                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Zinstermin, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & ZinText)
+                                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Zinstermin, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & Zins_Text)
                                 Exit For
                             End If
                         Else
-                            GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Zinstermin, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & ZinText)
+                            GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Zinstermin, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & Zins_Text)
                         End If
                     Next Schleifenzähler
                     Zinstermin_Zähler = Zinstermin_Zähler + 1
                 End If
-                ZinText = ""
-                BRSTzText = ""
+                Zins_Text = ""
+                BRSTZ_Text = ""
             Next ZeileNummer
             If MonateBis_Auszahlungstag > 0 Then
                 BRSTZ_Datum = DateAdd(DateInterval.Day, 1, BRSTZ_Datum)
@@ -428,7 +428,7 @@ Partial Public Class MainForm
                     End If
                     ' Each payout is booked once, at the first interest date on or after it.
                     If Auszahlungsdatum <= Zinstermin And Not Auszahlung_erfasst Then
-                        BRSTzText = ""
+                        BRSTZ_Text = ""
                         If BRSTZ_Zinssatz > 0 Then
                             BRSTZInsen_bisAuszahlung = 0
                             Tage = 0
@@ -451,12 +451,12 @@ Partial Public Class MainForm
                             If DateDiff(DateInterval.Day, BRSTZ_Beginn_Datum, Auszahlungsdatum) > 0 Then
                                 BRSTZ_Datum = Auszahlungsdatum
                                 If BRSTZInsen_bisAuszahlung > 0 Then
-                                    BRSTzText = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Tage & " Tage auf " & FormatCurrency(Darlehenskapital - Auszahlungen_bisher, -1) & ". "
+                                    BRSTZ_Text = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Tage & " Tage auf " & FormatCurrency(Darlehenskapital - Auszahlungen_bisher, -1) & ". "
                                     If BRSTZ_aufschlagen Then
-                                        BRSTzText = BRSTzText & " Werden dem Darlehen zugeschlagen. "
+                                        BRSTZ_Text = BRSTZ_Text & " Werden dem Darlehen zugeschlagen. "
                                     End If
                                 Else
-                                    BRSTzText = "Es fallen keine BRSTZ zu diesem Umsatz an. "
+                                    BRSTZ_Text = "Es fallen keine BRSTZ zu diesem Umsatz an. "
                                 End If
                             End If
                             ' The drawn total feeds only the commitment-interest base, so it is
@@ -503,11 +503,11 @@ Partial Public Class MainForm
                         ' on the regular interest date. For example, 50000 * 0.03 * 40 / 360 =
                         ' 166.67.
                         Zinsen = Math.Round(Auszahlungsbetrag * Zinssatz * Tage / 360, 2, MidpointRounding.AwayFromZero)
-                        ZinText = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & Tage & " Tage auf " & FormatCurrency(Auszahlungsbetrag, -1)
+                        Zins_Text = "Zinsen bis zum nächsten Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & Tage & " Tage auf " & FormatCurrency(Auszahlungsbetrag, -1)
                         If Zinsen_aufschlagen Then
                             Zinsen_zugeschlagen = Zinsen
                             Zinsen_zugeschlagen_Gesamt = Zinsen_zugeschlagen_Gesamt + Zinsen
-                            ZinText = ZinText & " wurden dem Darlehen zugeschlagen."
+                            Zins_Text = Zins_Text & " wurden dem Darlehen zugeschlagen."
                             Darlehensstand = Darlehensstand + Zinsen
                         End If
                         If Zinseszins_Bool Then
@@ -550,11 +550,11 @@ Partial Public Class MainForm
                         For Schleifenzähler = 0 To Zeilenanzahl
                             If Schleifenzähler < Zeilenanzahl Then
                                 If Auszahlungsdatum < CDate(GesamtPlanDataGridView3.Item(DGV4_lfdDatum.Index, Schleifenzähler).Value) Then
-                                    GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Auszahlungsdatum, FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value, Auszahlung_netto, Gebühren_zusätzlich - Zinsen_zugeschlagen - BRSTZ_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen + BRSTZ_zugeschlagen, Gebühren, 0, DarlText & BRSTzText & ZinText)
+                                    GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Auszahlungsdatum, FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value, Auszahlung_netto, Gebühren_zusätzlich - Zinsen_zugeschlagen - BRSTZ_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen + BRSTZ_zugeschlagen, Gebühren, 0, DarlText & BRSTZ_Text & Zins_Text)
                                     Exit For
                                 End If
                             Else
-                                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Auszahlungsdatum, FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value, Auszahlung_netto, Gebühren_zusätzlich - Zinsen_zugeschlagen - BRSTZ_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen + BRSTZ_zugeschlagen, Gebühren, 0, DarlText & BRSTzText & ZinText)
+                                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Auszahlungsdatum, FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value, Auszahlung_netto, Gebühren_zusätzlich - Zinsen_zugeschlagen - BRSTZ_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen + BRSTZ_zugeschlagen, Gebühren, 0, DarlText & BRSTZ_Text & Zins_Text)
                             End If
                         Next Schleifenzähler
                         ' Per-row amounts are cleared so the next row does not repeat them. The
@@ -567,7 +567,7 @@ Partial Public Class MainForm
                     End If
                     ' Bereitstellungszinsen bis zur nächsten Auszahlung
                     If DateDiff(DateInterval.Month, Auszahlungsdatum, NächsteAuszahlung) <> 0 Then
-                        BRSTzText = ""
+                        BRSTZ_Text = ""
                         If BRSTZ_Zinssatz > 0 Then
                             BRSTZInsen_bisAuszahlung = 0
                             Tage = 0
@@ -611,22 +611,22 @@ Partial Public Class MainForm
                                         Zinsbasis = Zinsbasis - Zinsen_zugeschlagen_Gesamt
                                     End If
                                     If BRSTZInsen_bisAuszahlung > 0 Then
-                                        BRSTzText = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Tage & " Tage auf " & FormatCurrency(Kreditbetrag - Auszahlungen_bisher, -1) & ". "
+                                        BRSTZ_Text = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Tage & " Tage auf " & FormatCurrency(Kreditbetrag - Auszahlungen_bisher, -1) & ". "
                                         If BRSTZ_aufschlagen Then
-                                            BRSTzText = BRSTzText & " Werden dem Darlehen zugeschlagen. "
+                                            BRSTZ_Text = BRSTZ_Text & " Werden dem Darlehen zugeschlagen. "
                                         End If
                                     Else
-                                        BRSTzText = "Es fallen keine BRSTZ zu diesem Umsatz an. "
+                                        BRSTZ_Text = "Es fallen keine BRSTZ zu diesem Umsatz an. "
                                     End If
                                     Zeilenanzahl = GesamtPlanDataGridView3.Rows.Count
                                     For Schleifenzähler = 0 To Zeilenanzahl
                                         If Schleifenzähler < Zeilenanzahl Then
                                             If BRSTZ_Datum < CDate(GesamtPlanDataGridView3.Item(DGV4_lfdDatum.Index, Schleifenzähler).Value) Then
-                                                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -BRSTZ_zugeschlagen, BRSTZInsen_bisAuszahlung, 0, BRSTZ_zugeschlagen, 0, 0, DarlText & BRSTzText)
+                                                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -BRSTZ_zugeschlagen, BRSTZInsen_bisAuszahlung, 0, BRSTZ_zugeschlagen, 0, 0, DarlText & BRSTZ_Text)
                                                 Exit For
                                             End If
                                         Else
-                                            GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -BRSTZ_zugeschlagen, BRSTZInsen_bisAuszahlung, 0, BRSTZ_zugeschlagen, 0, 0, DarlText & BRSTzText)
+                                            GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -BRSTZ_zugeschlagen, BRSTZInsen_bisAuszahlung, 0, BRSTZ_zugeschlagen, 0, 0, DarlText & BRSTZ_Text)
                                         End If
                                     Next Schleifenzähler
                                     If BRSTZ_verzinsen_Bool Then
@@ -637,9 +637,9 @@ Partial Public Class MainForm
                                         Tage = Tage - DatePart(DateInterval.Day, BRSTZ_Datum)
                                         Tage = Tage + DatePart(DateInterval.Day, Zinstermin)
                                         Zinsen = Math.Round(BRSTZInsen_bisAuszahlung * Zinssatz * Tage / 360, 2, MidpointRounding.AwayFromZero)
-                                        ZinText = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & Tage & " Tage auf " & FormatCurrency(BRSTZInsen_bisAuszahlung, -1)
+                                        Zins_Text = "Zinsen auf Bereitstellungszinsen bis nächstem Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & Tage & " Tage auf " & FormatCurrency(BRSTZInsen_bisAuszahlung, -1)
                                         If Zinsen_aufschlagen Then
-                                            ZinText = ZinText & " werden dem Darlehen am Zinstermin zugeschlagen. "
+                                            Zins_Text = Zins_Text & " werden dem Darlehen am Zinstermin zugeschlagen. "
                                             Zinsen_zugeschlagen = Zinsen
                                             Zinsen_zugeschlagen_Gesamt = Zinsen_zugeschlagen_Gesamt + Zinsen
                                             Darlehensstand = Darlehensstand + Zinsen
@@ -651,11 +651,11 @@ Partial Public Class MainForm
                                         For Schleifenzähler = 0 To Zeilenanzahl
                                             If Schleifenzähler < Zeilenanzahl Then
                                                 If BRSTZ_Datum < CDate(GesamtPlanDataGridView3.Item(DGV4_lfdDatum.Index, Schleifenzähler).Value) Then
-                                                    GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & ZinText)
+                                                    GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & Zins_Text)
                                                     Exit For
                                                 End If
                                             Else
-                                                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & ZinText)
+                                                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, BRSTZ_Datum, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & Zins_Text)
                                             End If
                                         Next Schleifenzähler
                                         Zinsen_zugeschlagen = 0
@@ -678,12 +678,12 @@ Partial Public Class MainForm
                         ' A full period's interest on the current base. For example, 50000 * 0.03
                         ' / 4 = 375.00.
                         Zinsen = Math.Round(Zinsbasis * Zinssatz / Zinsenanzahl_pa, 2, MidpointRounding.AwayFromZero)
-                        ZinText = "Zinsen am Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & 360 / Zinsenanzahl_pa & " Tage auf " & FormatCurrency(Zinsbasis, -1) & "."
+                        Zins_Text = "Zinsen am Zinstermin " & FormatCurrency(Zinsen, -1) & " für " & 360 / Zinsenanzahl_pa & " Tage auf " & FormatCurrency(Zinsbasis, -1) & "."
                         If Zinsen_aufschlagen Then
                             Zinsen_zugeschlagen = Zinsen
                             Zinsen_zugeschlagen_Gesamt = Zinsen_zugeschlagen_Gesamt + Zinsen
                             Darlehensstand = Darlehensstand + Zinsen
-                            ZinText = ZinText & " wurden dem Darlehen zugeschlagen."
+                            Zins_Text = Zins_Text & " wurden dem Darlehen zugeschlagen."
                         End If
                         If Zinseszins_Bool Then
                             Zinsbasis = Zinsbasis + Zinsen
@@ -692,11 +692,11 @@ Partial Public Class MainForm
                         For Schleifenzähler = 0 To Zeilenanzahl
                             If Schleifenzähler < Zeilenanzahl Then
                                 If Zinstermin < CDate(GesamtPlanDataGridView3.Item(DGV4_lfdDatum.Index, Schleifenzähler).Value) Then
-                                    GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Zinstermin, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & ZinText)
+                                    GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Zinstermin, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & Zins_Text)
                                     Exit For
                                 End If
                             Else
-                                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Zinstermin, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & ZinText)
+                                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Zinstermin, 0, 0, -Zinsen_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen, 0, 0, DarlText & Zins_Text)
                             End If
                         Next Schleifenzähler
                         LetzterZinstermin = Zinstermin
@@ -721,7 +721,7 @@ Partial Public Class MainForm
         ' last payout row of this component. If the last match is the final grid row, the loop
         ' ends with Rows.Count, and subtracting one gives the same row.
         ZeileNummer = ZeileNummer - 1
-        BRSTzText = ""
+        BRSTZ_Text = ""
         BRSTZInsen_bisAuszahlung = 0
         Tage = 0
         ' Commitment days to the last payout are the difference in the day of the month from the
@@ -736,12 +736,12 @@ Partial Public Class MainForm
                 Darlehensstand = Darlehensstand + BRSTZInsen_bisAuszahlung
             End If
             If BRSTZInsen_bisAuszahlung > 0 Then
-                BRSTzText = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Tage & " Tage auf " & FormatCurrency(Kreditbetrag - Auszahlungen_bisher, -1) & ". "
+                BRSTZ_Text = FormatCurrency(BRSTZInsen_bisAuszahlung, -1) & " BRSTZ für " & Tage & " Tage auf " & FormatCurrency(Kreditbetrag - Auszahlungen_bisher, -1) & ". "
                 If BRSTZ_aufschlagen Then
-                    BRSTzText = BRSTzText & " Werden dem Darlehen zugeschlagen. "
+                    BRSTZ_Text = BRSTZ_Text & " Werden dem Darlehen zugeschlagen. "
                 End If
             Else
-                BRSTzText = "Es fallen keine BRSTZ zu diesem Umsatz an. "
+                BRSTZ_Text = "Es fallen keine BRSTZ zu diesem Umsatz an. "
             End If
         End If
         Darlehensstand = Darlehensstand + FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value
@@ -758,11 +758,11 @@ Partial Public Class MainForm
         ' The last payout earns interest for the leftover days worked out at the top. For example,
         ' 50000 * 0.03 * 16 / 360 = 66.67.
         Zinsen = Math.Round(Auszahlungsbetrag * Zinssatz * Zinstage_Rest / 360, 2, MidpointRounding.AwayFromZero)
-        ZinText = "Zinsen bis Ratenbeginn " & FormatCurrency(Zinsen, -1) & " für " & Zinstage_Rest & " Tage auf " & FormatCurrency(Auszahlungsbetrag, -1)
+        Zins_Text = "Zinsen bis Ratenbeginn " & FormatCurrency(Zinsen, -1) & " für " & Zinstage_Rest & " Tage auf " & FormatCurrency(Auszahlungsbetrag, -1)
         If Zinsen_aufschlagen Then
             Zinsen_zugeschlagen = Zinsen
             Zinsen_zugeschlagen_Gesamt = Zinsen_zugeschlagen_Gesamt + Zinsen
-            ZinText = ZinText & " wurden dem Darlehen zugeschlagen. "
+            Zins_Text = Zins_Text & " wurden dem Darlehen zugeschlagen. "
         End If
         If Zinseszins_Bool Then
             Zinsbasis = Zinsbasis + Zinsen
@@ -783,11 +783,11 @@ Partial Public Class MainForm
         For Schleifenzähler = 0 To Zeilenanzahl
             If Schleifenzähler < Zeilenanzahl Then
                 If Auszahlungsdatum < CDate(GesamtPlanDataGridView3.Item(DGV4_lfdDatum.Index, Schleifenzähler).Value) Then
-                    GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Auszahlungsdatum, FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value, Auszahlung_netto, Gebühren_zusätzlich - Zinsen_zugeschlagen - BRSTZ_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen + BRSTZ_zugeschlagen, Gebühren, 0, DarlText & BRSTzText & ZinText)
+                    GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Auszahlungsdatum, FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value, Auszahlung_netto, Gebühren_zusätzlich - Zinsen_zugeschlagen - BRSTZ_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen + BRSTZ_zugeschlagen, Gebühren, 0, DarlText & BRSTZ_Text & Zins_Text)
                     Exit For
                 End If
             Else
-                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Auszahlungsdatum, FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value, Auszahlung_netto, Gebühren_zusätzlich - Zinsen_zugeschlagen - BRSTZ_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen + BRSTZ_zugeschlagen, Gebühren, 0, DarlText & BRSTzText & ZinText)
+                GesamtPlanDataGridView3.Rows.Insert(Schleifenzähler, Auszahlungsdatum, FinPlanAuszahlungenDataGridView.Item(DGV3_Auszahlungsbeträge.Index, ZeileNummer).Value, Auszahlung_netto, Gebühren_zusätzlich - Zinsen_zugeschlagen - BRSTZ_zugeschlagen, Zinsen, 0, Zinsen_zugeschlagen + BRSTZ_zugeschlagen, Gebühren, 0, DarlText & BRSTZ_Text & Zins_Text)
             End If
         Next Schleifenzähler
 
